@@ -1,0 +1,5 @@
+Imports BrightIdeasSoftware
+Partial Class DogSettings
+    Inherits System.Windows.Forms.Form
+
+End Class
