@@ -612,10 +612,10 @@ Partial Public Class DogSettings
     ''' </summary>
     Sub PrimoCaricamentoGriglie()
 
-        ' Distinct on name, id and service type, so the same bouquet stored with two service types
-        ' is listed twice.
+        ' Distinct on name, id and type, the fields the bouquet list and a drop on the favourites
+        ' read, as in btSelectTV_CheckedChanged.
         Dim q_g4 = ((From T3 In tabella3 Where T3.idBouquet = 0 _
-                                Select id2 = T3.nameBouquet, id1 = T3.BouquetId, id3 = T3.servicetype)).Distinct
+                                Select T3.BouquetName, T3.IDBouquet, T3.TypeBouquet)).Distinct
 
 
         wTypeBouquet = 0

@@ -19,6 +19,30 @@ Module Module1
         [Import] = 99
     End Enum
 
+    ''' <summary>
+    ''' The format codes of SettingType under the names the main window compares s_Setting_Corrente
+    ''' with; E_VDR is Aztrino.
+    ''' </summary>
+    Public Enum EnumSetting As Int32
+        E_Enigma = 0
+        E_Neutrino = 1
+        E_VDR = 2
+        E_AzBox = 3
+        E_Spark_XML = 4
+        E_Spark2_XML = 5
+        E_GIFLY = 6
+    End Enum
+
+    ''' <summary>
+    ''' Enigma2 service types (low byte of ServiceType); DVD is the H.264 HD type that the HD ON
+    ''' menus set.
+    ''' </summary>
+    Public Enum EnumE2_servicetype As Int32
+        Digital_TV = 1
+        Digital_Radio = 2
+        DVD = 25
+    End Enum
+
     Public Enum messageIcon As Int32
         Warning = 0
         Tips = 1

@@ -1561,7 +1561,7 @@ Module Module_AzBox
         w_memorystream.Write(w_utf8.GetBytes(StrDup(24 * (5000 - intCont1), vbNullChar)), 0, 24 * (5000 - intCont1))
         w_memorystream.Write(BitConverter.GetBytes(w_channel_list_st.radio_vnumber), 0, 2)
 
-        Dim intCont2 As Int64 = 0
+        Dim intCont2 As Integer = 0
         Dim intCont3 As Int16 = 0
         intCont1 = 0
 
