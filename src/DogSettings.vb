@@ -20,7 +20,13 @@ Partial Public Class DogSettings
     ' This has to run before any control is created, which means before the form is constructed on
     ' the next line. Controls created earlier keep the classic look.
     Application.EnableVisualStyles()
-    ' This blocks until the form closes, and then Main returns and the process ends.
-    Application.Run(New DogSettings())
+    ' The splash shows while the main window loads (InizializzaConnessioni writes its progress)
+    ' and closes once the window is shown.
+    My.Application.SplashScreen = New SplashScreen1
+    My.Application.SplashScreen.Show()
+    AddHandler My.Forms.DogSettings.Shown, Sub() My.Application.SplashScreen.Close()
+    ' The default instance runs, the one the other forms address as DogSettings. This blocks
+    ' until the form closes, and then Main returns and the process ends.
+    Application.Run(My.Forms.DogSettings)
   End Sub
 End Class

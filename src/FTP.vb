@@ -11,36 +11,10 @@ Public Class ftp
     Private Const FTP_TRANSFER_TYPE_UNKNOWN As Integer = &H0
     Private Const FTP_TRANSFER_TYPE_ASCII As Integer = &H1
     Private Const FTP_TRANSFER_TYPE_BINARY As Integer = &H2
-    ''' <summary>
-    ''' This call returns an IntPtr while the other handles here are Integer, so GetDirectoryFtp
-    ''' converts between the two with CInt and CType.
-    ''' </summary>
-    Private Declare Function FtpFindFirstFile Lib "wininet.dll" Alias "FtpFindFirstFileA" (ByVal hFtpSession As IntPtr, _
-                                                                                          ByVal lpszSearchFile As String, _
-                                                                                          ByRef lpFindFileData As WIN32_FIND_DATA, _
-                                                                                          ByVal dwFlags As Integer, ByVal dwContent As IntPtr) As IntPtr
-    Private Declare Function InternetFindNextFile Lib "wininet.dll" Alias "InternetFindNextFileA" (ByVal hFind As IntPtr, _
-                                                                                                  ByRef findFileData As WIN32_FIND_DATA) As Boolean
-
-
-    Private Declare Function InternetCloseHandle Lib "wininet.dll" (ByRef hInet As Integer) As Integer
-    Private Declare Function InternetConnect Lib "wininet.dll" Alias _
-       "InternetConnectA" (ByVal hInternetSession As Integer, _
-                           ByVal sServerName As String, _
-                           ByVal nServerPort As Integer, _
-                           ByVal sUserName As String, _
-                           ByVal sPassword As String, _
-                           ByVal lService As Integer, _
-                           ByVal lFlags As Integer, _
-                           ByVal lContext As Integer) As Integer
-
-    Private Declare Function InternetOpen Lib "wininet.dll" Alias "InternetOpenA" ( _
-     ByVal sAgent As String, ByVal lAccessType As Integer, ByVal sProxyName As _
-     String, ByVal sProxyBypass As String, ByVal lFlags As Integer) As Integer
-
-    Private Declare Function FtpSetCurrentDirectory Lib "wininet.dll" Alias "FtpSetCurrentDirectoryA" ( _
-        ByVal hFtpSession As Integer, ByVal lpszDirectory As String) As Boolean
-
+    ' The WinINet calls this class makes (InternetOpen, InternetConnect, FtpGetFile ...) come from
+    ' the WinInet module of the stubs project, which does them over FtpWebRequest. FtpFindFirstFile
+    ' returns an IntPtr while the other handles here are Integer, so GetDirectoryFtp converts
+    ' between the two with CInt and CType.
     Private Declare Function FtpGetCurrentDirectory Lib "wininet.dll" Alias "FtpGetCurrentDirectoryA" ( _
         ByVal hFtpSession As Integer, _
         ByVal lpszCurrentDirectory As String, _
@@ -53,33 +27,17 @@ Public Class ftp
        ByVal hFtpSession As Integer, _
        ByVal lpszDirectory As String) As Boolean
 
-    Private Declare Function FtpDeleteFile Lib "wininet.dll" Alias "FtpDeleteFileA" ( _
-       ByVal hFtpSession As Integer, _
-       ByVal lpszFileName As String) As Boolean
 
     Private Declare Function FtpRenameFile Lib "wininet.dll" Alias "FtpRenameFileA" (ByVal hFtpSession As Integer, ByVal lpszExisting As String, ByVal lpszNew As String) As Boolean
 
-    ''' <summary>
-    ''' fFailIfExists is nonzero in ReadFTP, so the download fails when the local file already
-    ''' exists.
-    ''' </summary>
-    Private Declare Function FtpGetFile Lib "wininet.dll" Alias "FtpGetFileA" ( _
-        ByVal hConnect As Integer, ByVal lpszRemoteFile As String, _
-        ByVal lpszNewFile As String, ByVal fFailIfExists As Integer, _
-        ByVal dwFlagsAndAttributes As Integer, _
-        ByVal dwFlags As Integer, ByRef dwContext As Integer) As Boolean
-
-    Private Declare Function FtpPutFile Lib "wininet.dll" Alias "FtpPutFileA" ( _
-        ByVal hConnect As Integer, ByVal lpszLocalFile As String, _
-        ByVal lpszNewRemoteFile As String, ByVal dwFlags As Integer, _
-        ByVal dwContext As Integer) As Boolean
+    ' FtpGetFile's fFailIfExists is nonzero in ReadFTP, so the download fails when the local file
+    ' already exists.
 
     Private Declare Function InternetGetLastResponseInfo Lib "wininet.dll" Alias "InternetGetLastResponseInfoA" ( _
         ByVal lpdwError As Integer, _
         ByVal lpszBuffer As String, _
         ByVal lpdwBufferLength As Integer) As Boolean
 
-    Private Declare Function InternetGetConnectedState Lib "wininet.dll" (ByRef dwflags As Integer, ByVal dwreserved As Integer) As Integer
     Public Structure FILETIME
         Dim dwLowDateTime As Integer
         Dim dwHighDateTime As Integer
@@ -356,18 +314,18 @@ Public Class ftp
     ''' <summary>
     ''' Downloads the remote file to a fixed local path and returns its whole text. Any existing
     ''' copy is deleted first because ReadFTP fails if the local file exists. A failed download and
-    ''' an empty version file both give "". The folder c:/ftpTemp must already exist.
+    ''' an empty version file both give "". The ftpTemp folder must already exist.
     ''' </summary>
     Public Function version(ByVal file As String) As String
-        If System.IO.File.Exists("c:/ftpTemp/versione") Then
-            System.IO.File.Delete("c:/ftpTemp/versione")
+        If System.IO.File.Exists(ftpTemp & "/versione") Then
+            System.IO.File.Delete(ftpTemp & "/versione")
         End If
 
-        If ReadFTP(file, "c:/ftpTemp/versione") Then
-            Dim sr As System.IO.StreamReader = New StreamReader("c:/ftpTemp/versione")
+        If ReadFTP(file, ftpTemp & "/versione") Then
+            Dim sr As System.IO.StreamReader = New StreamReader(ftpTemp & "/versione")
             Dim ri As String = sr.ReadToEnd
             sr.Close()
-            System.IO.File.Delete("c:/ftpTemp/versione")
+            System.IO.File.Delete(ftpTemp & "/versione")
             Return ri
         End If
         Return ""

@@ -268,7 +268,7 @@ ByVal parentCollection As TreeNodeCollection) As TreeNode
 
     Private Sub btSalva_Click(sender As Object, e As EventArgs) Handles btSalva.Click
         Dim wfoldername As String = ""
-        Dim zipfoldername As String = "c:\ftpTemp\"
+        Dim zipfoldername As String = ftpTemp & "\"
         Dim ftpp As String
 
         If TreeView1.SelectedNode Is Nothing Then Exit Sub
@@ -419,7 +419,7 @@ ByVal parentCollection As TreeNodeCollection) As TreeNode
 
         End If
 
-        ' Format 6 output is assembled in c:\ftpTemp\gifly\ and then zipped into wpath. The old
+        ' Format 6 output is assembled in ftpTemp\gifly\ and then zipped into wpath. The old
         ' hdtv folder and group.xml are removed first so the archive holds only this save.
         ' CreateDirectory also creates any missing parent folders. Other formats write straight
         ' into wpath.

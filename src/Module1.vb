@@ -57,6 +57,10 @@ Module Module1
 #End Region
 
 
+    ''' <summary>
+    ''' Work folder for the files that go to and come from the receiver, and for the GI Fly zip.
+    ''' </summary>
+    Public ftpTemp As String = IO.Path.Combine(IO.Path.GetTempPath(), "ftpTemp")
     Public b_riga As Object
     Public a_riga As Object
     Public x_riga As Object
@@ -676,7 +680,7 @@ Module Module1
     End Sub
 
     ''' <summary>
-    ''' Looks up a term in "&lt;Lingua&gt;.lng", resolved against the current working directory. If
+    ''' Looks up a term in "&lt;Lingua&gt;.lng", in the program's folder. If
     ''' the file can't be loaded the result is an empty string. If it loads but has no entry, the
     ''' result is the term, "-" and the language: for Termine "Salva" and Lingua "ENG" it is
     ''' "Salva-ENG". Parameters and result are untyped Object.
@@ -692,7 +696,7 @@ Module Module1
         Dim t_trad_target As Object = ""
         Dim node_temp As Object
         ' The file is reloaded and parsed on every call; nothing is cached between lookups.
-        If t_Trad.Load(Lingua + ".lng") Then
+        If t_Trad.Load(IO.Path.Combine(Application.StartupPath, Lingua + ".lng")) Then
             ' Termine goes inside a double-quoted XPath literal, so a term containing a double
             ' quote gives an invalid query and selectSingleNode raises an error. The name match is
             ' exact, including case.

@@ -40,12 +40,12 @@ Public Class frmCaricaFTP
 
 
         'PULISCO LE EVENTUALI TRACCE PRECEDENTI
-        If Directory.Exists("c:\ftpTemp") Then
-            Dim di As New IO.DirectoryInfo("c:\ftpTemp")
+        If Directory.Exists(ftpTemp) Then
+            Dim di As New IO.DirectoryInfo(ftpTemp)
             For Each fi2 As System.IO.FileInfo In di.GetFiles()
                 fi2.Delete() : Next
         Else
-            Directory.CreateDirectory("c:\ftpTemp")
+            Directory.CreateDirectory(ftpTemp)
         End If
 
         'VERIFICO LA COMUNICAZIONE VERSO IL DECODER
@@ -78,7 +78,7 @@ Public Class frmCaricaFTP
                 Exit Sub
             End If
 
-            If cFTP.ReadFTP(prof.GetValue("Dir1").ToString & "/satellites.xml", "c:\ftpTemp\satellites.xml") Then
+            If cFTP.ReadFTP(prof.GetValue("Dir1").ToString & "/satellites.xml", ftpTemp & "\satellites.xml") Then
                 DisplayInfo("satellites.xml")
             Else
                 DisplayInfo(cFTP.Errore & " satellites.xml")
@@ -86,7 +86,7 @@ Public Class frmCaricaFTP
                 Exit Sub
             End If
             'LEGGO LAMEDB
-            If cFTP.ReadFTP(prof.GetValue("Dir2").ToString & "/lamedb", "c:\ftpTemp\lamedb") Then
+            If cFTP.ReadFTP(prof.GetValue("Dir2").ToString & "/lamedb", ftpTemp & "\lamedb") Then
                 DisplayInfo("lamedb")
             Else
                 DisplayInfo(cFTP.Errore & " lamedb")
@@ -95,7 +95,7 @@ Public Class frmCaricaFTP
             End If
 
             'LEGGO BOUQUET TV
-            If cFTP.ReadFTP(prof.GetValue("Dir2").ToString & "/bouquets.tv", "c:\ftpTemp\bouquets.tv") Then
+            If cFTP.ReadFTP(prof.GetValue("Dir2").ToString & "/bouquets.tv", ftpTemp & "\bouquets.tv") Then
                 DisplayInfo("bouquets.tv")
             Else
                 DisplayInfo(cFTP.Errore & " - bouquets.tv")
@@ -106,14 +106,14 @@ Public Class frmCaricaFTP
             Dim start As Integer
             Dim strLine As String
             Dim linee As String()
-            linee = IO.File.ReadAllLines(IO.Path.Combine("c:\ftpTemp", "bouquets.tv"))
+            linee = IO.File.ReadAllLines(IO.Path.Combine(ftpTemp, "bouquets.tv"))
             For Each strLine In linee
                 If strLine.StartsWith("#SERVICE") = True Then
                     start = strLine.IndexOf("userbouquet")
                     length = strLine.LastIndexOf(".tv")
                     If (length <> -1) And (start <> -1) Then
                         Dim nomeFile As String = strLine.Substring(start, (length - start) + 3)
-                        If cFTP.ReadFTP(prof.GetValue("Dir2").ToString & "/" & nomeFile, "c:\ftpTemp\" & nomeFile) Then
+                        If cFTP.ReadFTP(prof.GetValue("Dir2").ToString & "/" & nomeFile, ftpTemp & "\" & nomeFile) Then
                             DisplayInfo(nomeFile)
                         Else
                             DisplayInfo(cFTP.Errore & " " & nomeFile)
@@ -122,7 +122,7 @@ Public Class frmCaricaFTP
                 End If
             Next
             'LEGGO BOUQUET RADIO
-            If cFTP.ReadFTP(prof.GetValue("Dir2").ToString & "/bouquets.radio", "c:\ftpTemp\bouquets.radio") Then
+            If cFTP.ReadFTP(prof.GetValue("Dir2").ToString & "/bouquets.radio", ftpTemp & "\bouquets.radio") Then
                 DisplayInfo("bouquets.radio")
             Else
                 DisplayInfo(cFTP.Errore & " bouquets.radio")
@@ -130,14 +130,14 @@ Public Class frmCaricaFTP
                 Exit Sub
             End If
             Dim linee2 As String()
-            linee2 = IO.File.ReadAllLines(IO.Path.Combine("c:\ftpTemp", "bouquets.radio"))
+            linee2 = IO.File.ReadAllLines(IO.Path.Combine(ftpTemp, "bouquets.radio"))
             For Each strLine In linee2
                 If strLine.StartsWith("#SERVICE") = True Then
                     start = strLine.IndexOf("userbouquet")
                     length = strLine.LastIndexOf(".radio")
                     If (length <> -1) And (start <> -1) Then
                         Dim nomeFile As String = strLine.Substring(start, (length - start) + 6)
-                        If cFTP.ReadFTP(prof.GetValue("Dir2").ToString & "/" & nomeFile, "c:\ftpTemp\" & nomeFile) Then
+                        If cFTP.ReadFTP(prof.GetValue("Dir2").ToString & "/" & nomeFile, ftpTemp & "\" & nomeFile) Then
                             DisplayInfo(nomeFile)
                         Else
                             DisplayInfo(cFTP.Errore & " " & nomeFile)
@@ -150,7 +150,7 @@ Public Class frmCaricaFTP
             cFTP.CloseFTP()
 
             'CONTROLLO LA PRESENZA DI TUTTI I FILE POI LI ELABORO
-            wpath = "c:\ftpTemp\"
+            wpath = ftpTemp & "\"
 
             Try
                 ProgressBar1.Maximum = 4
@@ -212,12 +212,12 @@ Public Class frmCaricaFTP
                 Exit Sub
             End If
             'LEGGO SATELLITI
-            If cFTP.ReadFTP(prof.GetValue("Dir1").ToString & "/satellites.xml", "c:\ftpTemp\satellites.xml") Then
+            If cFTP.ReadFTP(prof.GetValue("Dir1").ToString & "/satellites.xml", ftpTemp & "\satellites.xml") Then
                 DisplayInfo("satellites.xml")
             End If
 
             'LEGGO SERVICES
-            If cFTP.ReadFTP(prof.GetValue("Dir2").ToString & "/services.xml", "c:\ftpTemp\services.xml") Then
+            If cFTP.ReadFTP(prof.GetValue("Dir2").ToString & "/services.xml", ftpTemp & "\services.xml") Then
                 DisplayInfo("services.xml")
             Else
                 DisplayInfo(cFTP.Errore & " services.xml")
@@ -226,7 +226,7 @@ Public Class frmCaricaFTP
             End If
 
             'LEGGO BOUQUET
-            If cFTP.ReadFTP(prof.GetValue("Dir2").ToString & "/bouquets.xml", "c:\ftpTemp\bouquets.xml") Then
+            If cFTP.ReadFTP(prof.GetValue("Dir2").ToString & "/bouquets.xml", ftpTemp & "\bouquets.xml") Then
                 DisplayInfo("bouquets.xml")
             Else
                 DisplayInfo(cFTP.Errore & " - bouquets.xml")
@@ -234,7 +234,7 @@ Public Class frmCaricaFTP
                 Exit Sub
             End If
             'LEGGO UBOUQUET SE ESISTE
-            If cFTP.ReadFTP(prof.GetValue("Dir2").ToString & "/ubouquets.xml", "c:\ftpTemp\ubouquets.xml") Then
+            If cFTP.ReadFTP(prof.GetValue("Dir2").ToString & "/ubouquets.xml", ftpTemp & "\ubouquets.xml") Then
                 DisplayInfo("ubouquets.xml")
             End If
             btSalva.Visible = True
@@ -242,7 +242,7 @@ Public Class frmCaricaFTP
             cFTP.CloseFTP()
 
             'CONTROLLO LA PRESENZA DI TUTTI I FILE POI LI ELABORO
-            wpath = "c:\ftpTemp\"
+            wpath = ftpTemp & "\"
 
             Try
                 ProgressBar1.Maximum = 3
@@ -297,7 +297,7 @@ Public Class frmCaricaFTP
             End If
 
             'LEGGO FILE ALL_CHANNEL.DAT
-            If cFTP.ReadFTP(prof.GetValue("Dir1").ToString & "/all_channel.dat", "c:\ftpTemp\all_channel.dat") Then
+            If cFTP.ReadFTP(prof.GetValue("Dir1").ToString & "/all_channel.dat", ftpTemp & "\all_channel.dat") Then
                 DisplayInfo("all_channel.dat")
             Else
                 DisplayInfo(cFTP.Errore & " all_channel.dat")
@@ -306,7 +306,7 @@ Public Class frmCaricaFTP
             End If
 
             'LEGGO ANTENNA_LIST.DAT
-            If cFTP.ReadFTP(prof.GetValue("Dir1").ToString & "/antenna_list.dat", "c:\ftpTemp\antenna_list.dat") Then
+            If cFTP.ReadFTP(prof.GetValue("Dir1").ToString & "/antenna_list.dat", ftpTemp & "\antenna_list.dat") Then
                 DisplayInfo("antenna_list.dat")
             Else
                 DisplayInfo(cFTP.Errore & " antenna_list.dat")
@@ -316,14 +316,14 @@ Public Class frmCaricaFTP
 
 
             'LEGGO DVBS.dat
-            If cFTP.ReadFTP(prof.GetValue("Dir1").ToString & "/DVBS.dat", "c:\ftpTemp\DVBS.dat") Then
+            If cFTP.ReadFTP(prof.GetValue("Dir1").ToString & "/DVBS.dat", ftpTemp & "\DVBS.dat") Then
                 DisplayInfo("DVBS.dat")
             Else
                 DisplayInfo(cFTP.Errore & " - DVBS.dat")
                 cFTP.CloseFTP()
                 Exit Sub
             End If
-            If cFTP.ReadFTP(prof.GetValue("Dir1").ToString & "/DVBTa.dat", "c:\ftpTemp\DVBTa.dat") Then
+            If cFTP.ReadFTP(prof.GetValue("Dir1").ToString & "/DVBTa.dat", ftpTemp & "\DVBTa.dat") Then
                 DisplayInfo("DVBTa.dat")
             End If
             btSalva.Visible = True
@@ -331,7 +331,7 @@ Public Class frmCaricaFTP
             cFTP.CloseFTP()
 
             'CONTROLLO LA PRESENZA DI TUTTI I FILE POI LI ELABORO
-            wpath = "c:\ftpTemp\"
+            wpath = ftpTemp & "\"
             Try
                 ProgressBar1.Maximum = 4
 

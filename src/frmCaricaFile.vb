@@ -514,15 +514,15 @@ Public Class frmCaricaFile
 
             ' The extraction folder is removed entirely so files left from an earlier archive
             ' cannot be read with this one.
-            If Directory.Exists("c:\ftpTemp") Then
-                Directory.Delete("c:\ftpTemp", True)
+            If Directory.Exists(ftpTemp) Then
+                Directory.Delete(ftpTemp, True)
             End If
 
 
-            Directory.CreateDirectory("c:\ftpTemp\gifly\")
+            Directory.CreateDirectory(ftpTemp & "\gifly\")
 
             vPath = varAr(0)
-            vExtractTo = "c:\ftpTemp\gifly\"
+            vExtractTo = ftpTemp & "\gifly\"
 
             Try
                 ' The .sd file is read as a zip archive. If it cannot be read, the dialog stays

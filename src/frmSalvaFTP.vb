@@ -40,7 +40,7 @@ Public Class frmSalvaFTP
         Dim risp As String
 
         c_settings = CInt(prof.GetValue("CodSettings"))
-        wpath = "c:\ftpTemp"
+        wpath = ftpTemp
         Me.Cursor = Cursors.WaitCursor
 
         Dim mydir As DirectoryInfo
@@ -50,7 +50,7 @@ Public Class frmSalvaFTP
             mydir = New DirectoryInfo(wpath)
             myfiles = mydir.GetFiles
 
-            ' Only names that match the list below are removed. Any other file left in c:\ftpTemp
+            ' Only names that match the list below are removed. Any other file left in the ftpTemp folder
             ' is still sent later by the loops that upload the whole folder.
             For Each myfile As FileInfo In myfiles
                 Dim C1 As String = myfile.Name.ToLower
@@ -68,7 +68,7 @@ Public Class frmSalvaFTP
                 End If
             Next
         Else
-            System.IO.Directory.CreateDirectory("c:\ftpTemp")
+            System.IO.Directory.CreateDirectory(ftpTemp)
         End If
 
         ' -1 means no conversion. A code from 1 to 9 is set only when the profile's format differs

@@ -258,6 +258,7 @@ Namespace BrightIdeasSoftware
 
     Public Class FastObjectListView
         Inherits ListView
+        Implements ISupportInitialize
 
         ''' <summary>The list and rows being dragged; drags only happen inside this program.</summary>
         Private Shared s_dragSource As FastObjectListView
@@ -281,6 +282,12 @@ Namespace BrightIdeasSoftware
             View = View.Details
             FullRowSelect = True
             MyBase.ShowGroups = False
+        End Sub
+
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
         End Sub
 
         <DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)>
