@@ -9,7 +9,7 @@ Partial Public Class DogSettings
     ''' list.
     ''' </summary>
     Private Sub cbSatellite_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbTipo.SelectedIndexChanged, cbSatellite.SelectedIndexChanged
-        Dim NomeSatellite As String = cbSatellite.ComboBox.GetItemText(cbSatellite.ComboBox.SelectedItem)
+        Dim NomeSatellite As String = cbSatellite.ComboBox.Text
         ' A satellite value of -999 skips the satellite filter; the type filter below still
         ' applies.
         If cbSatellite.ComboBox.SelectedValue = -999 Then

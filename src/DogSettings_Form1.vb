@@ -224,7 +224,7 @@ Partial Public Class DogSettings
         cbSatellite.ComboBox.DisplayMember = "Descrizione"
         cbSatellite.ComboBox.ValueMember = "valore"
         cbSatellite.ComboBox.DataSource = wCbSatellite
-        cbSatellite.ComboBox.SelectedItem = 0
+        cbSatellite.ComboBox.SelectedIndex = 0
 
         '------------------------------
         ' carica tipi canali 
@@ -249,7 +249,7 @@ Partial Public Class DogSettings
         cbTipo.ComboBox.DisplayMember = "Descrizione"
         cbTipo.ComboBox.ValueMember = "valore"
         cbTipo.ComboBox.DataSource = wCbTipo
-        cbTipo.ComboBox.SelectedItem = 0
+        cbTipo.ComboBox.SelectedIndex = 0
 
 
         olvCanali.FullRowSelect = True
@@ -607,14 +607,14 @@ Partial Public Class DogSettings
     End Function
 
     ''' <summary>
-    ''' First fill of the bouquet and favourites lists. Both show the tabella3 rows whose idBouquet
-    ''' is 0.
+    ''' First fill of the bouquet and favourites lists: the TV bouquets, as the TV button lists them,
+    ''' and the favourites of bouquet 0.
     ''' </summary>
     Sub PrimoCaricamentoGriglie()
 
         ' Distinct on name, id and type, the fields the bouquet list and a drop on the favourites
         ' read, as in btSelectTV_CheckedChanged.
-        Dim q_g4 = ((From T3 In tabella3 Where T3.idBouquet = 0 _
+        Dim q_g4 = ((From T3 In tabella3 Where T3.TypeBouquet = 0 _
                                 Select T3.BouquetName, T3.IDBouquet, T3.TypeBouquet)).Distinct
 
 
