@@ -23,6 +23,9 @@ Public Class frmInfo
         Me.Hide()
         ' Disposed on close, so this instance cannot be shown again; create a new frmInfo each
         ' time.
+        ' Under Mono only closing re-enables the windows that ShowDialog disabled; a Dispose alone
+        ' leaves them disabled.
+        Me.Close()
         Me.Dispose()
     End Sub
 

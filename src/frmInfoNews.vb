@@ -38,6 +38,9 @@ Public Class frmInfoNews
         subKey = Registry.CurrentUser.CreateSubKey("DogSettings")
         subKey.SetValue("Info", "OFF")
         Me.Hide()
+        ' Under Mono only closing re-enables the windows that ShowDialog disabled; a Dispose alone
+        ' leaves them disabled.
+        Me.Close()
         Me.Dispose()
     End Sub
 End Class
