@@ -65,6 +65,9 @@ Public Class frmAggiorna
         End Try
 
         Application.Exit()
+        ' The process ends here so that AutoUpdate can replace the files: Application.Exit alone,
+        ' called while the main window is still loading, let Load go on and the process run.
+        End
     End Sub
 
     Private Function PercorsoLocale(ByVal nomeFile As String) As String
