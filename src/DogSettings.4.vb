@@ -211,7 +211,7 @@ Partial Public Class DogSettings
         Dim i As Integer
         Dim idpreferiti_ As Integer = 0
 
-        frmInput.Text = "Marker"
+        frmInput.Testo = "Marker"
         frmInput.ShowDialog()
 
         If frmInput.Tag = vbNullString Then
@@ -288,7 +288,7 @@ Partial Public Class DogSettings
 
         b_riga = olvCanaliPreferiti.SelectedObjects
 
-        frmInput.Text = msg014
+        frmInput.Testo = msg014
         frmInput.txtInput.Text = b_riga(0).NomeCanale
         frmInput.ShowDialog()
 

@@ -4,9 +4,10 @@ Imports System.Windows.Forms
 ''' btApri does after frmCaricaFile.</summary>
 Public Class BrowseTests
 
-    Private ReadOnly f As DogSettings
+    Private ReadOnly f As DogSettings = LoadE2()
 
-    Public Sub New()
+    ''' <summary>The main window with data/e2 loaded into it.</summary>
+    Friend Shared Function LoadE2() As DogSettings
         Dim folder = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "data", "e2") & Path.DirectorySeparatorChar
         s_Setting_Corrente = 0
         ReadSatelite(folder)
@@ -15,13 +16,14 @@ Public Class BrowseTests
         tabella1 = New List(Of Satelliti)(w_tabella1)
         tabella2 = New List(Of Trasponder_Service)(w_tabella2)
         tabella3 = New List(Of Preferiti)(w_tabella3)
-        f = StartTests.MainWindow()
+        Dim f = StartTests.MainWindow()
         f.btselectTV.Enabled = True
         f.InizializzaDati()
         f.btselectTV.CheckState = CheckState.Checked
         f.PrimoCaricamentoGriglie()
         f.AggiornaTotali()
-    End Sub
+        Return f
+    End Function
 
     Private Shared Function Names(list As BrightIdeasSoftware.FastObjectListView) As String()
         Return (From i As ListViewItem In list.Items Select i.Text).ToArray()

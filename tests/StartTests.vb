@@ -18,6 +18,19 @@ Public Class StartTests
         Return s_main
     End Function
 
+    ''' <summary>Answers the next dialog of type T that opens, as the user would, from a timer
+    ''' that ticks inside the dialog's own message loop.</summary>
+    Friend Shared Sub Answer(Of T As Form)(reply As Action(Of T))
+        Dim tick As New Timer With {.Interval = 50}
+        AddHandler tick.Tick, Sub()
+                                  Dim dialog = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(d) d.Visible)
+                                  If dialog Is Nothing Then Return
+                                  tick.Dispose()
+                                  reply(dialog)
+                              End Sub
+        tick.Start()
+    End Sub
+
     <Fact>
     Public Sub MainWindowIsCreatedWithItsLists()
         Dim f = MainWindow()

@@ -1,0 +1,109 @@
+Imports System.Windows.Forms
+
+''' <summary>Editing bouquets, favourites and channels from the main window's menus, on the Enigma2
+''' list in data/e2, and saving the result.</summary>
+Public Class EditTests
+
+    Private ReadOnly f As DogSettings = BrowseTests.LoadE2()
+
+    Private Shared Function Names(list As BrightIdeasSoftware.FastObjectListView) As String()
+        Return (From i As ListViewItem In list.Items Select i.Text).ToArray()
+    End Function
+
+    Private Shared Sub Type(text As String)
+        StartTests.Answer(Of frmInput)(Sub(d)
+                                           d.txtInput.Text = text
+                                           d.btSalva.PerformClick()
+                                       End Sub)
+    End Sub
+
+    Private Shared Sub Confirm()
+        StartTests.Answer(Of frmMessaggio)(Sub(d) d.btSalva.PerformClick())
+    End Sub
+
+    <Fact>
+    Public Sub BouquetIsInsertedRenamedAndDeleted()
+        f.olvBouquet.SelectedIndex = 1
+        Type("Sport")
+        f.InserisciBouquet.PerformClick()
+        Assert.Equal({"Film", "News", "Sport"}, Names(f.olvBouquet))
+        f.olvBouquet.SelectedIndex = 2
+        Type("Calcio")
+        f.ModificaBouquet.PerformClick()
+        Assert.Equal({"Film", "News", "Calcio"}, Names(f.olvBouquet))
+        f.olvBouquet.SelectedIndex = 0
+        Confirm()
+        f.CancellaBouquet.PerformClick()
+        Assert.Equal({"News", "Calcio"}, Names(f.olvBouquet))
+    End Sub
+
+    <Fact>
+    Public Sub MarkerIsInsertedAndFavouriteRenamedAndDeleted()
+        f.olvBouquet.SelectedIndex = 0
+        f.olvCanaliPreferiti.SelectedIndex = 1
+        Type("-- Cinema --")
+        f.InserisciMarkerPreferiti.PerformClick()
+        Assert.Equal({"", "Canale Uno", "-- Cinema --", "Canale Tre"}, Names(f.olvCanaliPreferiti))
+        f.olvCanaliPreferiti.SelectedIndex = 3
+        Type("Tre HD")
+        f.ModificaCanalePreferiti.PerformClick()
+        Assert.Equal({"", "Canale Uno", "-- Cinema --", "Tre HD"}, Names(f.olvCanaliPreferiti))
+        f.olvCanaliPreferiti.SelectedIndex = 1
+        Confirm()
+        f.CancellaCanalePreferiti.PerformClick()
+        Assert.Equal({"", "-- Cinema --", "Tre HD"}, Names(f.olvCanaliPreferiti))
+    End Sub
+
+    <Fact>
+    Public Sub FavouriteIsCutAndPastedIntoAnotherBouquet()
+        f.olvBouquet.SelectedIndex = 0
+        f.olvCanaliPreferiti.SelectedIndex = 1
+        f.TagliaCanalePreferiti.PerformClick()
+        f.olvBouquet.SelectedIndex = 1
+        f.olvCanaliPreferiti.SelectedIndex = 1
+        f.IncollaCanalePreferiti.PerformClick()
+        Assert.Equal({"", "Canale Tre", "Canale Uno"}, Names(f.olvCanaliPreferiti))
+        f.olvBouquet.SelectedIndex = 0
+        Assert.Equal({"", "Canale Tre"}, Names(f.olvCanaliPreferiti))
+    End Sub
+
+    <Fact>
+    Public Sub LockOnAFavouriteLocksTheChannelEverywhereAndIsSaved()
+        f.olvBouquet.SelectedIndex = 1
+        f.olvCanaliPreferiti.SelectedIndex = 1
+        f.ONBloccaParentalPreferiti.PerformClick()
+        Assert.True(tabella2.Single(Function(c) c.NomeCanale = "Canale Tre").lock)
+        Assert.True(tabella3.Where(Function(p) p.NomeCanale = "Canale Tre").All(Function(p) p.lock))
+        Dim folder = Path.Combine(Path.GetTempPath(), "dogsettings-edit") & Path.DirectorySeparatorChar
+        Directory.CreateDirectory(folder)
+        w_tabella2 = New List(Of Trasponder_Service)(tabella2)
+        WriteBlacklist(folder)
+        Assert.Contains(":3:13E:820000:", File.ReadAllText(folder & "blacklist"), StringComparison.OrdinalIgnoreCase)
+    End Sub
+
+    <Fact>
+    Public Sub DeletedChannelLeavesItsFavouritesToo()
+        f.olvCanali.SelectedIndex = 2
+        Confirm()
+        f.CancellaCanale.PerformClick()
+        Assert.Equal({"Canale Uno", "Radio Due"}, Names(f.olvCanali))
+        Assert.DoesNotContain(tabella3, Function(p) p.NomeCanale = "Canale Tre")
+    End Sub
+
+    <Fact>
+    Public Sub SearchMovesToTheNextMatchAndFilterKeepsMatches()
+        f.CercaCanale.PerformClick()
+        f.txtCerca.Text = "canale"
+        f.btCercaAvanti.PerformClick()
+        Assert.Equal(2, f.olvCanali.SelectedIndex)
+        f.btCercaDietro.PerformClick()
+        Assert.Equal(0, f.olvCanali.SelectedIndex)
+        f.txtFiltro.Text = "Radio"
+        f.btFiltra.PerformClick()
+        Assert.Equal({"Radio Due"}, Names(f.olvCanali))
+        f.txtFiltro.Text = ""
+        f.btFiltra.PerformClick()
+        Assert.Equal(3, f.olvCanali.Items.Count)
+    End Sub
+
+End Class
