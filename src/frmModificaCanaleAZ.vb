@@ -405,7 +405,7 @@ a:
     End Sub
 
 
-    Private Sub chkHD_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub chkHD_CheckedChanged(sender As Object, e As EventArgs) Handles chkHD.CheckedChanged
         If chkHD.Checked Then
             cbTypeCanale.SelectedValue = trovaTypeCanale(25)
         End If

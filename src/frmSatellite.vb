@@ -244,9 +244,8 @@ Public Class frmSatellite
         FastObjectListView1.SetObjects(Items)
         FastObjectListView1.SelectedIndex = 0
 
-        My.Forms.DogSettings.olvCanali.SetObjects(tabella1)
-        My.Forms.DogSettings.olvBouquet.SetObjects(tabella2)
-        My.Forms.DogSettings.olvCanaliPreferiti.SetObjects(tabella3)
+        My.Forms.DogSettings.olvCanali.SetObjects(tabella2)
+        My.Forms.DogSettings.olvBouquet.SelectedIndex = 0
 
     End Sub
 

@@ -489,6 +489,8 @@ Namespace BrightIdeasSoftware
             For c = 0 To Columns.Count - 1
                 Dim col = TryCast(Columns(c), OLVColumn)
                 Dim text = If(col Is Nothing, "", col.GetStringValue(model))
+                ' A ListView draws no image in a sub-item: an image named by a key shows that key.
+                If c > 0 AndAlso text = "" AndAlso col IsNot Nothing AndAlso TypeOf col.GetImage(model) Is String Then text = CStr(col.GetImage(model))
                 If c = 0 Then item.Text = text Else item.SubItems.Add(text)
             Next
             Dim first = If(Columns.Count > 0, TryCast(Columns(0), OLVColumn), Nothing)
