@@ -140,7 +140,7 @@ Public Class frmCercaCoordinate
             btSalva.Text = CercaTraduzione("Salva", s_Lingua)
             btChiudi.Text = CercaTraduzione("Chiudi", s_Lingua)
             lblHeader.Text = CercaTraduzione("CercaCoordinate", s_Lingua)
-            msg023 = CercaTraduzione(msg023, s_Lingua)
+            msg023 = CercaTraduzione("msg023", s_Lingua)
 
         End If
     End Sub

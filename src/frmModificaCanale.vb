@@ -264,12 +264,12 @@ Public Class frmModificaCanale
         btSalva.Text = CercaTraduzione("Salva", s_Lingua)
         btChiudi.Text = CercaTraduzione("Chiudi", s_Lingua)
         lblHeader.Text = CercaTraduzione("ModificaCanale", s_Lingua)
-        msg004 = CercaTraduzione(msg004, s_Lingua)
-        msg005 = CercaTraduzione(msg005, s_Lingua)
-        msg006 = CercaTraduzione(msg006, s_Lingua)
-        msg007 = CercaTraduzione(msg007, s_Lingua)
-        msg008 = CercaTraduzione(msg008, s_Lingua)
-        msg009 = CercaTraduzione(msg009, s_Lingua)
+        msg004 = CercaTraduzione("msg004", s_Lingua)
+        msg005 = CercaTraduzione("msg005", s_Lingua)
+        msg006 = CercaTraduzione("msg006", s_Lingua)
+        msg007 = CercaTraduzione("msg007", s_Lingua)
+        msg008 = CercaTraduzione("msg008", s_Lingua)
+        msg009 = CercaTraduzione("msg009", s_Lingua)
     End Sub
 
     Private Sub textbox_only_char(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtVPID.KeyPress, txtTPID.KeyPress, txtPCRPID.KeyPress, txtAPID.KeyPress, txtAC3PID.KeyPress

@@ -82,6 +82,32 @@ Public Class EditTests
     End Sub
 
     <Fact>
+    Public Sub ChannelEditRenamesTheChannelAndItsFavourites()
+        f.olvCanali.SelectedIndex = 2
+        StartTests.Answer(Of frmModificaCanale)(Sub(d)
+                                                    d.txtNomeCanale.Text = "Tre HD"
+                                                    d.chkHD.Checked = True
+                                                    d.btSalva.PerformClick()
+                                                End Sub)
+        f.ModificaCanale.PerformClick()
+        Assert.Equal({"Canale Uno", "Radio Due", "Tre HD"}, Names(f.olvCanali))
+        Assert.Equal(25, tabella2(2).type)
+        f.olvBouquet.SelectedIndex = 1
+        Assert.Equal({"", "Tre HD"}, Names(f.olvCanaliPreferiti))
+    End Sub
+
+    <Fact>
+    Public Sub DeletedSatelliteTakesItsChannels()
+        StartTests.Answer(Of frmCancellaSatellite)(Sub(d)
+                                                       d.lvSatelliti.Items(1).Checked = True
+                                                       Confirm()
+                                                       d.btSalva.PerformClick()
+                                                   End Sub)
+        f.CancellaSatellite.PerformClick()
+        Assert.Equal({"Canale Uno", "Radio Due"}, Names(f.olvCanali))
+    End Sub
+
+    <Fact>
     Public Sub DeletedChannelLeavesItsFavouritesToo()
         f.olvCanali.SelectedIndex = 2
         Confirm()
