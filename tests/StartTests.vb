@@ -20,7 +20,13 @@ Public Class StartTests
             My.MyProject.Application.SplashScreen = New SplashScreen1()
             s_main = My.MyProject.Forms.DogSettings
             s_main.Show()
-            AddHandler AppDomain.CurrentDomain.DomainUnload, Sub() s_main.Dispose()
+            ' Disposed before the test domain unloads: finalizers of its controls, run during the
+            ' unload, hang it. The two search strips that Load hosts in the status bar go apart.
+            AddHandler AppDomain.CurrentDomain.DomainUnload, Sub()
+                                                                 s_main.ToolStrip5.Dispose()
+                                                                 s_main.ToolStrip6.Dispose()
+                                                                 s_main.Dispose()
+                                                             End Sub
         End If
         Return s_main
     End Function
