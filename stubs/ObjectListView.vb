@@ -481,7 +481,7 @@ Namespace BrightIdeasSoftware
                 EndUpdate()
                 _building = False
             End Try
-            If selected.Count <> SelectedIndices.Count Then RaiseEvent SelectionChanged(Me, EventArgs.Empty)
+            If selected.Count <> SelectedIndices.Count Then OnSelectedIndexChanged(EventArgs.Empty)
         End Sub
 
         Private Function MakeItem(model As Object, index As Integer) As OLVListItem
@@ -523,9 +523,11 @@ Namespace BrightIdeasSoftware
             BuildList(True)
         End Sub
 
+        ''' <summary>Rebuilding the rows raises no selection events until it is done.</summary>
         Protected Overrides Sub OnSelectedIndexChanged(e As EventArgs)
+            If _building Then Return
             MyBase.OnSelectedIndexChanged(e)
-            If Not _building Then RaiseEvent SelectionChanged(Me, EventArgs.Empty)
+            RaiseEvent SelectionChanged(Me, EventArgs.Empty)
         End Sub
 
         Protected Overrides Sub OnItemChecked(e As ItemCheckedEventArgs)
