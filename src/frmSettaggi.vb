@@ -64,8 +64,9 @@ Public Class frmSettaggi
                 txtDir2.Text = "/" & txtDir2.Text
             End If
 
-            ' This keeps "Default" naming an existing key after a rename.
-            If ProfiloCorrente = row.des Then
+            ' This keeps "Default" naming an existing key after a rename. Key names compare
+            ' without case, as the registry compares them.
+            If String.Equals(ProfiloCorrente, row.des, StringComparison.OrdinalIgnoreCase) Then
                 regKey.SetValue("Default", txtProfilo.Text)
             End If
 
@@ -158,7 +159,7 @@ Public Class frmSettaggi
         lingua = key.GetValue("Lingua")
         For Each row In lstProfili.SelectedObjects
             ' Clears the default rather than leaving it pointing at a deleted key.
-            If row.des = key.GetValue("Default") Then
+            If String.Equals(row.des, key.GetValue("Default"), StringComparison.OrdinalIgnoreCase) Then
                 key.SetValue("Default", "")
             End If
             key.DeleteSubKeyTree(row.des)
@@ -280,7 +281,7 @@ Public Class frmSettaggi
         Dim row As Object = rowObject
         ' Relies on a "Default" value being present. Deletion writes an empty string rather than
         ' removing it, so then no row matches.
-        If row.des = regKey.GetValue("Default").ToString Then
+        If String.Equals(row.des, regKey.GetValue("Default").ToString, StringComparison.OrdinalIgnoreCase) Then
             Return 0
         Else
             Return 1

@@ -29,6 +29,8 @@ Public Class SettingsTests
         f.lstProfili.SelectedIndex = (From i As ListViewItem In f.lstProfili.Items Where i.Text = "ricevitore" Select i.Index).Single()
         f.btDefault.PerformClick()
         Assert.Equal("ricevitore", root.GetValue("Default"))
+        ' The registry gives key names back in another case than they were written.
+        root.SetValue("Default", "Ricevitore")
         f.lstProfili.SelectedIndex = (From i As ListViewItem In f.lstProfili.Items Where i.Text = "ricevitore" Select i.Index).Single()
         f.btDelProfilo.PerformClick()
         Assert.Null(root.OpenSubKey("ricevitore"))
