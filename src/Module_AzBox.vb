@@ -4,11 +4,11 @@ Module Module_AzBox
 
     Public Sub ReadDVBS(ByVal stDir As String)
 
-        ' Layout of DVBS.DAT: a 128-byte header (6 count bytes and 122 more bytes), then
+        ' Layout of DVBS.dat: a 128-byte header (6 count bytes and 122 more bytes), then
         ' dvbs_number networks of 123 bytes. Each network is followed by mp_num multiplex records
         ' of 36 bytes and one extra byte. For example, one network with 10 multiplexes makes 128 +
         ' 123 + 360 + 1 = 612 bytes.
-        Dim fStream As IO.BinaryReader = New IO.BinaryReader(IO.File.Open(stDir & "\DVBS.DAT", IO.FileMode.Open))
+        Dim fStream As IO.BinaryReader = New IO.BinaryReader(IO.File.Open(stDir & "\DVBS.dat", IO.FileMode.Open))
         Call w_tb_all_networks_st.Clear() ' prima tabella del file binario
         Call w_tb_network_st.Clear() ' seconda  tabella del file binario
         Call w_tb_multiplex_st.Clear() ' terza tabella del file binario
@@ -110,12 +110,12 @@ Module Module_AzBox
     End Sub
 
     ''' <summary>
-    ''' Same record layout as DVBS.DAT. Unlike ReadDVBS it clears nothing: it appends to
+    ''' Same record layout as DVBS.dat. Unlike ReadDVBS it clears nothing: it appends to
     ''' w_tb_all_networks_st, w_tb_network_st and w_tb_multiplex_st. It must therefore run after
     ''' ReadDVBS or Carica_tab_satellite. Its header lands at index 1, which WriteDVBTa relies on.
     ''' </summary>
     Public Sub ReadDVBTa(ByVal stDir As String)
-        Dim fStream As IO.BinaryReader = New IO.BinaryReader(IO.File.Open(stDir & "\DVBTa.DAT", IO.FileMode.Open))
+        Dim fStream As IO.BinaryReader = New IO.BinaryReader(IO.File.Open(stDir & "\DVBTa.dat", IO.FileMode.Open))
 
         Dim w_all_networks_st As All_networks_st = New All_networks_st()
         w_all_networks_st.dvbs_number = fStream.ReadByte
@@ -210,11 +210,11 @@ Module Module_AzBox
     End Sub
 
     ''' <summary>
-    ''' ANTENNA_LIST.DAT starts with a 36-byte header (2+2+2+22+2+6). NumSAT antenna records of 32
+    ''' antenna_list.dat starts with a 36-byte header (2+2+2+22+2+6). NumSAT antenna records of 32
     ''' bytes follow.
     ''' </summary>
     Public Sub ReadANTENNA_LIST(ByVal stDir As String)
-        Dim fStream As IO.BinaryReader = New IO.BinaryReader(IO.File.Open(stDir & "\ANTENNA_LIST.DAT", IO.FileMode.Open))
+        Dim fStream As IO.BinaryReader = New IO.BinaryReader(IO.File.Open(stDir & "\antenna_list.dat", IO.FileMode.Open))
         Call w_tb_antenna_list_st.Clear()
         Call w_tb_antenna_st.Clear()
 
@@ -277,14 +277,14 @@ Module Module_AzBox
     End Sub
 
     ''' <summary>
-    ''' Reads ALL_CHANNEL.DAT and then rebuilds w_tabella1, w_tabella2 and w_tabella3 from it.
+    ''' Reads all_channel.dat and then rebuilds w_tabella1, w_tabella2 and w_tabella3 from it.
     ''' w_tb_network_st and w_tb_multiplex_st must already be loaded by ReadDVBS/ReadDVBTa, because
     ''' the satellite table and the multiplex lookups read them. Every fixed-size table is read slot
     ''' by slot to its full capacity so the stream stays aligned, and only then cut to the stored
     ''' count.
     ''' </summary>
     Public Sub ReadALL_CHANNEL(ByVal stDir As String)
-        Dim fStream As IO.BinaryReader = New IO.BinaryReader(IO.File.Open(stDir & "\ALL_CHANNEL.DAT", IO.FileMode.Open))
+        Dim fStream As IO.BinaryReader = New IO.BinaryReader(IO.File.Open(stDir & "\all_channel.dat", IO.FileMode.Open))
         Call w_tb_provider_info.Clear()
         Call w_tb_genre_info.Clear()
         Call w_tb_country_info.Clear()
@@ -1383,7 +1383,7 @@ Module Module_AzBox
     End Sub
 
     ''' <summary>
-    ''' Writes ALL_CHANNEL.DAT in the same order ReadALL_CHANNEL reads it. Every fixed table is
+    ''' Writes all_channel.dat in the same order ReadALL_CHANNEL reads it. Every fixed table is
     ''' padded with zero records up to its capacity so the offsets stay the same. The capacities are
     ''' 2000 providers, 300 genres, 300 countries, 50 groups, 15000 original, 10000 TV, 5000 radio,
     ''' 50×200 favourites, 15000 user and 10 promo records. Networks then start at byte 1,596,296. A

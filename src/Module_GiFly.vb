@@ -85,13 +85,13 @@ Module Module_GiFly
 
     End Sub
     ''' <summary>
-    ''' Reads SATEINFO.INI from the folder wpath, and for each satellite its transponder file from
+    ''' Reads SATEINFO.ini from the folder wpath, and for each satellite its transponder file from
     ''' the same folder. w_tabella1 is not cleared here, so Read_goup_XML must run first.
     ''' </summary>
     Sub Read_SATEINFO(ByVal wpath As String)
         Dim max As Integer = 0
 
-        Dim objFile As StreamReader = File.OpenText(wpath & "SATEINFO.INI")
+        Dim objFile As StreamReader = File.OpenText(wpath & "SATEINFO.ini")
 
         ' Transponder ids count from 0 across all satellites, not per satellite.
         id_count_trasponder = -1
@@ -242,7 +242,7 @@ Module Module_GiFly
         w_tb_gi_AntennaConfig.Clear()
 
         ' The doubled N in the file name is also used by Write_ANTENNACONFIG.
-        Dim objFile As StreamReader = File.OpenText(wpath & "ANNTENNACONFIG.INI")
+        Dim objFile As StreamReader = File.OpenText(wpath & "AnntennaConfig.ini")
 
         Do While objFile.Peek <> -1
             Dim line As String
@@ -713,7 +713,7 @@ Module Module_GiFly
 
         ' Unlike the readers, wpath here is the root without a trailing separator, and files go
         ' under hdtv\TransUsing.
-        Dim writer As StreamWriter = File.CreateText(wpath & "\hdtv\TransUsing\SateInfo.ini")
+        Dim writer As StreamWriter = File.CreateText(wpath & "\hdtv\TransUsing\SATEINFO.ini")
         Dim w_line As String
         Dim w_numelementi As Integer = 0
         writer.WriteLine("[SATEINFO]")

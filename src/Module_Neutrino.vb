@@ -205,13 +205,13 @@ Module Module_Neutrino
 
     End Sub
     ''' <summary>
-    ''' Rebuilds w_tabella3 from UBouquets.xml: one header row per Bouquet, followed by one row per
+    ''' Rebuilds w_tabella3 from ubouquets.xml: one header row per Bouquet, followed by one row per
     ''' S channel, each linked by index to a w_tabella2 service.
     ''' </summary>
     Public Sub ReadUBouquets(ByVal wpath As String)
         'carica i dati del canale e popola la tabella dei preferiti
         w_tabella3.Clear()    'svuoto preventivamente
-        Dim reader As New XmlTextReader(wpath & "UBouquets.xml")  'carica il file dei bouquet
+        Dim reader As New XmlTextReader(wpath & "ubouquets.xml")  'carica il file dei bouquet
         reader.WhitespaceHandling = WhitespaceHandling.None
 
         Dim w_IDBouquet As Integer = -1

@@ -335,7 +335,7 @@ Public Class frmCaricaFTP
             Try
                 ProgressBar1.Maximum = 4
 
-                If IO.File.Exists(wpath & "ANTENNA_LIST.DAT") Then
+                If IO.File.Exists(wpath & "antenna_list.dat") Then
                     Module_AzBox.ReadANTENNA_LIST(wpath)
                 End If
                 ProgressBar1.Increment(1)
@@ -343,7 +343,7 @@ Public Class frmCaricaFTP
                 System.Threading.Thread.Sleep(200)
                 System.Windows.Forms.Application.DoEvents()
 
-                If IO.File.Exists(wpath & "DVBS.DAT") Then
+                If IO.File.Exists(wpath & "DVBS.dat") Then
                     Module_AzBox.ReadDVBS(wpath)
                 End If
                 ProgressBar1.Increment(1)
@@ -354,7 +354,7 @@ Public Class frmCaricaFTP
 
 
 
-                If IO.File.Exists(wpath & "DVBTa.DAT") Then
+                If IO.File.Exists(wpath & "DVBTa.dat") Then
                     Module_AzBox.ReadDVBTa(wpath)
                 End If
                 ProgressBar1.Increment(1)
@@ -362,7 +362,7 @@ Public Class frmCaricaFTP
                 System.Threading.Thread.Sleep(200)
                 System.Windows.Forms.Application.DoEvents()
 
-                If IO.File.Exists(wpath & "ALL_CHANNEL.DAT") Then
+                If IO.File.Exists(wpath & "all_channel.dat") Then
                     Module_AzBox.ReadALL_CHANNEL(wpath)
                 End If
                 ProgressBar1.Increment(1)

@@ -378,7 +378,7 @@ Public Class frmCaricaFile
                 System.Threading.Thread.Sleep(200)
                 Windows.Forms.Application.DoEvents()
 
-                If File.Exists(wpath + "DVBS.DAT") Then
+                If File.Exists(wpath + "DVBS.dat") Then
                     ReadDVBS(wpath)
                 End If
 
@@ -387,7 +387,7 @@ Public Class frmCaricaFile
                 System.Threading.Thread.Sleep(200)
                 Windows.Forms.Application.DoEvents()
 
-                If File.Exists(wpath + "DVBTa.DAT") Then
+                If File.Exists(wpath + "DVBTa.dat") Then
                     ReadDVBTa(wpath)
                 End If
 
@@ -396,7 +396,7 @@ Public Class frmCaricaFile
                 System.Threading.Thread.Sleep(200)
                 Windows.Forms.Application.DoEvents()
 
-                If File.Exists(wpath + "ANTENNA_LIST.DAT") Then
+                If File.Exists(wpath + "antenna_list.dat") Then
                     ReadANTENNA_LIST(wpath)
                 End If
 
@@ -405,7 +405,7 @@ Public Class frmCaricaFile
                 System.Threading.Thread.Sleep(200)
                 Windows.Forms.Application.DoEvents()
 
-                If File.Exists(wpath + "ALL_CHANNEL.DAT") Then
+                If File.Exists(wpath + "all_channel.dat") Then
                     ReadALL_CHANNEL(wpath)
                 End If
 
