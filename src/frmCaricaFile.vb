@@ -325,6 +325,7 @@ Public Class frmCaricaFile
                 Me.Cursor = Cursors.Default
                 Me.Tag = "OFF"
                 Me.Dispose()
+                Exit Sub
             End Try
         End If
 
@@ -365,6 +366,7 @@ Public Class frmCaricaFile
                 Me.Cursor = Cursors.Default
                 Me.Tag = "OFF"
                 Me.Dispose()
+                Exit Sub
             End Try
         End If
 
@@ -417,6 +419,7 @@ Public Class frmCaricaFile
                 Me.Cursor = Cursors.Default
                 Me.Tag = "OFF"
                 Me.Dispose()
+                Exit Sub
             End Try
 
         End If
@@ -488,6 +491,7 @@ Public Class frmCaricaFile
                 Me.Cursor = Cursors.Default
                 Me.Tag = "OFF"
                 Me.Dispose()
+                Exit Sub
             End Try
 
         End If
