@@ -186,15 +186,15 @@ Module Module_Spark
 
 
                     Dim n1 As New Satelliti
-                    n1.fec_inner = v_FEC_E2.Item(rd_fec_inner)
+                    n1.fec_inner = FindIndex(v_FEC_E2, rd_fec_inner)
                     n1.flags = 0
                     ' tabella1 holds frequency and symbol rate multiplied by 1000, and
                     ' Conversione_SP divides satellite values by 1000 again. Example:
                     ' frequency="11766" is stored as 11766000.
                     n1.frequency = rd_frequency * 1000
                     n1.id = rd_tp_key
-                    n1.modulation = v_Modulation_E2.Item(rd_polarization_type)
-                    n1.polarization = v_Polarization_E2.Item(rd_polarization)
+                    n1.modulation = FindIndex(v_Modulation_E2, rd_polarization_type)
+                    n1.polarization = FindIndex(v_Polarization_E2, rd_polarization)
                     n1.position = rd_longitude
                     n1.SatName = w_name
                     n1.symbol_rate = rd_symbol_rate * 1000
