@@ -39,8 +39,9 @@ Public Class frmSalvaFile
             ' Doubled backslashes from a stored FullPath are collapsed before splitting. Without
             ' this, "D:\\Music\Dog" would split into "D:", "", "Music", "Dog", and the empty part
             ' would stop the walk below. With it, the parts are "D:", "Music", "Dog", and the root
-            ' node becomes "D:\".
-            Dim arr() As String = Split(Replace(wfoldername, "\\", "\"), "\")
+            ' node becomes "D:\". A Linux "/" is turned into "\" first, so "/home/me" gives "", "home",
+            ' "me" and the root node "\", the root folder.
+            Dim arr() As String = Split(Replace(Replace(wfoldername, "/", "\"), "\\", "\"), "\")
             ' Setting Text on a DropDownList picks the matching drive and raises
             ' SelectedIndexChanged. The tree is then cleared and rebuilt here from the saved path.
             cbDriver.Text = arr(0).ToString + "\"
@@ -83,9 +84,10 @@ Public Class frmSalvaFile
 
         Try
             ' The tree's FullPath doubles the backslash after the root, because the root text
-            ' "D:\" already ends with one and the separator adds another, giving "D:\\Music". The
-            ' path is passed as built, and the same string is what gets stored in the registry.
-            Dim dir As New System.IO.DirectoryInfo(node.FullPath)
+            ' "D:\" already ends with one and the separator adds another, giving "D:\\Music". Here,
+            ' as for the save folder, "/" becomes "\" and the double is collapsed, since on Linux a
+            ' path starting with two separators ("/\tmp", "\\tmp") is taken for a network share.
+            Dim dir As New System.IO.DirectoryInfo(Replace(Replace(node.FullPath, "/", "\"), "\\", "\"))
             For Each folder As System.IO.DirectoryInfo In dir.GetDirectories
                 Dim child As New TreeNode(folder.Name, 0, 0)
                 node.Nodes.Add(child)
@@ -177,7 +179,7 @@ ByVal parentCollection As TreeNodeCollection) As TreeNode
         If w_frm1.Tag Is Nothing Then Exit Sub
 
         '' aggiungo il nodo alla cartella
-        System.IO.Directory.CreateDirectory(TreeView1.SelectedNode.FullPath + "\" + w_frm1.Tag)
+        System.IO.Directory.CreateDirectory(Replace(Replace(TreeView1.SelectedNode.FullPath, "/", "\"), "\\", "\") + "\" + w_frm1.Tag)
         Dim s = TreeView1.SelectedNode.Nodes.Add(w_frm1.Tag)
         TreeView1.SelectedNode.Expand()
         TreeView1.SelectedNode = s
@@ -205,7 +207,7 @@ ByVal parentCollection As TreeNodeCollection) As TreeNode
         If w_frm1.Tag Is Nothing Then Exit Sub
 
         '' aggiungo il nodo alla cartella
-        System.IO.Directory.CreateDirectory(TreeView1.SelectedNode.FullPath + "\" + w_frm1.Tag)
+        System.IO.Directory.CreateDirectory(Replace(Replace(TreeView1.SelectedNode.FullPath, "/", "\"), "\\", "\") + "\" + w_frm1.Tag)
 
         Dim s = TreeView1.SelectedNode.Nodes.Add(w_frm1.Tag)
         TreeView1.SelectedNode.Expand()
@@ -234,7 +236,7 @@ ByVal parentCollection As TreeNodeCollection) As TreeNode
         If sender.name = btDocumenti.Name Then
             path = Environment.GetFolderPath(Environment.SpecialFolder.Personal)
         End If
-        Dim arr() As String = Split(Replace(path, "\\", "\"), "\")
+        Dim arr() As String = Split(Replace(Replace(path, "/", "\"), "\\", "\"), "\")
         cbDriver.Text = arr(0).ToString + "\"
 
         ' Populate the TreeView with the DriveInfo data.
@@ -273,7 +275,7 @@ ByVal parentCollection As TreeNodeCollection) As TreeNode
 
         If TreeView1.SelectedNode Is Nothing Then Exit Sub
 
-        wpath = TreeView1.SelectedNode.FullPath + "\"
+        wpath = Replace(Replace(TreeView1.SelectedNode.FullPath, "/", "\"), "\\", "\") + "\"
 
         Me.Cursor = Cursors.WaitCursor
 

@@ -40,8 +40,9 @@ Public Class frmCaricaFile
 
         ' Paths come from TreeNode.FullPath, which joins the root text "C:\" to the next name with
         ' another "\". For example, "C:\\Users\Me\Sat" becomes "C:\Users\Me\Sat" and splits into
-        ' {"C:", "Users", "Me", "Sat"}, with dirs(0) as the drive.
-        Dim dirs As String() = Strings.Split(Replace(_filePath, "\\", "\"), "\")
+        ' {"C:", "Users", "Me", "Sat"}, with dirs(0) as the drive. A Linux path such as "/home/me/Sat"
+        ' has its "/" turned into "\" first, so dirs(0) is "" and the root node is "\", the root folder.
+        Dim dirs As String() = Strings.Split(Replace(Replace(_filePath, "/", "\"), "\\", "\"), "\")
 
         cbDriver.Text = dirs(0).ToString + "\"
 
@@ -89,7 +90,7 @@ Public Class frmCaricaFile
     Private Sub FillChildNodes(ByVal node As TreeNode)
         Try
             Dim dirInfo As DirectoryInfo
-            dirInfo = New DirectoryInfo(node.FullPath)
+            dirInfo = New DirectoryInfo(Replace(Replace(node.FullPath, "/", "\"), "\\", "\"))
 
             Dim subNode As TreeNode
             For Each subDir As DirectoryInfo In dirInfo.GetDirectories
@@ -145,7 +146,7 @@ Public Class frmCaricaFile
             If cbSettings.SelectedIndex = 5 Then _strFind = "tv_prog.xml"
             If cbSettings.SelectedIndex = 6 Then _strFind = "*.sd"
 
-            currNode = e.Node.FullPath
+            currNode = Replace(Replace(e.Node.FullPath, "/", "\"), "\\", "\")
             Dim dirInfo As DirectoryInfo
             dirInfo = New DirectoryInfo(currNode)
 
@@ -157,7 +158,7 @@ Public Class frmCaricaFile
             End If
 
 
-            currNode = e.Node.FullPath.ToString
+            currNode = Replace(Replace(e.Node.FullPath, "/", "\"), "\\", "\")
             TreeView1.SelectedNode = TreeView1.Nodes(currNode)
             TreeView1.Select()
         Catch
@@ -199,7 +200,7 @@ Public Class frmCaricaFile
             _filePath = Environment.GetFolderPath(Environment.SpecialFolder.Personal)
         End If
 
-        Dim dirs As String() = Strings.Split(Replace(_filePath, "\\", "\"), "\")
+        Dim dirs As String() = Strings.Split(Replace(Replace(_filePath, "/", "\"), "\\", "\"), "\")
 
         cbDriver.Text = dirs(0).ToString + "\"
 
@@ -238,7 +239,7 @@ Public Class frmCaricaFile
         End If
 
         ' The trailing "\" lets file names be appended directly.
-        wpath = TreeView1.SelectedNode.FullPath + "\"
+        wpath = Replace(Replace(TreeView1.SelectedNode.FullPath, "/", "\"), "\\", "\") + "\"
         Me.Cursor = Cursors.WaitCursor
 
         ' With Tag "NORESET" the main form's format label, current setting and toolbar stay
