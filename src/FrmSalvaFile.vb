@@ -458,6 +458,9 @@ ByVal parentCollection As TreeNodeCollection) As TreeNode
                 If AdeguaConversione_Az_E2() = False Then
                     Me.Cursor = Cursors.Default
                     Tag = "OFF"
+                    ' Under Mono only closing re-enables the windows that ShowDialog disabled; a Dispose
+                    ' alone leaves them disabled.
+                    Me.Close()
                     Me.Dispose()
                     Exit Sub
                 End If
@@ -501,6 +504,7 @@ ByVal parentCollection As TreeNodeCollection) As TreeNode
                 If AdeguaConversione_NT() = False Then
                     Me.Cursor = Cursors.Default
                     Tag = "OFF"
+                    Me.Close()
                     Me.Dispose()
                     Exit Sub
                 End If
@@ -546,6 +550,7 @@ ByVal parentCollection As TreeNodeCollection) As TreeNode
                 If Conversione_AZ(w_flag_Conversione) = False Then
                     Me.Cursor = Cursors.Default
                     Tag = "OFF"
+                    Me.Close()
                     Me.Dispose()
                     Exit Sub
                 End If
@@ -558,6 +563,7 @@ ByVal parentCollection As TreeNodeCollection) As TreeNode
                 If AdeguaTabelle_Az() = False Then
                     Me.Cursor = Cursors.Default
                     Tag = "OFF"
+                    Me.Close()
                     Me.Dispose()
                     Exit Sub
                 End If
@@ -600,6 +606,7 @@ ByVal parentCollection As TreeNodeCollection) As TreeNode
                 If Conversione_SP(w_flag_Conversione) = False Then
                     Me.Cursor = Cursors.Default
                     Tag = "OFF"
+                    Me.Close()
                     Me.Dispose()
                     Exit Sub
                 End If
@@ -613,6 +620,7 @@ ByVal parentCollection As TreeNodeCollection) As TreeNode
             If AdeguaTabelle_SP() = False Then
                 Me.Cursor = Cursors.Default
                 Tag = "OFF"
+                Me.Close()
                 Me.Dispose()
                 Exit Sub
             End If
@@ -663,6 +671,7 @@ ByVal parentCollection As TreeNodeCollection) As TreeNode
                 If Conversione_GI(w_flag_Conversione) = False Then
                     Me.Cursor = Cursors.Default
                     Tag = "OFF"
+                    Me.Close()
                     Me.Dispose()
                     Exit Sub
                 End If
@@ -670,6 +679,7 @@ ByVal parentCollection As TreeNodeCollection) As TreeNode
                 If AdeguaTabelle_GI() = False Then
                     Me.Cursor = Cursors.Default
                     Tag = "OFF"
+                    Me.Close()
                     Me.Dispose()
                     Exit Sub
                 End If
@@ -719,6 +729,7 @@ ByVal parentCollection As TreeNodeCollection) As TreeNode
                 If AdeguaTabelle_GI() = False Then
                     Me.Cursor = Cursors.Default
                     Tag = "OFF"
+                    Me.Close()
                     Me.Dispose()
                     Exit Sub
                 End If
@@ -770,6 +781,7 @@ ByVal parentCollection As TreeNodeCollection) As TreeNode
         End If
         Me.Cursor = Cursors.Default
         Tag = "ON"
+        Me.Close()
         Me.Dispose()
         Exit Sub
     End Sub
@@ -778,6 +790,7 @@ ByVal parentCollection As TreeNodeCollection) As TreeNode
 
     Private Sub btChiudi_Click(sender As Object, e As EventArgs) Handles btChiudi.Click
         Tag = "OFF"
+        Me.Close()
         Me.Dispose()
         Exit Sub
     End Sub

@@ -128,12 +128,16 @@ Public Class frmAggiornaPID
         End If
         Me.Cursor = Cursors.Default
         Me.Tag = "OK"
+        ' Under Mono only closing re-enables the windows that ShowDialog disabled; a Dispose
+        ' alone leaves them disabled.
+        Me.Close()
         Me.Dispose()
     End Sub
 
     Private Sub btChiudi_Click(ByVal sender As System.Object, ByVal e As EventArgs) Handles btChiudi.Click
         Me.Cursor = Cursors.Default
         Me.Tag = "NO"
+        Me.Close()
         Me.Dispose()
     End Sub
 

@@ -325,6 +325,9 @@ Public Class frmCaricaFile
                 frmMessaggio.ShowDialog()
                 Me.Cursor = Cursors.Default
                 Me.Tag = "OFF"
+                ' Under Mono only closing re-enables the windows that ShowDialog disabled; a Dispose
+                ' alone leaves them disabled.
+                Me.Close()
                 Me.Dispose()
                 Exit Sub
             End Try
@@ -366,6 +369,7 @@ Public Class frmCaricaFile
                 frmMessaggio.ShowDialog()
                 Me.Cursor = Cursors.Default
                 Me.Tag = "OFF"
+                Me.Close()
                 Me.Dispose()
                 Exit Sub
             End Try
@@ -419,6 +423,7 @@ Public Class frmCaricaFile
                 frmMessaggio.ShowDialog()
                 Me.Cursor = Cursors.Default
                 Me.Tag = "OFF"
+                Me.Close()
                 Me.Dispose()
                 Exit Sub
             End Try
@@ -491,6 +496,7 @@ Public Class frmCaricaFile
                 frmMessaggio.ShowDialog()
                 Me.Cursor = Cursors.Default
                 Me.Tag = "OFF"
+                Me.Close()
                 Me.Dispose()
                 Exit Sub
             End Try
@@ -582,12 +588,14 @@ Public Class frmCaricaFile
 
         Me.Cursor = Cursors.Default
         Me.Tag = "ON"
+        Me.Close()
         Me.Dispose()
     End Sub
 
     Private Sub btChiudi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btChiudi.Click
         Me.Cursor = Cursors.Default
         Me.Tag = "OFF"
+        Me.Close()
         Me.Dispose()
     End Sub
 

@@ -10,12 +10,16 @@ Public Class frmEccezioni
         ' The choice is passed back in Tag ("OK" or "NO") rather than DialogResult; Dispose then
         ' closes the form.
         Me.Tag = "OK"
+        ' Under Mono only closing re-enables the windows that ShowDialog disabled; a Dispose
+        ' alone leaves them disabled.
+        Me.Close()
         Me.Dispose()
     End Sub
 
 
     Private Sub btChiudi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btChiudi.Click
         Me.Tag = "NO"
+        Me.Close()
         Me.Dispose()
     End Sub
 

@@ -17,11 +17,15 @@ Public Class frmInput
         End If
         ' The result travels in Tag, which callers read after ShowDialog returns.
         Tag = txtInput.Text
+        ' Under Mono only closing re-enables the windows that ShowDialog disabled; a Dispose
+        ' alone leaves them disabled.
+        Me.Close()
         Me.Dispose()
     End Sub
 
     Private Sub btChiudi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btChiudi.Click
         Tag = Nothing
+        Me.Close()
         Me.Dispose()
     End Sub
 
