@@ -178,10 +178,12 @@ ByVal parentCollection As TreeNodeCollection) As TreeNode
 
         If w_frm1.Tag Is Nothing Then Exit Sub
 
+        ' Expanded first: the first expand swaps the "*" placeholder for the folders on disk and
+        ' would drop a node added before it.
+        TreeView1.SelectedNode.Expand()
         '' aggiungo il nodo alla cartella
         System.IO.Directory.CreateDirectory(Replace(Replace(TreeView1.SelectedNode.FullPath, "/", "\"), "\\", "\") + "\" + w_frm1.Tag)
         Dim s = TreeView1.SelectedNode.Nodes.Add(w_frm1.Tag)
-        TreeView1.SelectedNode.Expand()
         TreeView1.SelectedNode = s
         TreeView1.Select()
 
@@ -206,11 +208,13 @@ ByVal parentCollection As TreeNodeCollection) As TreeNode
 
         If w_frm1.Tag Is Nothing Then Exit Sub
 
+        ' Expanded first: the first expand swaps the "*" placeholder for the folders on disk and
+        ' would drop a node added before it.
+        TreeView1.SelectedNode.Expand()
         '' aggiungo il nodo alla cartella
         System.IO.Directory.CreateDirectory(Replace(Replace(TreeView1.SelectedNode.FullPath, "/", "\"), "\\", "\") + "\" + w_frm1.Tag)
 
         Dim s = TreeView1.SelectedNode.Nodes.Add(w_frm1.Tag)
-        TreeView1.SelectedNode.Expand()
         TreeView1.SelectedNode = s
         TreeView1.Select()
 
