@@ -39,8 +39,9 @@ Public Class frmSalvaFile
             ' Doubled backslashes from a stored FullPath are collapsed before splitting. Without
             ' this, "D:\\Music\Dog" would split into "D:", "", "Music", "Dog", and the empty part
             ' would stop the walk below. With it, the parts are "D:", "Music", "Dog", and the root
-            ' node becomes "D:\".
-            Dim arr() As String = Split(Replace(wfoldername, "\\", "\"), "\")
+            ' node becomes "D:\". A Linux "/" is turned into "\" first, so "/home/me" gives "", "home",
+            ' "me" and the root node "\", the root folder.
+            Dim arr() As String = Split(Replace(Replace(wfoldername, "/", "\"), "\\", "\"), "\")
             ' Setting Text on a DropDownList picks the matching drive and raises
             ' SelectedIndexChanged. The tree is then cleared and rebuilt here from the saved path.
             cbDriver.Text = arr(0).ToString + "\"
@@ -83,9 +84,10 @@ Public Class frmSalvaFile
 
         Try
             ' The tree's FullPath doubles the backslash after the root, because the root text
-            ' "D:\" already ends with one and the separator adds another, giving "D:\\Music". The
-            ' path is passed as built, and the same string is what gets stored in the registry.
-            Dim dir As New System.IO.DirectoryInfo(node.FullPath)
+            ' "D:\" already ends with one and the separator adds another, giving "D:\\Music". Here,
+            ' as for the save folder, "/" becomes "\" and the double is collapsed, since on Linux a
+            ' path starting with two separators ("/\tmp", "\\tmp") is taken for a network share.
+            Dim dir As New System.IO.DirectoryInfo(Replace(Replace(node.FullPath, "/", "\"), "\\", "\"))
             For Each folder As System.IO.DirectoryInfo In dir.GetDirectories
                 Dim child As New TreeNode(folder.Name, 0, 0)
                 node.Nodes.Add(child)
@@ -176,10 +178,12 @@ ByVal parentCollection As TreeNodeCollection) As TreeNode
 
         If w_frm1.Tag Is Nothing Then Exit Sub
 
-        '' aggiungo il nodo alla cartella
-        System.IO.Directory.CreateDirectory(TreeView1.SelectedNode.FullPath + "\" + w_frm1.Tag)
-        Dim s = TreeView1.SelectedNode.Nodes.Add(w_frm1.Tag)
+        ' Expanded first: the first expand swaps the "*" placeholder for the folders on disk and
+        ' would drop a node added before it.
         TreeView1.SelectedNode.Expand()
+        '' aggiungo il nodo alla cartella
+        System.IO.Directory.CreateDirectory(Replace(Replace(TreeView1.SelectedNode.FullPath, "/", "\"), "\\", "\") + "\" + w_frm1.Tag)
+        Dim s = TreeView1.SelectedNode.Nodes.Add(w_frm1.Tag)
         TreeView1.SelectedNode = s
         TreeView1.Select()
 
@@ -204,11 +208,13 @@ ByVal parentCollection As TreeNodeCollection) As TreeNode
 
         If w_frm1.Tag Is Nothing Then Exit Sub
 
+        ' Expanded first: the first expand swaps the "*" placeholder for the folders on disk and
+        ' would drop a node added before it.
+        TreeView1.SelectedNode.Expand()
         '' aggiungo il nodo alla cartella
-        System.IO.Directory.CreateDirectory(TreeView1.SelectedNode.FullPath + "\" + w_frm1.Tag)
+        System.IO.Directory.CreateDirectory(Replace(Replace(TreeView1.SelectedNode.FullPath, "/", "\"), "\\", "\") + "\" + w_frm1.Tag)
 
         Dim s = TreeView1.SelectedNode.Nodes.Add(w_frm1.Tag)
-        TreeView1.SelectedNode.Expand()
         TreeView1.SelectedNode = s
         TreeView1.Select()
 
@@ -234,7 +240,7 @@ ByVal parentCollection As TreeNodeCollection) As TreeNode
         If sender.name = btDocumenti.Name Then
             path = Environment.GetFolderPath(Environment.SpecialFolder.Personal)
         End If
-        Dim arr() As String = Split(Replace(path, "\\", "\"), "\")
+        Dim arr() As String = Split(Replace(Replace(path, "/", "\"), "\\", "\"), "\")
         cbDriver.Text = arr(0).ToString + "\"
 
         ' Populate the TreeView with the DriveInfo data.
@@ -273,7 +279,7 @@ ByVal parentCollection As TreeNodeCollection) As TreeNode
 
         If TreeView1.SelectedNode Is Nothing Then Exit Sub
 
-        wpath = TreeView1.SelectedNode.FullPath + "\"
+        wpath = Replace(Replace(TreeView1.SelectedNode.FullPath, "/", "\"), "\\", "\") + "\"
 
         Me.Cursor = Cursors.WaitCursor
 
@@ -456,6 +462,9 @@ ByVal parentCollection As TreeNodeCollection) As TreeNode
                 If AdeguaConversione_Az_E2() = False Then
                     Me.Cursor = Cursors.Default
                     Tag = "OFF"
+                    ' Under Mono only closing re-enables the windows that ShowDialog disabled; a Dispose
+                    ' alone leaves them disabled.
+                    Me.Close()
                     Me.Dispose()
                     Exit Sub
                 End If
@@ -499,6 +508,7 @@ ByVal parentCollection As TreeNodeCollection) As TreeNode
                 If AdeguaConversione_NT() = False Then
                     Me.Cursor = Cursors.Default
                     Tag = "OFF"
+                    Me.Close()
                     Me.Dispose()
                     Exit Sub
                 End If
@@ -544,6 +554,7 @@ ByVal parentCollection As TreeNodeCollection) As TreeNode
                 If Conversione_AZ(w_flag_Conversione) = False Then
                     Me.Cursor = Cursors.Default
                     Tag = "OFF"
+                    Me.Close()
                     Me.Dispose()
                     Exit Sub
                 End If
@@ -556,6 +567,7 @@ ByVal parentCollection As TreeNodeCollection) As TreeNode
                 If AdeguaTabelle_Az() = False Then
                     Me.Cursor = Cursors.Default
                     Tag = "OFF"
+                    Me.Close()
                     Me.Dispose()
                     Exit Sub
                 End If
@@ -598,6 +610,7 @@ ByVal parentCollection As TreeNodeCollection) As TreeNode
                 If Conversione_SP(w_flag_Conversione) = False Then
                     Me.Cursor = Cursors.Default
                     Tag = "OFF"
+                    Me.Close()
                     Me.Dispose()
                     Exit Sub
                 End If
@@ -611,6 +624,7 @@ ByVal parentCollection As TreeNodeCollection) As TreeNode
             If AdeguaTabelle_SP() = False Then
                 Me.Cursor = Cursors.Default
                 Tag = "OFF"
+                Me.Close()
                 Me.Dispose()
                 Exit Sub
             End If
@@ -661,6 +675,7 @@ ByVal parentCollection As TreeNodeCollection) As TreeNode
                 If Conversione_GI(w_flag_Conversione) = False Then
                     Me.Cursor = Cursors.Default
                     Tag = "OFF"
+                    Me.Close()
                     Me.Dispose()
                     Exit Sub
                 End If
@@ -668,6 +683,7 @@ ByVal parentCollection As TreeNodeCollection) As TreeNode
                 If AdeguaTabelle_GI() = False Then
                     Me.Cursor = Cursors.Default
                     Tag = "OFF"
+                    Me.Close()
                     Me.Dispose()
                     Exit Sub
                 End If
@@ -717,6 +733,7 @@ ByVal parentCollection As TreeNodeCollection) As TreeNode
                 If AdeguaTabelle_GI() = False Then
                     Me.Cursor = Cursors.Default
                     Tag = "OFF"
+                    Me.Close()
                     Me.Dispose()
                     Exit Sub
                 End If
@@ -768,6 +785,7 @@ ByVal parentCollection As TreeNodeCollection) As TreeNode
         End If
         Me.Cursor = Cursors.Default
         Tag = "ON"
+        Me.Close()
         Me.Dispose()
         Exit Sub
     End Sub
@@ -776,6 +794,7 @@ ByVal parentCollection As TreeNodeCollection) As TreeNode
 
     Private Sub btChiudi_Click(sender As Object, e As EventArgs) Handles btChiudi.Click
         Tag = "OFF"
+        Me.Close()
         Me.Dispose()
         Exit Sub
     End Sub
