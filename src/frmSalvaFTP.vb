@@ -550,9 +550,7 @@ Public Class frmSalvaFTP
         Dim telnetDecoder As New Telnet_Class
         risp = ""
 
-        ' Registry value names are case-insensitive, so "password" reads the same value as
-        ' "Password" above.
-        telnetDecoder.Connect(prof.GetValue("Indirizzo").ToString, CInt(prof.GetValue("PortaTelnet").ToString), prof.GetValue("User").ToString, prof.GetValue("password").ToString, risp)
+        telnetDecoder.Connect(prof.GetValue("Indirizzo").ToString, CInt(prof.GetValue("PortaTelnet").ToString), prof.GetValue("User").ToString, prof.GetValue("Password").ToString, risp)
         DisplayInfo(risp)
         ' One restart command is sent per format, matching the FTP branch that ran.
         If prof.GetValue("CodSettings") = SettingType.Enigma2 Then
