@@ -29,12 +29,50 @@ Namespace BrightIdeasSoftware
     Public Class OLVColumn
         Inherits ColumnHeader
 
+        Private _AspectGetter As AspectGetterDelegate
+        Private _ImageGetter As ImageGetterDelegate
+        Private _Renderer As BaseRenderer
+
         Public Property AspectName As String
-        Public Property AspectGetter As AspectGetterDelegate
         Public Property AspectToStringFormat As String
-        Public Property ImageGetter As ImageGetterDelegate
         Public Property ImageAspectName As String
+
+        ' A getter or renderer set after the rows were made shows in them at once, as when the
+        ' rows are drawn from their objects.
+        Public Property AspectGetter As AspectGetterDelegate
+            Get
+                Return _AspectGetter
+            End Get
+            Set(value As AspectGetterDelegate)
+                _AspectGetter = value
+                RefreshList()
+            End Set
+        End Property
+
+        Public Property ImageGetter As ImageGetterDelegate
+            Get
+                Return _ImageGetter
+            End Get
+            Set(value As ImageGetterDelegate)
+                _ImageGetter = value
+                RefreshList()
+            End Set
+        End Property
+
         Public Property Renderer As BaseRenderer
+            Get
+                Return _Renderer
+            End Get
+            Set(value As BaseRenderer)
+                _Renderer = value
+                RefreshList()
+            End Set
+        End Property
+
+        Private Sub RefreshList()
+            Dim list = TryCast(ListView, FastObjectListView)
+            If list IsNot Nothing AndAlso list.Items.Count > 0 Then list.Refresh()
+        End Sub
         Public Property FillsFreeSpace As Boolean
         Public Property HeaderFont As Font
         Public Property HeaderForeColor As Color
@@ -454,9 +492,12 @@ Namespace BrightIdeasSoftware
             Return -1
         End Function
 
-        ''' <summary>Rebuilds the rows from the objects, through the filter and the sort column.</summary>
+        ''' <summary>Rebuilds the rows from the objects, through the filter and the sort column. A
+        ''' refresh keeps the selected objects; new objects keep the selected row numbers, as in a
+        ''' virtual list, and a selection that now holds other objects is reported as changed.</summary>
         Private Sub BuildList(keepSelection As Boolean)
             Dim selected = SelectedObjects
+            Dim selectedRows = SelectedIndices.Cast(Of Integer)().ToList()
             Dim shown = _objects.Where(Function(o) _modelFilter Is Nothing OrElse _modelFilter.Filter(o)).ToList()
             If PrimarySortColumn IsNot Nothing AndAlso _sortOrder <> SortOrder.None Then
                 Dim col = PrimarySortColumn
@@ -467,21 +508,19 @@ Namespace BrightIdeasSoftware
                 shown = sorted.Select(Function(k) k.Model).ToList()
             End If
             _building = True
+            Dim rows = shown.Select(Function(o, i) MakeItem(o, i)).ToArray()
             BeginUpdate()
             Try
                 Items.Clear()
-                Dim rows = shown.Select(Function(o, i) MakeItem(o, i)).ToArray()
                 Items.AddRange(rows)
-                If keepSelection Then
-                    For Each item In rows
-                        If selected.Contains(item.RowObject) Then item.Selected = True
-                    Next
-                End If
             Finally
                 EndUpdate()
-                _building = False
             End Try
-            If selected.Count <> SelectedIndices.Count Then OnSelectedIndexChanged(EventArgs.Empty)
+            For i = 0 To rows.Length - 1
+                rows(i).Selected = If(keepSelection, selected.Contains(rows(i).RowObject), selectedRows.Contains(i))
+            Next
+            _building = False
+            If selected.Count <> SelectedIndices.Count OrElse (Not keepSelection AndAlso selected.Count > 0) Then OnSelectedIndexChanged(EventArgs.Empty)
         End Sub
 
         Private Function MakeItem(model As Object, index As Integer) As OLVListItem

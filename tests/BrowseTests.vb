@@ -17,6 +17,8 @@ Public Class BrowseTests
         tabella2 = New List(Of Trasponder_Service)(w_tabella2)
         tabella3 = New List(Of Preferiti)(w_tabella3)
         Dim f = StartTests.MainWindow()
+        ' Each test starts from the TV view, as after the program's start.
+        f.btSelectRadio.CheckState = CheckState.Unchecked
         f.btselectTV.Enabled = True
         f.InizializzaDati()
         f.btselectTV.CheckState = CheckState.Checked
@@ -42,8 +44,7 @@ Public Class BrowseTests
     Public Sub SelectingABouquetShowsItsFavourites()
         f.olvBouquet.SelectedIndex = 1
         Assert.Equal({"", "Canale Tre"}, Names(f.olvCanaliPreferiti))
-        f.btSelectRadio.CheckState = CheckState.Checked
-        f.btselectTV.CheckState = CheckState.Unchecked
+        f.btSelectRadio.PerformClick()
         Assert.Equal({"Musica"}, Names(f.olvBouquet))
         Assert.Equal({"", "Radio Due"}, Names(f.olvCanaliPreferiti))
     End Sub

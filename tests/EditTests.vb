@@ -54,6 +54,35 @@ Public Class EditTests
         Assert.Equal({"", "-- Cinema --", "Tre HD"}, Names(f.olvCanaliPreferiti))
     End Sub
 
+    ''' <summary>What the list does when channels are dropped on the favourites: it asks, then
+    ''' hands the drop to the window's handler.</summary>
+    Private Sub Drop(source As BrightIdeasSoftware.FastObjectListView, target As Integer, where As BrightIdeasSoftware.DropTargetLocation)
+        Dim list = f.olvCanaliPreferiti
+        Dim e As New BrightIdeasSoftware.ModelDropEventArgs With {
+            .ListView = list, .SourceListView = source, .SourceModels = source.SelectedObjects,
+            .DropTargetIndex = target, .DropTargetLocation = where, .Effect = DragDropEffects.Move,
+            .TargetModel = If(target < 0, Nothing, list.GetItem(target).RowObject)}
+        For Each handler In {"olvCanaliPreferiti_ModelCanDrop", "olvCanaliPreferiti_ModelDropped"}
+            If e.Effect = DragDropEffects.None Then Exit For
+            GetType(DogSettings).GetMethod(handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {list, e})
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub ChannelsDroppedOnFavouritesJoinTheBouquetAndFavouritesReorder()
+        f.olvBouquet.SelectedIndex = 1
+        f.olvCanali.SelectedIndex = 0
+        f.olvCanaliPreferiti.SelectedIndex = 1
+        Drop(f.olvCanali, 1, BrightIdeasSoftware.DropTargetLocation.BelowItem)
+        Assert.Equal({"", "Canale Tre", "Canale Uno"}, Names(f.olvCanaliPreferiti))
+        f.olvCanaliPreferiti.SelectedIndex = 2
+        Drop(f.olvCanaliPreferiti, 1, BrightIdeasSoftware.DropTargetLocation.AboveItem)
+        Assert.Equal({"", "Canale Uno", "Canale Tre"}, Names(f.olvCanaliPreferiti))
+        f.olvBouquet.SelectedIndex = 1
+        Drop(f.olvBouquet, 1, BrightIdeasSoftware.DropTargetLocation.AboveItem)
+        Assert.Equal({"", "Canale Uno", "Canale Tre"}, Names(f.olvCanaliPreferiti))
+    End Sub
+
     <Fact>
     Public Sub FavouriteIsCutAndPastedIntoAnotherBouquet()
         f.olvBouquet.SelectedIndex = 0
