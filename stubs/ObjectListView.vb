@@ -507,8 +507,8 @@ Namespace BrightIdeasSoftware
                                 keyed.OrderByDescending(Function(k) k.Key, New ValueComparer))
                 shown = sorted.Select(Function(k) k.Model).ToList()
             End If
-            _building = True
             Dim rows = shown.Select(Function(o, i) MakeItem(o, i)).ToArray()
+            _building = True
             BeginUpdate()
             Try
                 Items.Clear()
