@@ -22,7 +22,7 @@ Partial Public Class DogSettings
                     If cbTipo.ComboBox.SelectedValue = 2 Then
                         q_Canali = From Canali In tabella2 Where Canali.type > 1 Select Canali
                     Else
-                        q_Canali = From Canali In tabella2 Where Canali.type = 17 Select Canali
+                        q_Canali = From Canali In tabella2 Where Canali.type = 2 Select Canali
                     End If
                 End If
             End If
@@ -36,7 +36,7 @@ Partial Public Class DogSettings
                     If cbTipo.ComboBox.SelectedValue = 2 Then
                         q_Canali = From Canali In tabella2 Where Canali.NomeSatellite = NomeSatellite And Canali.type > 1 Select Canali
                     Else
-                        q_Canali = From Canali In tabella2 Where Canali.NomeSatellite = NomeSatellite And Canali.type = 17 Select Canali
+                        q_Canali = From Canali In tabella2 Where Canali.NomeSatellite = NomeSatellite And Canali.type = 2 Select Canali
                     End If
                 End If
             End If

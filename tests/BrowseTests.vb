@@ -55,6 +55,10 @@ Public Class BrowseTests
         Assert.Equal({"Canale Tre"}, Names(f.olvCanali))
         f.cbSatellite.ComboBox.SelectedIndex = 0
         Assert.Equal(3, f.olvCanali.Items.Count)
+        f.cbTipo.ComboBox.SelectedValue = 1
+        Assert.Equal({"Radio Due"}, Names(f.olvCanali))
+        f.cbTipo.ComboBox.SelectedValue = 0
+        Assert.Equal({"Canale Uno", "Canale Tre"}, Names(f.olvCanali))
     End Sub
 
 End Class
