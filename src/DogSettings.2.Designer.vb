@@ -349,7 +349,7 @@ Partial Class DogSettings
         Me.ToolStrip6.Location = New System.Drawing.Point(7, 316)
         Me.ToolStrip6.Name = "ToolStrip6"
         Me.ToolStrip6.Padding = New System.Windows.Forms.Padding(0)
-        Me.ToolStrip6.RenderMode = System.Windows.Forms.ToolStripRenderMode.System
+        Me.ToolStrip6.RenderMode = System.Windows.Forms.ToolStripRenderMode.Professional
         Me.ToolStrip6.RightToLeft = System.Windows.Forms.RightToLeft.Yes
         Me.ToolStrip6.Size = New System.Drawing.Size(208, 28)
         Me.ToolStrip6.Stretch = True
@@ -399,7 +399,7 @@ Partial Class DogSettings
         Me.ToolStrip5.Location = New System.Drawing.Point(293, 316)
         Me.ToolStrip5.Name = "ToolStrip5"
         Me.ToolStrip5.Padding = New System.Windows.Forms.Padding(0)
-        Me.ToolStrip5.RenderMode = System.Windows.Forms.ToolStripRenderMode.System
+        Me.ToolStrip5.RenderMode = System.Windows.Forms.ToolStripRenderMode.Professional
         Me.ToolStrip5.RightToLeft = System.Windows.Forms.RightToLeft.Yes
         Me.ToolStrip5.Size = New System.Drawing.Size(236, 28)
         Me.ToolStrip5.Stretch = True

@@ -197,7 +197,7 @@ Partial Class frmCercaCoordinate
         Me.ToolStrip2.Location = New System.Drawing.Point(7, 0)
         Me.ToolStrip2.Name = "ToolStrip2"
         Me.ToolStrip2.Padding = New System.Windows.Forms.Padding(0)
-        Me.ToolStrip2.RenderMode = System.Windows.Forms.ToolStripRenderMode.System
+        Me.ToolStrip2.RenderMode = System.Windows.Forms.ToolStripRenderMode.Professional
         Me.ToolStrip2.RightToLeft = System.Windows.Forms.RightToLeft.Yes
         Me.ToolStrip2.Size = New System.Drawing.Size(266, 30)
         Me.ToolStrip2.Stretch = True
@@ -255,7 +255,7 @@ Partial Class frmCercaCoordinate
         Me.ToolStrip1.Location = New System.Drawing.Point(136, 0)
         Me.ToolStrip1.Name = "ToolStrip1"
         Me.ToolStrip1.Padding = New System.Windows.Forms.Padding(0)
-        Me.ToolStrip1.RenderMode = System.Windows.Forms.ToolStripRenderMode.System
+        Me.ToolStrip1.RenderMode = System.Windows.Forms.ToolStripRenderMode.Professional
         Me.ToolStrip1.RightToLeft = System.Windows.Forms.RightToLeft.Yes
         Me.ToolStrip1.Size = New System.Drawing.Size(174, 30)
         Me.ToolStrip1.Stretch = True

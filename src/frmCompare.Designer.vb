@@ -157,7 +157,7 @@ Partial Class frmCompare
         Me.ToolStrip1.Location = New System.Drawing.Point(472, 0)
         Me.ToolStrip1.Name = "ToolStrip1"
         Me.ToolStrip1.Padding = New System.Windows.Forms.Padding(0)
-        Me.ToolStrip1.RenderMode = System.Windows.Forms.ToolStripRenderMode.System
+        Me.ToolStrip1.RenderMode = System.Windows.Forms.ToolStripRenderMode.Professional
         Me.ToolStrip1.RightToLeft = System.Windows.Forms.RightToLeft.Yes
         Me.ToolStrip1.Size = New System.Drawing.Size(76, 30)
         Me.ToolStrip1.Stretch = True
@@ -412,7 +412,7 @@ Partial Class frmCompare
         Me.ToolStrip3.Location = New System.Drawing.Point(332, 0)
         Me.ToolStrip3.Name = "ToolStrip3"
         Me.ToolStrip3.Padding = New System.Windows.Forms.Padding(0)
-        Me.ToolStrip3.RenderMode = System.Windows.Forms.ToolStripRenderMode.System
+        Me.ToolStrip3.RenderMode = System.Windows.Forms.ToolStripRenderMode.Professional
         Me.ToolStrip3.RightToLeft = System.Windows.Forms.RightToLeft.Yes
         Me.ToolStrip3.Size = New System.Drawing.Size(275, 30)
         Me.ToolStrip3.Stretch = True

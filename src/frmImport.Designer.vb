@@ -364,7 +364,7 @@ Partial Class frmImport
         Me.ToolStrip4.Location = New System.Drawing.Point(0, 0)
         Me.ToolStrip4.Name = "ToolStrip4"
         Me.ToolStrip4.Padding = New System.Windows.Forms.Padding(0)
-        Me.ToolStrip4.RenderMode = System.Windows.Forms.ToolStripRenderMode.System
+        Me.ToolStrip4.RenderMode = System.Windows.Forms.ToolStripRenderMode.Professional
         Me.ToolStrip4.RightToLeft = System.Windows.Forms.RightToLeft.Yes
         Me.ToolStrip4.Size = New System.Drawing.Size(498, 30)
         Me.ToolStrip4.Stretch = True
@@ -548,7 +548,7 @@ Partial Class frmImport
         Me.ToolStrip3.Location = New System.Drawing.Point(0, 0)
         Me.ToolStrip3.Name = "ToolStrip3"
         Me.ToolStrip3.Padding = New System.Windows.Forms.Padding(0)
-        Me.ToolStrip3.RenderMode = System.Windows.Forms.ToolStripRenderMode.System
+        Me.ToolStrip3.RenderMode = System.Windows.Forms.ToolStripRenderMode.Professional
         Me.ToolStrip3.RightToLeft = System.Windows.Forms.RightToLeft.Yes
         Me.ToolStrip3.Size = New System.Drawing.Size(205, 68)
         Me.ToolStrip3.Stretch = True
@@ -678,7 +678,7 @@ Partial Class frmImport
         Me.ToolStrip1.Location = New System.Drawing.Point(311, 0)
         Me.ToolStrip1.Name = "ToolStrip1"
         Me.ToolStrip1.Padding = New System.Windows.Forms.Padding(0)
-        Me.ToolStrip1.RenderMode = System.Windows.Forms.ToolStripRenderMode.System
+        Me.ToolStrip1.RenderMode = System.Windows.Forms.ToolStripRenderMode.Professional
         Me.ToolStrip1.RightToLeft = System.Windows.Forms.RightToLeft.Yes
         Me.ToolStrip1.Size = New System.Drawing.Size(162, 30)
         Me.ToolStrip1.Stretch = True
@@ -723,7 +723,7 @@ Partial Class frmImport
         Me.miniToolStrip.Location = New System.Drawing.Point(0, 0)
         Me.miniToolStrip.Name = "miniToolStrip"
         Me.miniToolStrip.Padding = New System.Windows.Forms.Padding(0)
-        Me.miniToolStrip.RenderMode = System.Windows.Forms.ToolStripRenderMode.System
+        Me.miniToolStrip.RenderMode = System.Windows.Forms.ToolStripRenderMode.Professional
         Me.miniToolStrip.RightToLeft = System.Windows.Forms.RightToLeft.Yes
         Me.miniToolStrip.Size = New System.Drawing.Size(477, 30)
         Me.miniToolStrip.Stretch = True

@@ -208,7 +208,7 @@ Partial Class frmSettaggi
         Me.ToolStrip3.Location = New System.Drawing.Point(31, 0)
         Me.ToolStrip3.Name = "ToolStrip3"
         Me.ToolStrip3.Padding = New System.Windows.Forms.Padding(0)
-        Me.ToolStrip3.RenderMode = System.Windows.Forms.ToolStripRenderMode.System
+        Me.ToolStrip3.RenderMode = System.Windows.Forms.ToolStripRenderMode.Professional
         Me.ToolStrip3.RightToLeft = System.Windows.Forms.RightToLeft.Yes
         Me.ToolStrip3.Size = New System.Drawing.Size(150, 30)
         Me.ToolStrip3.Stretch = True
@@ -343,7 +343,7 @@ Partial Class frmSettaggi
         Me.ToolStrip1.Location = New System.Drawing.Point(78, 0)
         Me.ToolStrip1.Name = "ToolStrip1"
         Me.ToolStrip1.Padding = New System.Windows.Forms.Padding(0)
-        Me.ToolStrip1.RenderMode = System.Windows.Forms.ToolStripRenderMode.System
+        Me.ToolStrip1.RenderMode = System.Windows.Forms.ToolStripRenderMode.Professional
         Me.ToolStrip1.RightToLeft = System.Windows.Forms.RightToLeft.Yes
         Me.ToolStrip1.Size = New System.Drawing.Size(147, 30)
         Me.ToolStrip1.Stretch = True
