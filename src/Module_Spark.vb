@@ -111,10 +111,12 @@ Module Module_Spark
                     tb_sp_sat.k22 = FindIndex(v_K22_SP, w_k22)
                     tb_sp_sat.lnb = FindIndex(v_LNB_SP, w_lnb)
                     tb_sp_sat.longitude = rd_longitude
+                    tb_sp_sat.motor = FindIndex(v_MOTOR_SP, w_motor)
                     tb_sp_sat.name = w_name
                     tb_sp_sat.power = FindIndex(v_POWER_SP, w_power)
                     tb_sp_sat.progdb_version = w_progdb_version
                     tb_sp_sat.sat_key = rd_sat_key               ' riferimento al satellite
+                    tb_sp_sat.sat_type = FindIndex(v_SAT_TYPE_SP, w_satType)
                     tb_sp_sat.tp_key = -1
                     tb_sp_sat.tuner_type_idex = w_tuner_type_idex
                     tb_sp_sat.UserFreq = w_userFreq

@@ -1,0 +1,80 @@
+Imports System.Windows.Forms
+Imports System.Xml
+
+' The satellite dialogs of formats 3 to 6 and the GI Fly channel editor, driven the way the user
+' drives them: the dialog is shown over the loaded tables, a value is changed and Salva clicked,
+' then the format's own writer saves and the written file is checked.
+Public Class DialogsTests
+
+    Private Shared Function Dati(ByVal cartella As String) As String
+        Return Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "data", "dlg", cartella) & Path.DirectorySeparatorChar
+    End Function
+
+    Private Shared Function NuovaCartella() As String
+        Dim p = Path.Combine(Path.GetTempPath(), "dlgtest-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(p)
+        Return p
+    End Function
+
+    Public Sub New()
+        If v_LNB_SP.Count = 0 Then InizializzaHash()
+    End Sub
+
+    <Fact>
+    Public Sub SatelliteSP_ChangedLnbIsInTheWrittenSatXml()
+        ReadSatXML(Dati("spark"))
+        tb_spSatellite = New List(Of sp_Satellite)(w_tb_spSatellite)
+        Using f As New frmSatelliteSP
+            f.Show()
+            f.FastObjectListView1.SelectedIndex = 1
+            Assert.Equal("USALS", f.cbMotor.Text)
+            f.cbLNB.SelectedValue = 13
+            f.btSalva.PerformClick()
+        End Using
+
+        w_tb_spSatellite = New List(Of sp_Satellite)(tb_spSatellite)
+        Dim cartella = NuovaCartella()
+        WriteSatXML(cartella, 4)
+        Dim doc As New XmlDocument
+        doc.Load(Path.Combine(cartella, "sat.xml"))
+        Dim astra = doc.SelectSingleNode("//sat[@name='Astra 19.2E']")
+        Assert.Equal("KU(10750)", astra.Attributes("lnb").Value)
+        Assert.Equal("USALS", astra.Attributes("motor").Value)
+        Assert.Equal("S2", doc.SelectSingleNode("//sat[@name='Hot Bird 13E']").Attributes("sat_type").Value)
+        Assert.Equal("Uni.(9750/10600)", doc.SelectSingleNode("//sat[@name='Hot Bird 13E']").Attributes("lnb").Value)
+    End Sub
+
+    <Fact>
+    Public Sub SatelliteAZ_ChangedLnbIsInTheWrittenAntennaList()
+        Dim az = Dati("azbox").TrimEnd(Path.DirectorySeparatorChar)
+        ReadDVBS(az)
+        ReadANTENNA_LIST(az)
+        tb_network_st = New List(Of network_st)(w_tb_network_st)
+        tb_multiplex_st = New List(Of multiplex_st)(w_tb_multiplex_st)
+        tb_antenna_st = New List(Of antenna_st)(w_tb_antenna_st)
+        Using f As New frmSatelliteAZ
+            f.Show()
+            f.FastObjectListView1.SelectedIndex = 1
+            Assert.Equal("USALS", f.cbMotor.Text)
+            Assert.Equal(1, f.FastObjectListView2.Items.Count)
+            f.cbTipoLNB.SelectedValue = 0
+            f.txtFreqLNB.Text = "10750"
+            f.cbDiseqc.SelectedValue = 3
+            f.btSalva.PerformClick()
+        End Using
+
+        w_tb_antenna_st = New List(Of antenna_st)(tb_antenna_st)
+        Dim cartella = NuovaCartella()
+        WriteANTENNA_LIST(cartella)
+        Dim b = File.ReadAllBytes(Path.Combine(cartella, "antenna_list.dat"))
+        ' The 36-byte header, then 32 bytes per antenna: type at 8, frequency at 12, DiSEqC at 19.
+        Dim astra = 36 + 32
+        Assert.Equal(2, BitConverter.ToInt16(b, astra))
+        Assert.Equal(0, BitConverter.ToUInt16(b, astra + 8))
+        Assert.Equal(10750UI, BitConverter.ToUInt32(b, astra + 12))
+        Assert.Equal(3, b(astra + 19))
+        Assert.Equal(2, BitConverter.ToInt16(b, astra + 20))
+        Assert.Equal(1, BitConverter.ToUInt16(b, 36 + 8))
+    End Sub
+
+End Class
