@@ -77,4 +77,32 @@ Public Class DialogsTests
         Assert.Equal(1, BitConverter.ToUInt16(b, 36 + 8))
     End Sub
 
+    <Fact>
+    Public Sub SatelliteGI_ChangedLnbIsInTheWrittenAntennaConfig()
+        w_tb_gi_SateInfo.Clear()
+        w_tb_gi_Trasponder.Clear()
+        Read_SATEINFO(Dati("gifly"))
+        Read_ANTENNACONFIG(Dati("gifly"))
+        tb_gi_SateInfo = New List(Of gi_SateInfo)(w_tb_gi_SateInfo)
+        tb_gi_AntennaConfig = New List(Of gi_AntennaConfig)(w_tb_gi_AntennaConfig)
+        tb_gi_Trasponder = New List(Of gi_Trasponder)(w_tb_gi_Trasponder)
+        Using f As New frmSatelliteGI
+            f.Show()
+            f.FastObjectListView1.SelectedIndex = 1
+            Assert.Equal("USALS", f.cbMotor.Text)
+            Assert.Equal(1, f.FastObjectListView2.Items.Count)
+            f.cbK22.SelectedValue = 0
+            f.txtLowFreq.Text = "10750"
+            f.btSalva.PerformClick()
+        End Using
+
+        w_tb_gi_AntennaConfig = New List(Of gi_AntennaConfig)(tb_gi_AntennaConfig)
+        Dim cartella = NuovaCartella()
+        Directory.CreateDirectory(Path.Combine(cartella, "hdtv", "TransUsing"))
+        Write_ANTENNACONFIG(cartella)
+        Dim righe = File.ReadAllLines(Path.Combine(cartella, "hdtv", "TransUsing", "AnntennaConfig.ini"))
+        Assert.Contains("1=0,1,9750,10600,2,1,0,1,0,0,0,0,0", righe)
+        Assert.Contains("2=1,1,10750,10600,0,1,0,2,0,2,0,0,0", righe)
+    End Sub
+
 End Class
