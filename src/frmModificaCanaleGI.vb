@@ -210,9 +210,9 @@ Public Class frmModificaCanaleGI
         btSalva.Text = CercaTraduzione("Salva", s_Lingua)
         btChiudi.Text = CercaTraduzione("Chiudi", s_Lingua)
         lblHeader.Text = CercaTraduzione("ModificaCanale", s_Lingua)
-        Module1.msg006 = CercaTraduzione(Module1.msg006, s_Lingua)
-        Module1.msg007 = CercaTraduzione(Module1.msg007, s_Lingua)
-        Module1.msg009 = CercaTraduzione(Module1.msg009, s_Lingua)
+        Module1.msg006 = CercaTraduzione("msg006", s_Lingua)
+        Module1.msg007 = CercaTraduzione("msg007", s_Lingua)
+        Module1.msg009 = CercaTraduzione("msg009", s_Lingua)
     End Sub
 
     Private Sub textbox_only_char(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtVPID.KeyPress, txtPMTPID.KeyPress, txtPCRPID.KeyPress
