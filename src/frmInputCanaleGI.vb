@@ -17,12 +17,16 @@ Public Class frmInputCanaleGI
             TestoMod = "0x" & Strings.Right("0000" & txtTxtPid.Text.ToUpper, 4) & "," & cbLangTxt.Text & "," & CInt("0" & txtMagazineTxt.Text).ToString & "," & CInt("0" & txtPageTxt.Text).ToString
         End If
         ' TestoMod is left unchanged when tipoInput is none of the three kinds.
+        ' Under Mono only closing re-enables the windows that ShowDialog disabled; a Dispose alone
+        ' leaves them disabled.
+        Me.Close()
         Me.Dispose()
     End Sub
 
     Private Sub btChiudi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btChiudi.Click
         ' Closing without saving leaves TestoMod unchanged.
         Me.Tag = Nothing
+        Me.Close()
         Me.Dispose()
     End Sub
 

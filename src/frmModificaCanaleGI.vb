@@ -183,10 +183,14 @@ Public Class frmModificaCanaleGI
             riga3.ServiceType = riga.type
         Next
 
+        ' Under Mono only closing re-enables the windows that ShowDialog disabled; a Dispose alone
+        ' leaves them disabled.
+        Me.Close()
         Me.Dispose()
     End Sub
 
     Private Sub btChiudi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btChiudi.Click
+        Me.Close()
         Me.Dispose()
     End Sub
 
