@@ -65,6 +65,9 @@ Public Class frmAggiorna
         End Try
 
         Application.Exit()
+        ' The process ends here so that AutoUpdate can replace the files: Application.Exit alone,
+        ' called while the main window is still loading, let Load go on and the process run.
+        End
     End Sub
 
     Private Function PercorsoLocale(ByVal nomeFile As String) As String
@@ -77,6 +80,9 @@ Public Class frmAggiorna
     End Function
 
     Private Sub btChiudi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btChiudi.Click
+        ' Under Mono only closing re-enables the windows that ShowDialog disabled; a Dispose alone
+        ' leaves them disabled.
+        Me.Close()
         Me.Dispose()
     End Sub
 
