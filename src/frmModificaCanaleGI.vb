@@ -208,7 +208,6 @@ Public Class frmModificaCanaleGI
         Label3.Text = CercaTraduzione("Provider", s_Lingua)
         Label15.Text = CercaTraduzione("Satellite", s_Lingua)
         Label18.Text = CercaTraduzione("Frequenza", s_Lingua)
-        Label19.Text = CercaTraduzione("Polarita", s_Lingua)
         chkLock.Text = CercaTraduzione("BloccoParentale", s_Lingua)
         chkNascondi.Text = CercaTraduzione("NascondiCanale", s_Lingua)
         btSalva.Text = CercaTraduzione("Salva", s_Lingua)

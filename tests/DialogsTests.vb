@@ -105,4 +105,60 @@ Public Class DialogsTests
         Assert.Contains("2=1,1,10750,10600,0,1,0,2,0,2,0,0,0", righe)
     End Sub
 
+    <Fact>
+    Public Sub ModificaCanaleGI_NameAndAudioPidReachTheWrittenProgramDb()
+        Dim gi = Dati("gifly")
+        Read_goup_XML(gi)
+        Read_SATEINFO(gi)
+        Read_PROGRAM(gi & "program.db")
+        tabella2 = New List(Of Trasponder_Service)(w_tabella2)
+        tabella3 = New List(Of Preferiti)(w_tabella3)
+        tb_DCIDBProgramNode_V_S = New List(Of DCIDBProgramNode_V_S)(w_tb_DCIDBProgramNode_V_S)
+        tb_ProgramDataBaseHeader = New List(Of ProgramDataBaseHeader)(w_tb_ProgramDataBaseHeader)
+
+        ' frmInputCanaleGI is modal: a timer types the new pid into it and clicks its Salva.
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each aperta As Form In Application.OpenForms
+                                   Dim input = TryCast(aperta, frmInputCanaleGI)
+                                   If input IsNot Nothing AndAlso input.Visible Then
+                                       t.Stop()
+                                       input.txtPidAudio.Text = "1ff"
+                                       input.btSalva.PerformClick()
+                                       Exit For
+                                   End If
+                               Next
+                           End Sub
+        Using f As New frmModificaCanaleGI
+            f.Tag = 0
+            f.Show()
+            Assert.Equal({"0x028A,ita,4", "0x028B,eng,1"}, f.lstAudio.Items.Cast(Of String)().ToArray())
+            Assert.Equal("0x0240,ita,1,0", f.lstTxt.Items(0))
+            f.txtNomeCanale.Text = "Rai Uno"
+            f.lstAudio.SelectedIndex = 0
+            t.Start()
+            GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.lstAudio, {EventArgs.Empty})
+            Assert.Equal("0x01FF,ITA,4", f.lstAudio.Items(0))
+            f.btSalva.PerformClick()
+        End Using
+        Assert.Equal("Rai Uno", tabella2(0).NomeCanale)
+        Assert.Equal(&H1FF, tabella2(0).APID)
+
+        ' The save of a loaded GI Fly list: AdeguaTabelle_GI, then the program file.
+        w_tabella2 = New List(Of Trasponder_Service)(tabella2)
+        w_tabella3 = New List(Of Preferiti)(tabella3)
+        w_tb_DCIDBProgramNode_V_S = New List(Of DCIDBProgramNode_V_S)(tb_DCIDBProgramNode_V_S)
+        w_tb_ProgramDataBaseHeader = New List(Of ProgramDataBaseHeader)(tb_ProgramDataBaseHeader)
+        AdeguaTabelle_GI()
+        Dim cartella = NuovaCartella()
+        Directory.CreateDirectory(Path.Combine(cartella, "hdtv"))
+        Write_Program(cartella)
+        Read_PROGRAM(Path.Combine(cartella, "hdtv", "program.db"))
+        Assert.Equal("Rai Uno", w_tabella2(0).NomeCanale)
+        Assert.Equal(&H1FF, w_tabella2(0).APID)
+        Assert.StartsWith("511;651;", w_tb_DCIDBProgramNode_V_S(0).audio_pid)
+        Assert.StartsWith("ITA;eng;", w_tb_DCIDBProgramNode_V_S(0).iso_639_audio_language_code)
+        Assert.Equal("Rete 4", w_tabella2(1).NomeCanale)
+    End Sub
+
 End Class
