@@ -459,7 +459,7 @@ Partial Class frmSatelliteGI
         Me.ToolStrip1.Location = New System.Drawing.Point(40, 0)
         Me.ToolStrip1.Name = "ToolStrip1"
         Me.ToolStrip1.Padding = New System.Windows.Forms.Padding(0)
-        Me.ToolStrip1.RenderMode = System.Windows.Forms.ToolStripRenderMode.System
+        Me.ToolStrip1.RenderMode = System.Windows.Forms.ToolStripRenderMode.Professional
         Me.ToolStrip1.RightToLeft = System.Windows.Forms.RightToLeft.Yes
         Me.ToolStrip1.Size = New System.Drawing.Size(149, 30)
         Me.ToolStrip1.Stretch = True
