@@ -83,6 +83,7 @@ Public Class frmCancellaSatellite
                     CancellaSatellite(item.imagekey, item.text)
                 End If
             Next
+            Me.Close()
             Me.Dispose()
             Me.Tag = "ON"
         End If
@@ -91,6 +92,7 @@ Public Class frmCancellaSatellite
     Private Sub btChiudi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btChiudi.Click
 
         Me.Tag = "OFF"
+        Me.Close()
         Me.Dispose()
 
     End Sub

@@ -107,11 +107,13 @@ Public Class frmCercaCoordinate
     Private Sub btChiudi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btChiudi.Click
         ' Tag tells which button closed the dialog: OFF for close, ON for confirm.
         Me.Tag = "OFF"
+        Me.Close()
         Me.Dispose()
     End Sub
 
     Private Sub btSalva_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btSalva.Click
         Me.Tag = "ON"
+        Me.Close()
         Me.Dispose()
     End Sub
 

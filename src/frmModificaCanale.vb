@@ -233,6 +233,7 @@ Public Class frmModificaCanale
             ' The favourites get 25 for TV with HD, 2 for radio and 1 for every other choice.
             canale3.ServiceType = IIf(cbTypeCanale.SelectedValue = 0 And chkHD.Checked = True, 25, IIf(cbTypeCanale.SelectedValue = 1, 2, 1))
         Next
+        Me.Close()
         Me.Dispose()
 
     End Sub
@@ -246,6 +247,7 @@ Public Class frmModificaCanale
     End Sub
 
     Private Sub btChiudi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btChiudi.Click
+        Me.Close()
         Me.Dispose()
     End Sub
 

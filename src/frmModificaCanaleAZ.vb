@@ -416,6 +416,7 @@ a:
     ''' Disposing closes the form and saves nothing.
     ''' </summary>
     Private Sub btChiudi_Click(sender As Object, e As EventArgs) Handles btChiudi.Click
+        Me.Close()
         Me.Dispose()
     End Sub
 

@@ -234,6 +234,7 @@ Public Class frmModificaCanaleSP
             riga3.ServiceType = IIf((cbTypeCanale.SelectedValue = 0 And chkHD.Checked), 25, IIf(cbTypeCanale.SelectedValue = 1, 2, 1))
         Next
 
+        Me.Close()
         Me.Dispose()
     End Sub
 
@@ -245,6 +246,7 @@ Public Class frmModificaCanaleSP
     End Sub
 
     Private Sub btChiudi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btChiudi.Click
+        Me.Close()
         Me.Dispose()
     End Sub
 

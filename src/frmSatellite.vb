@@ -279,6 +279,7 @@ Public Class frmSatellite
 
     Private Sub btChiudi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btChiudi.Click
         My.Forms.DogSettings.InizializzaDati()
+        Me.Close()
         Me.Dispose()
     End Sub
 

@@ -64,10 +64,12 @@ Public Class frmSatelliteMod1
             End If
         Next
 
+        Me.Close()
         Me.Dispose()
     End Sub
 
     Private Sub btChiudi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btChiudi.Click
+        Me.Close()
         Me.Dispose()
     End Sub
 

@@ -26,6 +26,7 @@ Public Class EditTests
         f.olvBouquet.SelectedIndex = 1
         Type("Sport")
         f.InserisciBouquet.PerformClick()
+        Assert.True(f.Enabled)
         Assert.Equal({"Film", "News", "Sport"}, Names(f.olvBouquet))
         f.olvBouquet.SelectedIndex = 2
         Type("Calcio")
@@ -119,6 +120,7 @@ Public Class EditTests
                                                     d.btSalva.PerformClick()
                                                 End Sub)
         f.ModificaCanale.PerformClick()
+        Assert.True(f.Enabled)
         Assert.Equal({"Canale Uno", "Radio Due", "Tre HD"}, Names(f.olvCanali))
         Assert.Equal(25, tabella2(2).type)
         f.olvBouquet.SelectedIndex = 1
