@@ -17,7 +17,7 @@ Public Class DialogsTests
     End Function
 
     Public Sub New()
-        If v_LNB_SP.Count = 0 Then InizializzaHash()
+        StartTests.MainWindow()
     End Sub
 
     <Fact>
