@@ -55,33 +55,34 @@ Public Class EditTests
         Assert.Equal({"", "-- Cinema --", "Tre HD"}, Names(f.olvCanaliPreferiti))
     End Sub
 
-    ''' <summary>What the list does when channels are dropped on the favourites: it asks, then
-    ''' hands the drop to the window's handler.</summary>
-    Private Sub Drop(source As BrightIdeasSoftware.FastObjectListView, target As Integer, where As BrightIdeasSoftware.DropTargetLocation)
-        Dim list = f.olvCanaliPreferiti
+    ''' <summary>What a list does when rows are dropped on it: it asks the window's ModelCanDrop
+    ''' handler, then hands the drop to its ModelDropped handler.</summary>
+    Private Sub Drop(source As BrightIdeasSoftware.FastObjectListView, list As BrightIdeasSoftware.FastObjectListView, target As Integer, where As BrightIdeasSoftware.DropTargetLocation)
         Dim e As New BrightIdeasSoftware.ModelDropEventArgs With {
             .ListView = list, .SourceListView = source, .SourceModels = source.SelectedObjects,
             .DropTargetIndex = target, .DropTargetLocation = where, .Effect = DragDropEffects.Move,
             .TargetModel = If(target < 0, Nothing, list.GetItem(target).RowObject)}
-        For Each handler In {"olvCanaliPreferiti_ModelCanDrop", "olvCanaliPreferiti_ModelDropped"}
+        For Each handler In {list.Name & "_ModelCanDrop", list.Name & "_ModelDropped"}
             If e.Effect = DragDropEffects.None Then Exit For
-            GetType(DogSettings).GetMethod(handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {list, e})
+            GetType(DogSettings).GetMethod(handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase).Invoke(f, {list, e})
         Next
     End Sub
 
     <Fact>
-    Public Sub ChannelsDroppedOnFavouritesJoinTheBouquetAndFavouritesReorder()
+    Public Sub ChannelsDroppedOnFavouritesJoinTheBouquetAndFavouritesAndBouquetsReorder()
         f.olvBouquet.SelectedIndex = 1
         f.olvCanali.SelectedIndex = 0
         f.olvCanaliPreferiti.SelectedIndex = 1
-        Drop(f.olvCanali, 1, BrightIdeasSoftware.DropTargetLocation.BelowItem)
+        Drop(f.olvCanali, f.olvCanaliPreferiti, 1, BrightIdeasSoftware.DropTargetLocation.BelowItem)
         Assert.Equal({"", "Canale Tre", "Canale Uno"}, Names(f.olvCanaliPreferiti))
         f.olvCanaliPreferiti.SelectedIndex = 2
-        Drop(f.olvCanaliPreferiti, 1, BrightIdeasSoftware.DropTargetLocation.AboveItem)
+        Drop(f.olvCanaliPreferiti, f.olvCanaliPreferiti, 1, BrightIdeasSoftware.DropTargetLocation.AboveItem)
         Assert.Equal({"", "Canale Uno", "Canale Tre"}, Names(f.olvCanaliPreferiti))
         f.olvBouquet.SelectedIndex = 1
-        Drop(f.olvBouquet, 1, BrightIdeasSoftware.DropTargetLocation.AboveItem)
+        Drop(f.olvBouquet, f.olvCanaliPreferiti, 1, BrightIdeasSoftware.DropTargetLocation.AboveItem)
         Assert.Equal({"", "Canale Uno", "Canale Tre"}, Names(f.olvCanaliPreferiti))
+        Drop(f.olvBouquet, f.olvBouquet, 0, BrightIdeasSoftware.DropTargetLocation.AboveItem)
+        Assert.Equal({"News", "Film"}, Names(f.olvBouquet))
     End Sub
 
     <Fact>
