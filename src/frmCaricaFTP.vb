@@ -8,7 +8,9 @@ Public Class frmCaricaFTP
     Private Sub frmCaricaFTP_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Dim Profili() As String = regKey.GetSubKeyNames
         Me.cbProfilo.DataSource = Profili
-        Me.cbProfilo.SelectedItem = regKey.GetValue("Default").ToString
+        ' Mono's registry gives the subkey names in lower case, so the default profile is found
+        ' ignoring case.
+        Me.cbProfilo.SelectedItem = Array.Find(Profili, Function(p) String.Compare(p, regKey.GetValue("Default").ToString, True) = 0)
         If Profili.Length = 0 Then
             btSalva.Enabled = False
         Else

@@ -14,7 +14,9 @@ Public Class frmSalvaFTP
         cbProfilo.DataSource = result
         ' The key needs a "Default" value, because GetValue returns Nothing when it is missing and
         ' ToString then throws.
-        cbProfilo.SelectedItem = regKey.GetValue("Default").ToString
+        ' Mono's registry gives the subkey names in lower case, so the default profile is found
+        ' ignoring case.
+        cbProfilo.SelectedItem = Array.Find(result, Function(p) String.Compare(p, regKey.GetValue("Default").ToString, True) = 0)
 
         ' With no profiles, Salva stays disabled and prof stays Nothing.
         If result.Length = 0 Then
@@ -550,9 +552,7 @@ Public Class frmSalvaFTP
         Dim telnetDecoder As New Telnet_Class
         risp = ""
 
-        ' Registry value names are case-insensitive, so "password" reads the same value as
-        ' "Password" above.
-        telnetDecoder.Connect(prof.GetValue("Indirizzo").ToString, CInt(prof.GetValue("PortaTelnet").ToString), prof.GetValue("User").ToString, prof.GetValue("password").ToString, risp)
+        telnetDecoder.Connect(prof.GetValue("Indirizzo").ToString, CInt(prof.GetValue("PortaTelnet").ToString), prof.GetValue("User").ToString, prof.GetValue("Password").ToString, risp)
         DisplayInfo(risp)
         ' One restart command is sent per format, matching the FTP branch that ran.
         If prof.GetValue("CodSettings") = SettingType.Enigma2 Then

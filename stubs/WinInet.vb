@@ -188,7 +188,8 @@ Public Module WinInet
         Dim names As New Queue(Of String)(
             From line In listing.Split({vbCr, vbLf}, StringSplitOptions.RemoveEmptyEntries)
             Let name = line.Substring(line.LastIndexOf("/"c) + 1)
-            Where name Like pattern)
+            Where name Like pattern
+            Select name)
         If names.Count = 0 Then SetLastError(ERROR_NO_MORE_FILES) : Return IntPtr.Zero
         Dim h = NewHandle(names)
         InternetFindNextFile(New IntPtr(h), lpFindFileData)
@@ -203,9 +204,11 @@ Public Module WinInet
         End SyncLock
         If names Is Nothing Then SetLastError(ERROR_INVALID_HANDLE) : Return False
         If names.Count = 0 Then SetLastError(ERROR_NO_MORE_FILES) : Return False
-        Dim boxed As Object = findFileData
+        ' Typed ValueType, not Object: Visual Basic copies a boxed structure held in an Object
+        ' whenever it is passed on, and SetValue would then fill the copy.
+        Dim boxed As ValueType = DirectCast(CObj(findFileData), ValueType)
         boxed.GetType().GetField("cFileName").SetValue(boxed, names.Dequeue())
-        findFileData = CType(boxed, T)
+        findFileData = CType(CObj(boxed), T)
         Return True
     End Function
 
