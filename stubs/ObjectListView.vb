@@ -481,7 +481,7 @@ Namespace BrightIdeasSoftware
                 EndUpdate()
                 _building = False
             End Try
-            If selected.Count <> SelectedIndices.Count Then RaiseEvent SelectionChanged(Me, EventArgs.Empty)
+            If selected.Count <> SelectedIndices.Count Then OnSelectedIndexChanged(EventArgs.Empty)
         End Sub
 
         Private Function MakeItem(model As Object, index As Integer) As OLVListItem
@@ -489,6 +489,8 @@ Namespace BrightIdeasSoftware
             For c = 0 To Columns.Count - 1
                 Dim col = TryCast(Columns(c), OLVColumn)
                 Dim text = If(col Is Nothing, "", col.GetStringValue(model))
+                ' A ListView draws no image in a sub-item: an image named by a key shows that key.
+                If c > 0 AndAlso text = "" AndAlso col IsNot Nothing AndAlso TypeOf col.GetImage(model) Is String Then text = CStr(col.GetImage(model))
                 If c = 0 Then item.Text = text Else item.SubItems.Add(text)
             Next
             Dim first = If(Columns.Count > 0, TryCast(Columns(0), OLVColumn), Nothing)
@@ -521,9 +523,11 @@ Namespace BrightIdeasSoftware
             BuildList(True)
         End Sub
 
+        ''' <summary>Rebuilding the rows raises no selection events until it is done.</summary>
         Protected Overrides Sub OnSelectedIndexChanged(e As EventArgs)
+            If _building Then Return
             MyBase.OnSelectedIndexChanged(e)
-            If Not _building Then RaiseEvent SelectionChanged(Me, EventArgs.Empty)
+            RaiseEvent SelectionChanged(Me, EventArgs.Empty)
         End Sub
 
         Protected Overrides Sub OnItemChecked(e As ItemCheckedEventArgs)
