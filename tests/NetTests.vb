@@ -1,7 +1,6 @@
 Imports System.Diagnostics
 Imports System.Net
 Imports System.Net.Sockets
-Imports System.Reflection
 Imports System.Windows.Forms
 Imports Microsoft.Win32
 
@@ -50,11 +49,10 @@ Public Class NetTests
     Implements IClassFixture(Of RicevitoreFixture), IDisposable
 
     Private ReadOnly rx As RicevitoreFixture
-    Private ReadOnly radiceCreata As Boolean
     Private ReadOnly vecchioDefault As Object
 
-    ''' <summary>Fills the stand-in with the Enigma2 files of tests/data/net/enigma2 and makes the
-    ''' default profile "NetTest" point at it (Enigma2 folders, root/dreambox).</summary>
+    ''' <summary>Fills the stand-in with the Enigma2 files of tests/data/e2 and makes the default
+    ''' profile "NetTest" point at it (Enigma2 folders, root/dreambox).</summary>
     Public Sub New(ricevitore As RicevitoreFixture)
         rx = ricevitore
         For Each cartella In {"etc/tuxbox", "etc/enigma2"}
@@ -62,13 +60,13 @@ Public Class NetTests
             If Directory.Exists(percorso) Then Directory.Delete(percorso, True)
             Directory.CreateDirectory(percorso)
         Next
-        For Each dato In Directory.GetFiles(Path.Combine(rx.Radice, "tests", "data", "net", "enigma2"))
+        For Each dato In Directory.GetFiles(Path.Combine(rx.Radice, "tests", "data", "e2"))
             Dim nome = Path.GetFileName(dato)
             File.Copy(dato, Path.Combine(rx.Cartella, If(nome = "satellites.xml", "etc/tuxbox", "etc/enigma2"), nome))
         Next
 
-        radiceCreata = Registry.CurrentUser.OpenSubKey("DogSettings") Is Nothing
-        Using radice = Registry.CurrentUser.CreateSubKey("DogSettings"), profilo = radice.CreateSubKey("NetTest")
+        StartTests.MainWindow()
+        Using radice = Registry.CurrentUser.OpenSubKey("DogSettings", True), profilo = radice.CreateSubKey("NetTest")
             vecchioDefault = radice.GetValue("Default")
             radice.SetValue("Default", "NetTest")
             Dim valori As New Dictionary(Of String, String) From {
@@ -79,19 +77,14 @@ Public Class NetTests
                 profilo.SetValue(valore.Key, valore.Value)
             Next
         End Using
-        If tbTipoSistema.Count = 0 Then CaricaSistemi()
         s_Setting_Corrente = 0
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        If radiceCreata Then
-            Registry.CurrentUser.DeleteSubKeyTree("DogSettings")
-        Else
-            Using radice = Registry.CurrentUser.OpenSubKey("DogSettings", True)
-                radice.DeleteSubKeyTree("NetTest")
-                If vecchioDefault Is Nothing Then radice.DeleteValue("Default") Else radice.SetValue("Default", vecchioDefault)
-            End Using
-        End If
+        Using radice = Registry.CurrentUser.OpenSubKey("DogSettings", True)
+            radice.DeleteSubKeyTree("NetTest")
+            radice.SetValue("Default", vecchioDefault)
+        End Using
     End Sub
 
     Private Function Ricevitore(percorso As String) As String
@@ -106,8 +99,8 @@ Public Class NetTests
 
         Assert.Equal("ON", f.Tag)
         Assert.Equal({"Canale Uno", "Radio Due", "Canale Tre"}, w_tabella2.Select(Function(s) s.NomeCanale).ToArray())
-        Assert.Equal({"19.2E Astra", "13.0E Hot Bird"}, w_tabella1.Select(Function(s) s.SatName).Distinct().ToArray())
-        Assert.Equal({"Preferiti", "Musica"}, w_tabella3.Where(Function(p) p.SID > 0).Select(Function(p) p.BouquetName).Distinct().ToArray())
+        Assert.Equal({"19.2E Astra", "13.0E Hotbird"}, w_tabella1.Select(Function(s) s.SatName).Distinct().ToArray())
+        Assert.Equal({"Film", "News", "Musica"}, w_tabella3.Where(Function(p) p.SID > 0).Select(Function(p) p.BouquetName).Distinct().ToArray())
     End Sub
 
     ''' <summary>Upload after an edit: the old files on the receiver are deleted (the listing ends on
@@ -129,43 +122,36 @@ Public Class NetTests
 
         Assert.Equal("ON", f.Tag)
         Assert.Contains("Canale Tre HD", Ricevitore("etc/enigma2/lamedb"))
-        Assert.Contains("13.0E Hot Bird", Ricevitore("etc/tuxbox/satellites.xml"))
+        Assert.Contains("13.0E Hotbird", Ricevitore("etc/tuxbox/satellites.xml"))
         Assert.Contains("#NAME Musica", File.ReadAllText(Directory.GetFiles(locale, "userbouquet.*.radio").Single()))
         Assert.False(File.Exists(locale & "userbouquet.vecchio.tv"))
         Assert.Equal("killall -9 enigma2" & vbLf, rx.ComandiTelnet)
     End Sub
 
-    ''' <summary>frmSettaggi's test button: success for the stand-in; the wrong-folder and the failure
-    ''' message when the system's folder is missing or nothing listens at the port.</summary>
+    ''' <summary>frmSettaggi's test button on the profile: success for the stand-in; the wrong-system
+    ''' message when its folder is missing, the failure message when nothing listens at the port.</summary>
     <Fact>
     Public Sub TestConnessione()
-        Assert.Equal(msg047, ProvaConnessione(rx.PortaFTP))
-        Directory.Delete(Path.Combine(rx.Cartella, "etc", "enigma2"), True)
-        Assert.Equal(msg049, ProvaConnessione(rx.PortaFTP))
-        Assert.Equal(msg051, ProvaConnessione(rx.PortaChiusa))
+        Using f As New frmSettaggi()
+            f.Show()
+            f.lstProfili.SelectedIndex = (From i As ListViewItem In f.lstProfili.Items
+                                          Where i.Text.Equals("NetTest", StringComparison.OrdinalIgnoreCase) Select i.Index).Single()
+            Assert.Equal(msg047, ProvaConnessione(f))
+            Directory.Delete(Path.Combine(rx.Cartella, "etc", "enigma2"), True)
+            Assert.Equal(msg049, ProvaConnessione(f))
+            f.txtPortaFTP.Text = rx.PortaChiusa.ToString()
+            Assert.Equal(msg051, ProvaConnessione(f))
+        End Using
     End Sub
 
-    ''' <summary>Clicks the test button of frmSettaggi for an Enigma2 receiver at 127.0.0.1 and
-    ''' returns the message it shows, closing it.</summary>
-    Private Function ProvaConnessione(porta As Integer) As String
+    ''' <summary>Clicks the test button and returns the message it shows, closing it.</summary>
+    Private Function ProvaConnessione(f As frmSettaggi) As String
         Dim messaggio As String = Nothing
-        Using f As New frmSettaggi(), chiudi As New Timer With {.Interval = 100}
-            f.cbSettings.Items.Add("Enigma2")
-            f.cbSettings.SelectedIndex = 0
-            f.txtIndirizzo.Text = "127.0.0.1"
-            f.txtUser.Text = "root"
-            f.txtPassword.Text = "dreambox"
-            f.txtPortaFTP.Text = porta.ToString()
-            AddHandler chiudi.Tick, Sub()
-                                        For Each m In Application.OpenForms.OfType(Of frmMessaggio)().ToList()
-                                            messaggio = m.Testo
-                                            m.Close()
-                                        Next
-                                    End Sub
-            chiudi.Start()
-            GetType(frmSettaggi).GetMethod("btTestConnessione_Click", BindingFlags.NonPublic Or BindingFlags.Instance).
-                Invoke(f, {f.btTestConnessione, EventArgs.Empty})
-        End Using
+        StartTests.Answer(Of frmMessaggio)(Sub(m)
+                                               messaggio = m.Testo
+                                               m.Close()
+                                           End Sub)
+        f.btTestConnessione.PerformClick()
         Return messaggio
     End Function
 
