@@ -198,6 +198,9 @@ Public Class frmCaricaFTP
                 frmMessaggio.ShowDialog()
                 Me.Cursor = Cursors.Default
                 Me.Tag = "OFF"
+                ' Under Mono only closing re-enables the windows that ShowDialog disabled; a Dispose
+                ' alone leaves them disabled.
+                Close()
                 Dispose()
             End Try
 
@@ -280,6 +283,7 @@ Public Class frmCaricaFTP
                 frmMessaggio.ShowDialog()
                 Me.Cursor = Cursors.Default
                 Me.Tag = "OFF"
+                Close()
                 Dispose()
             End Try
 
@@ -380,6 +384,7 @@ Public Class frmCaricaFTP
                 frmMessaggio.ShowDialog()
                 Me.Cursor = Cursors.Default
                 Me.Tag = "OFF"
+                Close()
                 Dispose()
             End Try
 
@@ -387,12 +392,14 @@ Public Class frmCaricaFTP
 
         Me.Cursor = Cursors.Default
         Me.Tag = "ON"
+        Close()
         Dispose()
     End Sub
 
     Private Sub btChiudi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btChiudi.Click
         Me.Cursor = Cursors.Default
         Me.Tag = "OFF"
+        Close()
         Dispose()
     End Sub
 

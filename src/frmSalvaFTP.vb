@@ -175,6 +175,9 @@ Public Class frmSalvaFTP
                     ftpDecoder.CloseFTP()
                     Me.Cursor = Cursors.Default
                     Me.Tag = "OFF"
+                    ' Under Mono only closing re-enables the windows that ShowDialog disabled; a Dispose
+                    ' alone leaves them disabled.
+                    Me.Close()
                     Me.Dispose()
                     Exit Sub
                 End If
@@ -325,6 +328,7 @@ Public Class frmSalvaFTP
                     ftpDecoder.CloseFTP()
                     Me.Cursor = Cursors.Default
                     Me.Tag = "OFF"
+                    Me.Close()
                     Me.Dispose()
                     Exit Sub
                 End If
@@ -467,6 +471,7 @@ Public Class frmSalvaFTP
                     ftpDecoder.CloseFTP()
                     Me.Cursor = Cursors.Default
                     Me.Tag = "OFF"
+                    Me.Close()
                     Me.Dispose()
                     Exit Sub
 
@@ -476,6 +481,7 @@ Public Class frmSalvaFTP
                     ftpDecoder.CloseFTP()
                     Me.Cursor = Cursors.Default
                     Me.Tag = "OFF"
+                    Me.Close()
                     Me.Dispose()
                     Exit Sub
 
@@ -574,12 +580,14 @@ Public Class frmSalvaFTP
         ' Tag "ON" is set only on this path, after the uploads and the Telnet command. The other
         ' closing paths set "OFF".
         Me.Tag = "ON"
+        Me.Close()
         Me.Dispose()
 
     End Sub
 
     Private Sub btChiudi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btChiudi.Click
         Me.Tag = "OFF"
+        Me.Close()
         Me.Dispose()
     End Sub
 

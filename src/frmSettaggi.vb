@@ -39,6 +39,9 @@ Public Class frmSettaggi
 
 
     Private Sub btChiudi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btChiudi.Click
+        ' Under Mono only closing re-enables the windows that ShowDialog disabled; a Dispose
+        ' alone leaves them disabled.
+        Me.Close()
         Me.Dispose()
     End Sub
 
