@@ -3,7 +3,8 @@
 # its FTP server is Debian's vsftpd serving FOLDER as the receiver's "/" (so the profile's Dir1
 # /etc/tuxbox/ is FOLDER/etc/tuxbox/), its telnet service is stubs/TelnetReceiver, which logs in and
 # records each command in FOLDER.run/telnet.log. Both listen on 127.0.0.1 only. Needs root (vsftpd
-# checks the login through PAM and chroots into FOLDER).
+# checks the login through PAM and chroots into FOLDER); writes the PAM service file
+# /etc/pam.d/dogsettings-receiver-FTPPORT, which stop removes. Its files are in FOLDER.run/.
 #   start.sh FOLDER FTPPORT TELNETPORT [USER PASSWORD]   start both (login root/dreambox by default)
 #   start.sh stop FOLDER                                 stop the ones started for FOLDER
 # The profile must name the same: Indirizzo=127.0.0.1, PortaFTP, PortaTelnet, User, Password.
