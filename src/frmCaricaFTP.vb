@@ -8,7 +8,9 @@ Public Class frmCaricaFTP
     Private Sub frmCaricaFTP_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Dim Profili() As String = regKey.GetSubKeyNames
         Me.cbProfilo.DataSource = Profili
-        Me.cbProfilo.SelectedItem = regKey.GetValue("Default").ToString
+        ' Mono's registry gives the subkey names in lower case, so the default profile is found
+        ' ignoring case.
+        Me.cbProfilo.SelectedItem = Array.Find(Profili, Function(p) String.Compare(p, regKey.GetValue("Default").ToString, True) = 0)
         If Profili.Length = 0 Then
             btSalva.Enabled = False
         Else
@@ -196,6 +198,9 @@ Public Class frmCaricaFTP
                 frmMessaggio.ShowDialog()
                 Me.Cursor = Cursors.Default
                 Me.Tag = "OFF"
+                ' Under Mono only closing re-enables the windows that ShowDialog disabled; a Dispose
+                ' alone leaves them disabled.
+                Close()
                 Dispose()
             End Try
 
@@ -278,6 +283,7 @@ Public Class frmCaricaFTP
                 frmMessaggio.ShowDialog()
                 Me.Cursor = Cursors.Default
                 Me.Tag = "OFF"
+                Close()
                 Dispose()
             End Try
 
@@ -378,6 +384,7 @@ Public Class frmCaricaFTP
                 frmMessaggio.ShowDialog()
                 Me.Cursor = Cursors.Default
                 Me.Tag = "OFF"
+                Close()
                 Dispose()
             End Try
 
@@ -385,12 +392,14 @@ Public Class frmCaricaFTP
 
         Me.Cursor = Cursors.Default
         Me.Tag = "ON"
+        Close()
         Dispose()
     End Sub
 
     Private Sub btChiudi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btChiudi.Click
         Me.Cursor = Cursors.Default
         Me.Tag = "OFF"
+        Close()
         Dispose()
     End Sub
 

@@ -14,7 +14,9 @@ Public Class frmSalvaFTP
         cbProfilo.DataSource = result
         ' The key needs a "Default" value, because GetValue returns Nothing when it is missing and
         ' ToString then throws.
-        cbProfilo.SelectedItem = regKey.GetValue("Default").ToString
+        ' Mono's registry gives the subkey names in lower case, so the default profile is found
+        ' ignoring case.
+        cbProfilo.SelectedItem = Array.Find(result, Function(p) String.Compare(p, regKey.GetValue("Default").ToString, True) = 0)
 
         ' With no profiles, Salva stays disabled and prof stays Nothing.
         If result.Length = 0 Then
@@ -173,6 +175,9 @@ Public Class frmSalvaFTP
                     ftpDecoder.CloseFTP()
                     Me.Cursor = Cursors.Default
                     Me.Tag = "OFF"
+                    ' Under Mono only closing re-enables the windows that ShowDialog disabled; a Dispose
+                    ' alone leaves them disabled.
+                    Me.Close()
                     Me.Dispose()
                     Exit Sub
                 End If
@@ -323,6 +328,7 @@ Public Class frmSalvaFTP
                     ftpDecoder.CloseFTP()
                     Me.Cursor = Cursors.Default
                     Me.Tag = "OFF"
+                    Me.Close()
                     Me.Dispose()
                     Exit Sub
                 End If
@@ -465,6 +471,7 @@ Public Class frmSalvaFTP
                     ftpDecoder.CloseFTP()
                     Me.Cursor = Cursors.Default
                     Me.Tag = "OFF"
+                    Me.Close()
                     Me.Dispose()
                     Exit Sub
 
@@ -474,6 +481,7 @@ Public Class frmSalvaFTP
                     ftpDecoder.CloseFTP()
                     Me.Cursor = Cursors.Default
                     Me.Tag = "OFF"
+                    Me.Close()
                     Me.Dispose()
                     Exit Sub
 
@@ -572,12 +580,14 @@ Public Class frmSalvaFTP
         ' Tag "ON" is set only on this path, after the uploads and the Telnet command. The other
         ' closing paths set "OFF".
         Me.Tag = "ON"
+        Me.Close()
         Me.Dispose()
 
     End Sub
 
     Private Sub btChiudi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btChiudi.Click
         Me.Tag = "OFF"
+        Me.Close()
         Me.Dispose()
     End Sub
 
