@@ -109,7 +109,7 @@ Public Class frmImport
 
             FastObjectListView2.SetObjects(tabImport)
         Catch ex As Exception
-            Return True
+            Return False
         End Try
         Return True
 
