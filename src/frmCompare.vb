@@ -383,6 +383,7 @@ Public Class frmCompare
         ' Tag gives the caller the outcome: "ON" after applying, "OFF" from Chiudi.
         Me.Tag = "ON"
 
+        Me.Close() ' under Mono only closing re-enables the windows ShowDialog disabled
         Me.Dispose()
     End Sub
 
@@ -430,6 +431,7 @@ Public Class frmCompare
 
     Private Sub btChiudi_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btChiudi.Click
         Me.Tag = "OFF"
+        Me.Close() ' under Mono only closing re-enables the windows ShowDialog disabled
         Me.Dispose()
     End Sub
 

@@ -581,6 +581,7 @@ Public Class frmImport
         If tbB.Count = 0 And tbA.Count > 0 Then
             tabella3 = New List(Of Preferiti)(tbA)
             Me.Tag = "ON"
+            Me.Close() ' under Mono only closing re-enables the windows ShowDialog disabled
             Me.Dispose()
         End If
 
@@ -595,6 +596,7 @@ Public Class frmImport
         DogSettings.InserisciMarkerPreferiti.Visible = True
 
         Me.Tag = "ON"
+        Me.Close() ' under Mono only closing re-enables the windows ShowDialog disabled
         Me.Dispose()
 
     End Sub
@@ -604,6 +606,7 @@ Public Class frmImport
     ''' </summary>
     Private Sub btChiudi_Click(sender As System.Object, e As System.EventArgs) Handles btChiudi.Click
         Me.Tag = "OFF"
+        Me.Close() ' under Mono only closing re-enables the windows ShowDialog disabled
         Me.Dispose()
     End Sub
 
