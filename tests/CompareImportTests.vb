@@ -46,6 +46,15 @@ Public Class CompareImportTests
         tick.Start()
     End Sub
 
+    ''' <summary>kingofsat.xml is not beside the test runner, so frmImport first says so (msg022):
+    ''' the reply to the import dialog waits until that message is closed.</summary>
+    Private Shared Sub Importa(reply As Action(Of frmImport))
+        StartTests.Answer(Of frmMessaggio)(Sub(m)
+                                               m.btChiudi.PerformClick()
+                                               StartTests.Answer(Of frmImport)(reply)
+                                           End Sub)
+    End Sub
+
     Private Shared Function Temp(name As String) As String
         Dim d = Path.Combine(Path.GetTempPath(), "dogsettings-cmpimp-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(d)
@@ -83,15 +92,6 @@ Public Class CompareImportTests
         Assert.DoesNotContain("Radio Due", lamedb)
     End Sub
 
-    ''' <summary>kingofsat.xml is not beside the test runner, so frmImport first says so (msg022):
-    ''' the reply to the import dialog waits until that message is closed.</summary>
-    Private Shared Sub Importa(reply As Action(Of frmImport))
-        StartTests.Answer(Of frmMessaggio)(Sub(m)
-                                               m.btChiudi.PerformClick()
-                                               StartTests.Answer(Of frmImport)(reply)
-                                           End Sub)
-    End Sub
-
     <Fact>
     Public Sub MissingKingOfSatXmlIsReportedAsAFailedLoad()
         ' The test runner's folder, Application.StartupPath, has no kingofsat.xml.
@@ -119,8 +119,12 @@ Public Class CompareImportTests
 
     <Fact>
     Public Sub KingOfSatPageGivesTranspondersAndChannelsExportedAndLoaded()
+        Dim probe As New Sockets.TcpListener(IPAddress.Loopback, 0)
+        probe.Start()
+        Dim url = "http://127.0.0.1:" & CType(probe.LocalEndpoint, IPEndPoint).Port & "/"
+        probe.Stop()
         Dim server As New HttpListener
-        server.Prefixes.Add("http://127.0.0.1:18093/")
+        server.Prefixes.Add(url)
         server.Start()
         server.BeginGetContext(Sub(ar)
                                    Dim ctx = server.EndGetContext(ar)
@@ -132,7 +136,7 @@ Public Class CompareImportTests
         Dim conti As Integer() = Nothing
         Importa(Sub(d)
                     Dim tv, radio, dati As Integer
-                    d.EstrazioneDatiKing("http://127.0.0.1:18093/pos-13E.php", tv, radio, dati, 130, "13.0E Hot Bird")
+                    d.EstrazioneDatiKing(url & "pos-13E.php", tv, radio, dati, 130, "13.0E Hot Bird")
                     conti = {tv, radio, dati}
                     FileName(csv)
                     d.btExportExcel.PerformClick()
