@@ -68,7 +68,7 @@ Partial Public Class DogSettings
             reg5 = Registry.CurrentUser.CreateSubKey("DogSettings")
             reg5.SetValue("Default", "Default")
             reg5.SetValue("Lingua", "Italian")
-            reg5.SetValue("Filepath", "C:\")
+            reg5.SetValue("Filepath", "/")
             reg5.SetValue("Info", "OFF")
 
             ' reg5 now points to the profile subkey, not the root.

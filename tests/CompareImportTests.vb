@@ -49,10 +49,7 @@ Public Class CompareImportTests
     ''' <summary>kingofsat.xml is not beside the test runner, so frmImport first says so (msg022):
     ''' the reply to the import dialog waits until that message is closed.</summary>
     Private Shared Sub Importa(reply As Action(Of frmImport))
-        StartTests.Answer(Of frmMessaggio)(Sub(m)
-                                               m.btChiudi.PerformClick()
-                                               StartTests.Answer(Of frmImport)(reply)
-                                           End Sub)
+        StartTests.Answer(Of frmImport)(reply)
     End Sub
 
     Private Shared Function Temp(name As String) As String
@@ -94,10 +91,15 @@ Public Class CompareImportTests
 
     <Fact>
     Public Sub MissingKingOfSatXmlIsReportedAsAFailedLoad()
-        ' The test runner's folder, Application.StartupPath, has no kingofsat.xml.
-        Using imp As New frmImport()
-            Assert.False(imp.caricaSatellitiXML())
-        End Using
+        Dim lista = Path.Combine(Application.StartupPath, "kingofsat.xml")
+        File.Move(lista, lista & ".via")
+        Try
+            Using imp As New frmImport()
+                Assert.False(imp.caricaSatellitiXML())
+            End Using
+        Finally
+            File.Move(lista & ".via", lista)
+        End Try
     End Sub
 
     <Fact>
