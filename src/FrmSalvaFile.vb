@@ -299,7 +299,7 @@ ByVal parentCollection As TreeNodeCollection) As TreeNode
                     OrElse wname.StartsWith("userbouquet.") _
                     OrElse wname.StartsWith("services.") _
                     OrElse wname.StartsWith("bouquets.") _
-                    OrElse wname.StartsWith("ubouquet.") _
+                    OrElse wname.StartsWith("ubouquets.") _
                     OrElse wname.StartsWith("bouquets.") _
                     OrElse wname.StartsWith("antenna_list.") _
                     OrElse wname.StartsWith("dvbs.") _

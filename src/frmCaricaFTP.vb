@@ -202,6 +202,7 @@ Public Class frmCaricaFTP
                 ' alone leaves them disabled.
                 Close()
                 Dispose()
+                Exit Sub
             End Try
 
         End If
@@ -285,6 +286,7 @@ Public Class frmCaricaFTP
                 Me.Tag = "OFF"
                 Close()
                 Dispose()
+                Exit Sub
             End Try
 
         End If
@@ -386,6 +388,7 @@ Public Class frmCaricaFTP
                 Me.Tag = "OFF"
                 Close()
                 Dispose()
+                Exit Sub
             End Try
 
         End If

@@ -62,7 +62,7 @@ Public Class frmSalvaFTP
                 If C1 = "satellites.xml" Or C1.StartsWith("lamedb") Or _
                     C1.StartsWith("whitelist") Or C1.StartsWith("blacklist") Or _
                     C1.StartsWith("userbouquet.") Or C1.StartsWith("services.") Or _
-                    C1.StartsWith("bouquets.") Or C1.StartsWith("ubouquet.") Or _
+                    C1.StartsWith("bouquets.") Or C1.StartsWith("ubouquets.") Or _
                     C1.StartsWith("bouquets.") Or C1.StartsWith("antenna_list.") Or _
                     C1.StartsWith("dvbs.") Or C1.StartsWith("dvbta.") Or _
                     C1.StartsWith("all_channel.") Then
@@ -612,7 +612,7 @@ Public Class frmSalvaFTP
             If microCommando = "satellites.xml" Or microCommando.StartsWith("lamedb") Or _
                 microCommando.StartsWith("whitelist") Or microCommando.StartsWith("blacklist") Or _
                 microCommando.StartsWith("userbouquet.") Or microCommando.StartsWith("services.") Or _
-                microCommando.StartsWith("bouquets.") Or microCommando.StartsWith("ubouquet.") Or _
+                microCommando.StartsWith("bouquets.") Or microCommando.StartsWith("ubouquets.") Or _
                 microCommando.StartsWith("bouquets.") Or microCommando.StartsWith("antenna_list.") Or _
                 microCommando.StartsWith("dvbs.") Or microCommando.StartsWith("dvbta.") Or _
                 microCommando.StartsWith("all_channel.") Then
