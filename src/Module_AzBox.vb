@@ -1862,7 +1862,7 @@ Module Module_AzBox
         w_byte_zero1(6) = 0
         w_byte_zero1(7) = 0
 
-        Dim w_directory As String = Application.StartupPath
+        Dim w_directory As String = AppDomain.CurrentDomain.BaseDirectory
         ' Carica_tab_satellite clears the network tables and puts its header at index 0. ReadDVBTa
         ' then appends the DVBTa header at index 1 and its networks, reading the DVBTa.dat shipped
         ' in the program's folder. This order is what WriteDVBTa expects.
