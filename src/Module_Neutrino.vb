@@ -313,7 +313,7 @@ Module Module_Neutrino
                     wPref.id = w_tabella2.FindIndex(AddressOf Select_Tabella2_Sid_Tid_SatPos_Nid)
                     wPref.IDPreferiti = w_IDPreferiti
                     wPref.TypeBouquet = 0
-                    wPref.NameSpaces = ""
+                    wPref.NameSpaces = w_tabella2(wPref.id).NameSpaces
                     wPref.TID = w_tid
                     wPref.NID = w_on
                     wPref.SID = w_sid
