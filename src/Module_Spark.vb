@@ -904,7 +904,7 @@ Module Module_Spark
                     tb_bo.NID = w_tabella2(w_idex_t1).NID
                     tb_bo.NomeCanale = w_tabella2(w_idex_t1).NomeCanale
                     tb_bo.NomeSatellite = w_tabella2(w_idex_t1).NomeSatellite
-                    tb_bo.ServiceType = w_tabella2(w_idex_t1).ServiceIndex
+                    tb_bo.ServiceType = w_tabella2(w_idex_t1).type
                     tb_bo.SID = w_tabella2(w_idex_t1).SID
                     tb_bo.TID = w_tabella2(w_idex_t1).TID
                     tb_bo.TypeBouquet = 1
