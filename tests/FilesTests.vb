@@ -1,0 +1,172 @@
+Imports System.Windows.Forms
+Imports Microsoft.Win32
+
+''' <summary>
+''' Opening and saving settings folders the way the user does: btApri with frmCaricaFile, btSalva
+''' with frmSalvaFile. The samples in data/files hold 2 satellites, 3 services (one radio) and 2
+''' bouquets; AzBox (azbox.zip, the four .dat files) and GI Fly were written by the program itself.
+''' </summary>
+Public Class FilesTests
+
+    Private Shared ReadOnly Campioni As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "data", "files")
+    Private Const Canali As String = "Astra 19.2E,Hot Bird 13.0E | Bayern 3/2,Das Erste/1,Rai 1/1 | "
+
+    ''' <summary>The main window's Load fills the code tables (InizializzaHash) that the readers use.</summary>
+    Shared Sub New()
+        StartTests.MainWindow()
+    End Sub
+
+    ''' <summary>A sample folder; azbox.zip is unpacked into a folder of its own.</summary>
+    Private Shared Function Campione(nome As String) As String
+        If nome <> "azbox" Then Return Path.GetFullPath(Path.Combine(Campioni, nome)) & Path.DirectorySeparatorChar
+        Dim d = CartellaVuota()
+        Using z = Ionic.Zip.ZipFile.Read(Path.Combine(Campioni, "azbox.zip"))
+            z.ExtractAll(d)
+        End Using
+        Return d
+    End Function
+
+    Private Shared Function CartellaVuota() As String
+        Dim d As String = Path.Combine(Path.GetTempPath(), "dogfiles-" & Guid.NewGuid.ToString("N"))
+        Directory.CreateDirectory(d)
+        Return d & Path.DirectorySeparatorChar
+    End Function
+
+    ''' <summary>Satellites, channels with their type, and each favourite with its bouquet, as the
+    ''' main window holds them.</summary>
+    Private Shared Function Liste() As String
+        Dim sat = tabella2.Select(Function(t) t.NomeSatellite).Distinct.OrderBy(Function(s) s)
+        Dim can = tabella2.Select(Function(t) t.NomeCanale & "/" & t.type).OrderBy(Function(s) s)
+        Dim pref = tabella3.Where(Function(p) p.id <> -1).Select(Function(p) p.BouquetName & ":" & p.NomeCanale)
+        Return String.Join(",", sat) & " | " & String.Join(",", can) & " | " & String.Join(",", pref)
+    End Function
+
+    ''' <summary>Picks format and folder in the dialog and presses its main button.</summary>
+    Private Shared Sub Scegli(settings As ComboBox, tree As TreeView, bottone As ToolStripButton, fmt As Integer, dir As String)
+        settings.SelectedIndex = fmt
+        tree.Nodes.Clear()
+        tree.SelectedNode = tree.Nodes.Add(dir.TrimEnd("/"c))
+        bottone.PerformClick()
+    End Sub
+
+    Private Shared Sub Apri(fmt As Integer, dir As String)
+        StartTests.Answer(Of frmCaricaFile)(Sub(d) Scegli(d.cbSettings, d.TreeView1, d.btSalva, fmt, dir))
+        StartTests.MainWindow().btApri.PerformClick()
+    End Sub
+
+    Private Shared Sub Salva(fmt As Integer, dir As String)
+        StartTests.Answer(Of frmSalvaFile)(Sub(d) Scegli(d.cbSettings, d.TreeView1, d.btSalva, fmt, dir))
+        StartTests.MainWindow().btSalva.PerformClick()
+    End Sub
+
+    ''' <summary>Open a sample, check lists and totals, save it in its own format to an empty folder
+    ''' and open that: same satellites, channels and favourites. Aztrino and Spark2 share these
+    ''' readers and writers. Spark saves pad the groups to 32 TV and 32 radio (FAVn, empty).</summary>
+    <Theory>
+    <InlineData(0, "enigma2", "Favourites (TV):Rai 1,Favourites (TV):Das Erste,Favourites (Radio):Bayern 3")>
+    <InlineData(1, "neutrino", "TV:Rai 1,TV:Das Erste,Radio:Bayern 3")>
+    <InlineData(3, "azbox", "Favourites (TV):Rai 1,Favourites (TV):Das Erste,Favourites (Radio):Bayern 3")>
+    <InlineData(4, "spark", "TV:Rai 1,TV:Das Erste,Radio:Bayern 3")>
+    <InlineData(6, "gifly", "Favourites (TV):Rai 1,Favourites (TV):Das Erste,Favourites (Radio):Bayern 3")>
+    Public Sub OpenSaveOpen(fmt As Integer, nome As String, preferiti As String)
+        Dim f = StartTests.MainWindow()
+        Apri(fmt, Campione(nome))
+        Assert.Equal(Canali & preferiti, Liste())
+        Assert.Equal({"3", "2", "1"}, {f.lblTotCanaliSat.Text, f.lblTotCanaliTV.Text, f.lblTotCanaliAudio.Text})
+        Dim dest = CartellaVuota()
+        Salva(fmt, dest)
+        tabella2 = New List(Of Trasponder_Service)
+        Apri(fmt, dest)
+        Assert.Equal(Canali & preferiti, Liste())
+    End Sub
+
+    ''' <summary>sat.xml gives FEC, modulation and polarisation as text ("5/6", "8PSK", "V").</summary>
+    <Fact>
+    Public Sub SparkSatXmlGivesTheTuningCodes()
+        ReadSatXML(Campione("spark"))
+        Dim t = w_tabella1.Select(Function(s) s.fec_inner & "/" & s.modulation & "/" & s.polarization)
+        Assert.Equal({"3/1/0", "4/2/1"}, t)
+    End Sub
+
+    ''' <summary>Saving a Neutrino or Spark list as Enigma2 (no conversion step runs for it) keeps
+    ''' every favourite: bouquet lines need the namespace and the radio service type.</summary>
+    <Theory>
+    <InlineData(1, "neutrino")>
+    <InlineData(4, "spark")>
+    Public Sub SavedAsEnigma2TheFavouritesOpenAgain(fmt As Integer, nome As String)
+        Apri(fmt, Campione(nome))
+        Dim dest = CartellaVuota()
+        Salva(0, dest)
+        Apri(0, dest)
+        Assert.Equal({"Rai 1", "Das Erste", "Bayern 3"}, tabella3.Where(Function(p) p.id <> -1).Select(Function(p) p.NomeCanale))
+    End Sub
+
+    ''' <summary>Converted to AzBox (NO PID in frmAggiornaPID), with the program started from another
+    ''' folder: the DVB-T network comes from the DVBTa.dat shipped beside the program.</summary>
+    <Fact>
+    Public Sub ConversionToAzBoxOpensAgain()
+        Apri(0, Campione("enigma2"))
+        Dim dest = CartellaVuota()
+        Dim cartella = Directory.GetCurrentDirectory()
+        Directory.SetCurrentDirectory(Path.GetTempPath())
+        Try
+            StartTests.Answer(Of frmAggiornaPID)(Sub(d) d.btChiudi.PerformClick())
+            Salva(3, dest)
+        Finally
+            Directory.SetCurrentDirectory(cartella)
+        End Try
+        Assert.Equal(242, w_tb_network_st.Last.net_index)
+        Apri(3, dest)
+        Assert.Equal(Canali & "Favourites (TV):Rai 1,Favourites (TV):Das Erste,Favourites (Radio):Bayern 3", Liste())
+    End Sub
+
+    ''' <summary>A folder remembered as a Linux path is found in the tree and selected, and Apri is
+    ''' enabled because it holds lamedb.</summary>
+    <Fact>
+    Public Sub OpenDialogReachesTheRememberedFolder()
+        c_settings = 0
+        Registry.CurrentUser.OpenSubKey("DogSettings", True).SetValue("Filepath", Campione("enigma2").TrimEnd("/"c))
+        Using d As New frmCaricaFile
+            d.Show()
+            Assert.Equal("enigma2", d.TreeView1.SelectedNode.Text)
+            Assert.True(d.btSalva.Enabled)
+        End Using
+    End Sub
+
+    ''' <summary>A new folder made in a folder whose subfolders are not read yet stays in the tree and
+    ''' is selected.</summary>
+    <Fact>
+    Public Sub SaveDialogMakesANewFolder()
+        Dim padre = CartellaVuota()
+        Directory.CreateDirectory(padre & "vecchia")
+        Registry.CurrentUser.OpenSubKey("DogSettings", True).SetValue("Filepath", padre.TrimEnd("/"c))
+        Using d As New frmSalvaFile
+            d.Show()
+            Assert.Equal("*", d.TreeView1.SelectedNode.Nodes(0).Text)
+            StartTests.Answer(Of frmInput)(Sub(i)
+                                               i.txtInput.Text = "nuova"
+                                               i.btSalva.PerformClick()
+                                           End Sub)
+            d.btAddDir.PerformClick()
+            Assert.True(Directory.Exists(padre & "nuova"))
+            Assert.Equal("nuova", d.TreeView1.SelectedNode.Text)
+        End Using
+    End Sub
+
+    ''' <summary>A reader that fails shows msg021 and leaves the lists as they were; the main window
+    ''' is usable again after the dialog.</summary>
+    <Fact>
+    Public Sub FailedOpenKeepsTheLists()
+        Dim f = StartTests.MainWindow()
+        Dim dir = CartellaVuota()
+        File.Copy(Campione("neutrino") & "services.xml", dir & "services.xml")
+        File.WriteAllText(dir & "ubouquets.xml", "<zapit><Bouquet name=""X"" hidden=""0"" locked=""0""><S i=""9999"" n=""?"" t=""1"" on=""1"" s=""192"" frq=""1""/></Bouquet></zapit>")
+        tabella2 = New List(Of Trasponder_Service)
+        Dim prima = tabella2
+        StartTests.Answer(Of frmMessaggio)(Sub(m) m.btChiudi.PerformClick())
+        Apri(1, dir)
+        Assert.Same(prima, tabella2)
+        Assert.True(f.Enabled)
+    End Sub
+
+End Class
