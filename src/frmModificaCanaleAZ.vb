@@ -57,22 +57,19 @@ Public Class frmModificaCanaleAZ
 
         cbPaese.DataSource = w_country
 
-        bd3.DataSource = v_TipoCanali_E2
-        bd3.Sort = "key DESC"
+        bd3.DataSource = v_TipoCanali_E2.Cast(Of DictionaryEntry).OrderByDescending(Function(x) x.Key).ToList()
         cbTypeCanale.DataSource = bd3
         cbTypeCanale.DisplayMember = "value"
         cbTypeCanale.ValueMember = "key"
         cbTypeCanale.SelectedItem = 0
 
-        bd1.DataSource = v_Audio_TAG_AZ
-        bd1.Sort = "key DESC"
+        bd1.DataSource = v_Audio_TAG_AZ.Cast(Of DictionaryEntry).OrderByDescending(Function(x) x.Key).ToList()
         cbAudioTAG.DataSource = bd1
         cbAudioTAG.DisplayMember = "value"
         cbAudioTAG.ValueMember = "key"
         cbAudioTAG.SelectedItem = 0
 
-        bd2.DataSource = v_Video_TAG_AZ
-        bd2.Sort = "key DESC"
+        bd2.DataSource = v_Video_TAG_AZ.Cast(Of DictionaryEntry).OrderByDescending(Function(x) x.Key).ToList()
         cbVideoTAG.DataSource = bd2
         cbVideoTAG.DisplayMember = "value"
         cbVideoTAG.ValueMember = "key"

@@ -164,4 +164,30 @@ Public Class EditTests
         Assert.Equal(3, f.olvCanali.Items.Count)
     End Sub
 
+    ''' <summary>Modifica canale on an AzBox and on a Spark list opens the format's own editor, whose
+    ''' Salva renames the channel in the main window.</summary>
+    <Fact>
+    Public Sub AzBoxAndSparkChannelEditorsRenameTheChannel()
+        FilesTests.Apri(3, FilesTests.Campione("azbox"))
+        f.olvCanali.SelectedIndex = 0
+        StartTests.Answer(Of frmModificaCanaleAZ)(Sub(d)
+                                                      d.txtNomeCanale.Text = "Rai Uno"
+                                                      d.btSalva.PerformClick()
+                                                      d.btChiudi.PerformClick()
+                                                  End Sub)
+        f.ModificaCanale.PerformClick()
+        Assert.True(f.Enabled)
+        Assert.Equal("Rai Uno", f.olvCanali.Items(0).Text)
+
+        FilesTests.Apri(4, FilesTests.Campione("spark"))
+        f.olvCanali.SelectedIndex = 0
+        StartTests.Answer(Of frmModificaCanaleSP)(Sub(d)
+                                                      d.txtNomeCanale.Text = "Rai Uno"
+                                                      d.btSalva.PerformClick()
+                                                  End Sub)
+        f.ModificaCanale.PerformClick()
+        Assert.True(f.Enabled)
+        Assert.Equal("Rai Uno", f.olvCanali.Items(0).Text)
+    End Sub
+
 End Class

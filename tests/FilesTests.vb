@@ -17,7 +17,7 @@ Public Class FilesTests
     End Sub
 
     ''' <summary>A sample folder; azbox.zip is unpacked into a folder of its own.</summary>
-    Private Shared Function Campione(nome As String) As String
+    Friend Shared Function Campione(nome As String) As String
         If nome <> "azbox" Then Return Path.GetFullPath(Path.Combine(Campioni, nome)) & Path.DirectorySeparatorChar
         Dim d = CartellaVuota()
         Using z = Ionic.Zip.ZipFile.Read(Path.Combine(Campioni, "azbox.zip"))
@@ -49,7 +49,7 @@ Public Class FilesTests
         bottone.PerformClick()
     End Sub
 
-    Private Shared Sub Apri(fmt As Integer, dir As String)
+    Friend Shared Sub Apri(fmt As Integer, dir As String)
         StartTests.Answer(Of frmCaricaFile)(Sub(d) Scegli(d.cbSettings, d.TreeView1, d.btSalva, fmt, dir))
         StartTests.MainWindow().btApri.PerformClick()
     End Sub
