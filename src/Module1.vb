@@ -1552,4 +1552,25 @@ Module Module1
 
 
 
+    ''' <summary>Fills a combo with the entries of a code table, sorted by code: Value shown, Key
+    ''' as SelectedValue.</summary>
+    Public Sub CaricaCombo(ByVal cb As ComboBox, ByVal tabella As Hashtable)
+        ' A list, not the query itself: Mono's BindingSource resets the enumerator it is given,
+        ' which a query does not allow.
+        Dim bs As New BindingSource
+        bs.DataSource = (From tbapp In tabella Order By tbapp.key).ToList()
+        cb.DataSource = bs
+        cb.DisplayMember = "Value"
+        cb.ValueMember = "Key"
+    End Sub
+
+    ''' <summary>
+    ''' A value with no entry in the combo's table leaves the combo empty, and then the stored
+    ''' value is kept.
+    ''' </summary>
+    Public Function ValoreCombo(ByVal cb As ComboBox, ByVal vecchio As Integer) As Integer
+        If cb.SelectedValue Is Nothing Then Return vecchio
+        Return cb.SelectedValue
+    End Function
+
 End Module

@@ -47,16 +47,6 @@ Public Class frmModificaCanaleGI
         lblTSID.Text = String.Format("{0:x}", riga.TID).ToUpper
     End Sub
 
-    Private Sub CaricaCombo(ByVal cb As ComboBox, ByVal tabella As Hashtable)
-        ' A list, not the query itself: Mono's BindingSource resets the enumerator it is given,
-        ' which a query does not allow.
-        Dim bs As New BindingSource
-        bs.DataSource = (From tbapp In tabella Order By tbapp.key).ToList()
-        cb.DataSource = bs
-        cb.DisplayMember = "Value"
-        cb.ValueMember = "Key"
-    End Sub
-
     Private Function Voce(ByVal pid As String, ByVal lingua As String, ByVal campo3 As String, ByVal campo4 As String, ByVal i As Integer) As String
         Voce = "0x" & String.Format("{0:X4}", CInt(Split(pid, ";")(i))) & "," & Split(lingua, ";")(i) & "," & Split(campo3, ";")(i)
         If campo4 IsNot Nothing Then Voce &= "," & Split(campo4, ";")(i)

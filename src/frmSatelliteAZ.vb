@@ -25,31 +25,12 @@ Public Class frmSatelliteAZ
         FastObjectListView1.SelectedIndex = 0
     End Sub
 
-    Private Sub CaricaCombo(ByVal cb As ComboBox, ByVal tabella As Hashtable)
-        ' A list, not the query itself: Mono's BindingSource resets the enumerator it is given,
-        ' which a query does not allow.
-        Dim bs As New BindingSource
-        bs.DataSource = (From tbapp In tabella Order By tbapp.key).ToList()
-        cb.DataSource = bs
-        cb.DisplayMember = "Value"
-        cb.ValueMember = "Key"
-    End Sub
-
     ''' <summary>
     ''' The antenna record of a network is the one with the same net_index, as
     ''' Carica_tab_satellite builds them.
     ''' </summary>
     Private Function Antenna(ByVal net As network_st) As antenna_st
         Return tb_antenna_st.Find(Function(a) a.net_index = net.net_index)
-    End Function
-
-    ''' <summary>
-    ''' A value with no entry in the combo's table leaves the combo empty, and then the stored
-    ''' value is kept.
-    ''' </summary>
-    Private Function Valore(ByVal cb As ComboBox, ByVal vecchio As Integer) As Integer
-        If cb.SelectedValue Is Nothing Then Return vecchio
-        Return cb.SelectedValue
     End Function
 
     Private Sub FastObjectListView1_SelectionChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FastObjectListView1.SelectionChanged
@@ -82,13 +63,13 @@ Public Class frmSatelliteAZ
         Dim ant = Antenna(net)
         If ant Is Nothing Then Exit Sub
 
-        ant.lnb_type = Valore(cbTipoLNB, ant.lnb_type)
+        ant.lnb_type = ValoreCombo(cbTipoLNB, ant.lnb_type)
         ' An empty box fails the parse and gives 0.
         UInteger.TryParse(txtFreqLNB.Text, ant.lnb_frequency)
         ant.lnb_power = IIf(chkPower.Checked, 1, 0)
         ant.lnb_22khz = IIf(chk22Khz.Checked, 1, 0)
-        ant.lnb_12V = Valore(cb12V, ant.lnb_12V)
-        ant.lnb_diseqc_app = Valore(cbDiseqc, ant.lnb_diseqc_app)
+        ant.lnb_12V = ValoreCombo(cb12V, ant.lnb_12V)
+        ant.lnb_diseqc_app = ValoreCombo(cbDiseqc, ant.lnb_diseqc_app)
         ' WriteANTENNA_LIST writes the combination switches instead of lnb_diseqc_app whenever one
         ' of them is set, so they are cleared for any choice other than 32 (Combination).
         If ant.lnb_diseqc_app <> 32 Then
@@ -96,8 +77,8 @@ Public Class frmSatelliteAZ
             ant.lnb_switch1_app = 0
             ant.lnb_switch2_app = 0
         End If
-        ant.lnb_motor = Valore(cbMotor, ant.lnb_motor)
-        ant.lnb_ub_id = Valore(cbUB, ant.lnb_ub_id)
+        ant.lnb_motor = ValoreCombo(cbMotor, ant.lnb_motor)
+        ant.lnb_ub_id = ValoreCombo(cbUB, ant.lnb_ub_id)
         UInteger.TryParse(txtFreqUB.Text, ant.lnb_ub_freq)
         FastObjectListView1.Refresh()
     End Sub

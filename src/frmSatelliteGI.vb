@@ -23,31 +23,12 @@ Public Class frmSatelliteGI
         FastObjectListView1.SelectedIndex = 0
     End Sub
 
-    Private Sub CaricaCombo(ByVal cb As ComboBox, ByVal tabella As Hashtable)
-        ' A list, not the query itself: Mono's BindingSource resets the enumerator it is given,
-        ' which a query does not allow.
-        Dim bs As New BindingSource
-        bs.DataSource = (From tbapp In tabella Order By tbapp.key).ToList()
-        cb.DataSource = bs
-        cb.DisplayMember = "Value"
-        cb.ValueMember = "Key"
-    End Sub
-
     ''' <summary>
     ''' The antenna entry of a satellite is the one whose SatelliteOrder is the satellite's Order,
     ''' as Conversione_GI builds them.
     ''' </summary>
     Private Function Antenna(ByVal sat As gi_SateInfo) As gi_AntennaConfig
         Return tb_gi_AntennaConfig.Find(Function(a) a.SatelliteOrder = sat.Order)
-    End Function
-
-    ''' <summary>
-    ''' A value with no entry in the combo's table leaves the combo empty, and then the stored
-    ''' value is kept.
-    ''' </summary>
-    Private Function Valore(ByVal cb As ComboBox, ByVal vecchio As Integer) As Integer
-        If cb.SelectedValue Is Nothing Then Return vecchio
-        Return cb.SelectedValue
     End Function
 
     Private Sub FastObjectListView1_SelectionChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FastObjectListView1.SelectionChanged
@@ -80,16 +61,16 @@ Public Class frmSatelliteGI
         Dim ant = Antenna(sat)
         If ant Is Nothing Then Exit Sub
 
-        ant.LNBType = Valore(cbTipoLNB, ant.LNBType)
+        ant.LNBType = ValoreCombo(cbTipoLNB, ant.LNBType)
         ' An empty box fails the parse and gives 0.
         UInteger.TryParse(txtLowFreq.Text, ant.LowFrequency)
         UInteger.TryParse(txtHighFreq.Text, ant.HighFrequency)
-        ant.K22Status = Valore(cbK22, ant.K22Status)
-        ant.LNBPowerStatus = Valore(cbPower, ant.LNBPowerStatus)
-        ant.ToneburstStatus = Valore(cbToneburst, ant.ToneburstStatus)
-        ant.DiSEqC10Status = Valore(cbDiseqc10, ant.DiSEqC10Status)
-        ant.DiSEqC11Status = Valore(cbDiseqc11, ant.DiSEqC11Status)
-        ant.MotorStatus = Valore(cbMotor, ant.MotorStatus)
+        ant.K22Status = ValoreCombo(cbK22, ant.K22Status)
+        ant.LNBPowerStatus = ValoreCombo(cbPower, ant.LNBPowerStatus)
+        ant.ToneburstStatus = ValoreCombo(cbToneburst, ant.ToneburstStatus)
+        ant.DiSEqC10Status = ValoreCombo(cbDiseqc10, ant.DiSEqC10Status)
+        ant.DiSEqC11Status = ValoreCombo(cbDiseqc11, ant.DiSEqC11Status)
+        ant.MotorStatus = ValoreCombo(cbMotor, ant.MotorStatus)
         FastObjectListView1.Refresh()
     End Sub
 

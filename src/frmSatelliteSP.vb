@@ -25,16 +25,6 @@ Public Class frmSatelliteSP
         FastObjectListView1.SelectedIndex = 0
     End Sub
 
-    Private Sub CaricaCombo(ByVal cb As ComboBox, ByVal tabella As Hashtable)
-        ' A list, not the query itself: Mono's BindingSource resets the enumerator it is given,
-        ' which a query does not allow.
-        Dim bs As New BindingSource
-        bs.DataSource = (From tbapp In tabella Order By tbapp.key).ToList()
-        cb.DataSource = bs
-        cb.DisplayMember = "Value"
-        cb.ValueMember = "Key"
-    End Sub
-
     Public Function displayPosSat(ByVal pos As Integer) As String
         If pos < 0 Then
             Return (pos / -10).ToString + " W"
