@@ -46,8 +46,8 @@ Public Class CompareImportTests
         tick.Start()
     End Sub
 
-    ''' <summary>kingofsat.xml is not beside the test runner, so frmImport first says so (msg022):
-    ''' the reply to the import dialog waits until that message is closed.</summary>
+    ''' <summary>Answers the import dialog that the main window's Import opens; it lists the
+    ''' satellites of the kingofsat.xml beside the test runner.</summary>
     Private Shared Sub Importa(reply As Action(Of frmImport))
         StartTests.Answer(Of frmImport)(reply)
     End Sub
