@@ -74,36 +74,12 @@ Public Class frmInputCanaleGI
         InitializeComponent()
         ControlBox = False
         ImpostaLingua()
-        ' Each combo gets its own BindingSource, because combos sharing one would share the
-        ' current position and change selection together. Each gets a list, not the query itself:
-        ' Mono's BindingSource resets the enumerator it is given, which a query does not allow.
-        Dim bs As New BindingSource
-        Dim s = From tbapp In v_Language_GI Order By tbapp.key
-        bs.DataSource = s.ToList()
-        cbLangAudio.DataSource = bs
-        cbLangAudio.DisplayMember = "Value"
-        cbLangAudio.ValueMember = "Key"
-
-        bs = New BindingSource
-        Dim s1 = From tbapp In v_Language_GI Order By tbapp.key
-        bs.DataSource = s1.ToList()
-        cbLangSub.DataSource = bs
-        cbLangSub.DisplayMember = "Value"
-        cbLangSub.ValueMember = "Key"
-
-        bs = New BindingSource
-        Dim s2 = From tbapp In v_TYPEAudio_GI Order By tbapp.key
-        bs.DataSource = s2.ToList()
-        cbTypeAudio.DataSource = bs
-        cbTypeAudio.DisplayMember = "Value"
-        cbTypeAudio.ValueMember = "Key"
-
-        bs = New BindingSource
-        Dim s3 = From tbapp In v_Language_GI Order By tbapp.key
-        bs.DataSource = s3.ToList()
-        cbLangTxt.DataSource = bs
-        cbLangTxt.DisplayMember = "Value"
-        cbLangTxt.ValueMember = "Key"
+        ' CaricaCombo gives each combo its own BindingSource, because combos sharing one would share
+        ' the current position and change selection together.
+        CaricaCombo(cbLangAudio, v_Language_GI)
+        CaricaCombo(cbLangSub, v_Language_GI)
+        CaricaCombo(cbTypeAudio, v_TYPEAudio_GI)
+        CaricaCombo(cbLangTxt, v_Language_GI)
     End Sub
 
     Public Sub ImpostaLingua()
