@@ -62,13 +62,14 @@ Public Class frmSalvaFile
             ' Walks down one path part at a time, selecting the matching node. It stops at the
             ' first part that is not found, so the deepest folder that was found stays selected.
             For i = 1 To arr.Length - 1
+                ' wparent steps down through the child at index x, the node picked on the previous
+                ' pass. It starts at the TreeView itself, so the first step lands on the root (x =
+                ' 0). Each part is sought among that node's children only, so a folder of the same
+                ' name elsewhere in the loaded tree is not taken.
+                wparent = wparent.Nodes(x)
                 TreeView1.SelectedNode = GetNode(arr(i), wparent.Nodes)
                 If TreeView1.SelectedNode Is Nothing Then Exit For
                 TreeView1.Select()
-                ' wparent steps down through the child at index x, the node picked on the previous
-                ' pass. It starts at the TreeView itself, so the first step lands on the root (x =
-                ' 0).
-                wparent = wparent.Nodes(x)
                 ' Expanding fires BeforeExpand, which swaps the "*" placeholder for the real
                 ' subfolders, so the next part can be found. The last part is selected but not
                 ' expanded.
@@ -257,10 +258,10 @@ ByVal parentCollection As TreeNodeCollection) As TreeNode
         Dim wparent As Object = TreeView1
         Dim x As Integer = 0
         For i = 1 To arr.Length - 1
+            wparent = wparent.Nodes(x)
             TreeView1.SelectedNode = GetNode(arr(i), wparent.Nodes)
             If TreeView1.SelectedNode Is Nothing Then Exit For
             TreeView1.Select()
-            wparent = wparent.Nodes(x)
             wparent.Nodes(TreeView1.SelectedNode.Index).Expand()
             x = TreeView1.SelectedNode.Index
 

@@ -61,6 +61,10 @@ Public Class frmCaricaFile
         ' expose Nodes.
         Dim tmp As Object = Me.TreeView1
         For i As Integer = 1 To dirs.Length - 1
+            ' idx is the index of the node selected in the previous step; on the first pass it is
+            ' 0, the root node. Each name is sought among that node's children only, so a folder
+            ' of the same name elsewhere in the loaded tree is not taken.
+            tmp = tmp.Nodes.Item(idx)
             ' Setting SelectedNode raises BeforeSelect, so each step along the path updates
             ' currNode, the registry value and the Apri state.
             TreeView1.SelectedNode = GetNode(dirs(i), tmp.Nodes)
@@ -68,9 +72,6 @@ Public Class frmCaricaFile
                 Exit For
             Else
                 TreeView1.Select()
-                ' idx is the index of the node selected in the previous step; on the first pass it
-                ' is 0, the root node.
-                tmp = tmp.Nodes.Item(idx)
                 ' Every folder on the path is expanded except the last one.
                 If i <> dirs.Length - 1 Then
                     tmp.Nodes.Item(TreeView1.SelectedNode.Index).Expand()
@@ -215,12 +216,12 @@ Public Class frmCaricaFile
         AvailableDirs = New TreeNode
         Dim tmp As Object = Me.TreeView1
         For i As Integer = 1 To dirs.Length - 1
+            tmp = tmp.Nodes.Item(idx)
             TreeView1.SelectedNode = GetNode(dirs(i), tmp.Nodes)
             If (TreeView1.SelectedNode Is Nothing) Then
                 Exit For
             Else
                 TreeView1.Select()
-                tmp = tmp.Nodes.Item(idx)
                 tmp.Nodes.Item(TreeView1.SelectedNode.Index).Expand()
                 idx = TreeView1.SelectedNode.Index
             End If

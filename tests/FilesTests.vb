@@ -120,16 +120,23 @@ Public Class FilesTests
         Assert.Equal(Canali & "Favourites (TV):Rai 1,Favourites (TV):Das Erste,Favourites (Radio):Bayern 3", Liste())
     End Sub
 
-    ''' <summary>A folder remembered as a Linux path is found in the tree and selected, and Apri is
-    ''' enabled because it holds lamedb.</summary>
+    ''' <summary>A folder remembered as a Linux path is found in both trees and selected, also when it
+    ''' is named as its parent, and Apri is enabled because it holds lamedb.</summary>
     <Fact>
-    Public Sub OpenDialogReachesTheRememberedFolder()
+    Public Sub OpenAndSaveDialogsReachTheRememberedFolder()
         c_settings = 0
-        Registry.CurrentUser.OpenSubKey("DogSettings", True).SetValue("Filepath", Campione("enigma2").TrimEnd("/"c))
+        Dim cartella = Path.Combine(CartellaVuota(), "enigma2", "enigma2")
+        Directory.CreateDirectory(cartella)
+        File.Copy(Campione("enigma2") & "lamedb", Path.Combine(cartella, "lamedb"))
+        Registry.CurrentUser.OpenSubKey("DogSettings", True).SetValue("Filepath", cartella)
         Using d As New frmCaricaFile
             d.Show()
-            Assert.Equal("enigma2", d.TreeView1.SelectedNode.Text)
+            Assert.Equal("enigma2", d.TreeView1.SelectedNode.Parent.Text)
             Assert.True(d.btSalva.Enabled)
+        End Using
+        Using d As New frmSalvaFile
+            d.Show()
+            Assert.Equal("enigma2", d.TreeView1.SelectedNode.Parent.Text)
         End Using
     End Sub
 
