@@ -53,9 +53,7 @@ Public Class CompareImportTests
     End Sub
 
     Private Shared Function Temp(name As String) As String
-        Dim d = Path.Combine(Path.GetTempPath(), "dogsettings-cmpimp-" & Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(d)
-        Return Path.Combine(d, name)
+        Return FilesTests.CartellaVuota() & name
     End Function
 
     <Fact>

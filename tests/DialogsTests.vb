@@ -10,12 +10,6 @@ Public Class DialogsTests
         Return Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "data", "dlg", cartella) & Path.DirectorySeparatorChar
     End Function
 
-    Private Shared Function NuovaCartella() As String
-        Dim p = Path.Combine(Path.GetTempPath(), "dlgtest-" & Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(p)
-        Return p
-    End Function
-
     Public Sub New()
         StartTests.MainWindow()
     End Sub
@@ -33,7 +27,7 @@ Public Class DialogsTests
         End Using
 
         w_tb_spSatellite = New List(Of sp_Satellite)(tb_spSatellite)
-        Dim cartella = NuovaCartella()
+        Dim cartella = FilesTests.CartellaVuota()
         WriteSatXML(cartella, 4)
         Dim doc As New XmlDocument
         doc.Load(Path.Combine(cartella, "sat.xml"))
@@ -64,7 +58,7 @@ Public Class DialogsTests
         End Using
 
         w_tb_antenna_st = New List(Of antenna_st)(tb_antenna_st)
-        Dim cartella = NuovaCartella()
+        Dim cartella = FilesTests.CartellaVuota()
         WriteANTENNA_LIST(cartella)
         Dim b = File.ReadAllBytes(Path.Combine(cartella, "antenna_list.dat"))
         ' The 36-byte header, then 32 bytes per antenna: type at 8, frequency at 12, DiSEqC at 19.
@@ -97,7 +91,7 @@ Public Class DialogsTests
         End Using
 
         w_tb_gi_AntennaConfig = New List(Of gi_AntennaConfig)(tb_gi_AntennaConfig)
-        Dim cartella = NuovaCartella()
+        Dim cartella = FilesTests.CartellaVuota()
         Directory.CreateDirectory(Path.Combine(cartella, "hdtv", "TransUsing"))
         Write_ANTENNACONFIG(cartella)
         Dim righe = File.ReadAllLines(Path.Combine(cartella, "hdtv", "TransUsing", "AnntennaConfig.ini"))
@@ -150,7 +144,7 @@ Public Class DialogsTests
         w_tb_DCIDBProgramNode_V_S = New List(Of DCIDBProgramNode_V_S)(tb_DCIDBProgramNode_V_S)
         w_tb_ProgramDataBaseHeader = New List(Of ProgramDataBaseHeader)(tb_ProgramDataBaseHeader)
         AdeguaTabelle_GI()
-        Dim cartella = NuovaCartella()
+        Dim cartella = FilesTests.CartellaVuota()
         Directory.CreateDirectory(Path.Combine(cartella, "hdtv"))
         Write_Program(cartella)
         Read_PROGRAM(Path.Combine(cartella, "hdtv", "program.db"))

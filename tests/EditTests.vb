@@ -105,8 +105,7 @@ Public Class EditTests
         f.ONBloccaParentalPreferiti.PerformClick()
         Assert.True(tabella2.Single(Function(c) c.NomeCanale = "Canale Tre").lock)
         Assert.True(tabella3.Where(Function(p) p.NomeCanale = "Canale Tre").All(Function(p) p.lock))
-        Dim folder = Path.Combine(Path.GetTempPath(), "dogsettings-edit") & Path.DirectorySeparatorChar
-        Directory.CreateDirectory(folder)
+        Dim folder = FilesTests.CartellaVuota()
         w_tabella2 = New List(Of Trasponder_Service)(tabella2)
         WriteBlacklist(folder)
         Assert.Contains(":3:13E:820000:", File.ReadAllText(folder & "blacklist"), StringComparison.OrdinalIgnoreCase)

@@ -26,7 +26,8 @@ Public Class FilesTests
         Return d
     End Function
 
-    Private Shared Function CartellaVuota() As String
+    ''' <summary>A new empty folder in the temporary folder, with a separator at its end.</summary>
+    Friend Shared Function CartellaVuota() As String
         Dim d As String = Path.Combine(Path.GetTempPath(), "dogfiles-" & Guid.NewGuid.ToString("N"))
         Directory.CreateDirectory(d)
         Return d & Path.DirectorySeparatorChar
