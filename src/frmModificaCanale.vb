@@ -192,12 +192,14 @@ Public Class frmModificaCanale
             Canale.SFlags = Canale.SFlags And Not 2
         End If
 
+        Canale.bNoPMT = chkNoPMT.Checked
         If chkNoPMT.Checked = True Then
             Canale.SFlags = Canale.SFlags Or 4
         Else
             Canale.SFlags = Canale.SFlags And Not 4
         End If
 
+        Canale.bNoSDT = chkNoDVB.Checked
         If chkNoDVB.Checked = True Then
             Canale.SFlags = Canale.SFlags Or 1
         Else
@@ -206,9 +208,6 @@ Public Class frmModificaCanale
 
         ' Aggiorna il canale sulla Tabella3
         Dim canale3 As Preferiti
-        ' From here on w_id holds the row index in tabella2, not the channel ID, so the favourites
-        ' are selected by position.
-        w_id = posID
         Dim lista3 As List(Of Preferiti) = tabella3.FindAll(AddressOf Select_tabella3_id)
         For Each canale3 In lista3
             canale3.NomeCanale = txtNomeCanale.Text
