@@ -318,8 +318,8 @@ Partial Public Class DogSettings
 
 
     ''' <summary>
-    ''' No PMT (bit &amp;H4) changes Flag on all favourites of the channel and SFlags in tabella2
-    ''' only. az_Flag and tb_channel_st are left unchanged.
+    ''' No PMT (bit &amp;H4) changes Flag on all favourites of the channel, and SFlags and bNoPMT
+    ''' in tabella2. az_Flag and tb_channel_st are left unchanged.
     ''' </summary>
     Private Sub OnOffNoPMTCanale_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ONNoPMTCanale.Click, OFFNoPMTCanale.Click
         Dim riga As Object
@@ -336,12 +336,14 @@ Partial Public Class DogSettings
                 Next
                 indice = tabella2.FindIndex(AddressOf Select_Tabella2_id)
                 tabella2(indice).SFlags = tabella2(indice).SFlags Or &H4
+                tabella2(indice).bNoPMT = True
             Else
                 For Each npref In ListaW2
                     npref.Flag = npref.Flag And Not &H4
                 Next
                 indice = tabella2.FindIndex(AddressOf Select_Tabella2_id)
                 tabella2(indice).SFlags = tabella2(indice).SFlags And Not &H4
+                tabella2(indice).bNoPMT = False
             End If
         Next
         olvCanaliPreferiti.Refresh()
@@ -349,8 +351,8 @@ Partial Public Class DogSettings
     End Sub
 
     ''' <summary>
-    ''' No DVB (bit &amp;H1) follows the same rule as No PMT: Flag on the favourites and SFlags in
-    ''' tabella2 only.
+    ''' No DVB (bit &amp;H1) follows the same rule as No PMT: Flag on the favourites, and SFlags and
+    ''' bNoSDT in tabella2.
     ''' </summary>
     Private Sub OnOffNoDVBCanale_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ONNoDVBCanale.Click, OFFNoDVBCanale.Click
         Dim riga As Object
@@ -367,12 +369,14 @@ Partial Public Class DogSettings
                 Next
                 indice = tabella2.FindIndex(AddressOf Select_Tabella2_id)
                 tabella2(indice).SFlags = tabella2(indice).SFlags Or &H1
+                tabella2(indice).bNoSDT = True
             Else
                 For Each npref In ListaW2
                     npref.Flag = npref.Flag And Not &H1
                 Next
                 indice = tabella2.FindIndex(AddressOf Select_Tabella2_id)
                 tabella2(indice).SFlags = tabella2(indice).SFlags And Not &H1
+                tabella2(indice).bNoSDT = False
             End If
         Next
         olvCanaliPreferiti.Refresh()
