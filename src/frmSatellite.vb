@@ -150,7 +150,7 @@ Public Class frmSatellite
             Dim satPos As Long = riga.position
 
             ' Deleting a satellite removes all its transponder rows and every tabella2 entry at
-            ' that position.
+            ' that position, with the favourites of those channels.
             Dim elimina1 = From val In tabella1 Where val.position = satPos
             ' elimina1 is a query over tabella1 and is re-run each time it is indexed. Each
             ' removal shrinks its result by one. Walking from the end keeps index i valid: with 3
@@ -161,7 +161,9 @@ Public Class frmSatellite
 
             Dim elimina2 = From val In tabella2 Where val.satPos = satPos
             For i As Integer = elimina2.Count - 1 To 0 Step -1
-                tabella2.Remove(elimina2(i))
+                Dim canale = elimina2(i)
+                tabella3.RemoveAll(Function(x) x.id = canale.id)
+                tabella2.Remove(canale)
             Next
 
         Next
@@ -180,8 +182,8 @@ Public Class frmSatellite
     Private Sub InserisciToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InserisciToolStripMenuItem.Click
 
         Dim nuovoTB1 As New Satelliti
-        ' The new id is the element count before the Add.
-        nuovoTB1.id = tabella1.Count
+        ' The new id is one above the highest, so it repeats none left after a delete.
+        nuovoTB1.id = tabella1.Select(Function(x) x.id).DefaultIfEmpty().Max + 1
         nuovoTB1.position = 0
         nuovoTB1.SatName = "New"
         nuovoTB1.flags = 0
@@ -229,13 +231,15 @@ Public Class frmSatellite
             tabella1.Remove(elimina11(0))
 
             ' tabella2 entries are matched to the transponder by frequency, position and symbol
-            ' rate.
+            ' rate, and go with their favourites.
             Dim elimina12 = From val In tabella2 Where val.frequency = frequency _
                                  And val.satPos = position _
                                  And val.SymRate = symrate
 
             For i As Integer = elimina12.Count - 1 To 0 Step -1
-                tabella2.Remove(elimina12(i))
+                Dim canale = elimina12(i)
+                tabella3.RemoveAll(Function(x) x.id = canale.id)
+                tabella2.Remove(canale)
             Next
 
         Next
@@ -260,7 +264,7 @@ Public Class frmSatellite
 
             Dim nuovoTB1 As New Satelliti
             nuovoTB1.position = nuovoSat(0).position
-            nuovoTB1.id = tabella1.Count
+            nuovoTB1.id = tabella1.Select(Function(x) x.id).Max + 1
             nuovoTB1.SatName = nuovoSat(0).SatName
             ' Copying name, position and flags keeps the new row under the same satellite after
             ' Distinct.

@@ -59,9 +59,8 @@ Public Class frmSatelliteMod2
         cbSystem.DataSource = bs_System
 
         With b_riga
-            ' pos is kept so the save writes back to the same tabella1 slot; id must therefore be
-            ' a valid index into tabella1.
-            pos = .id
+            ' pos is kept so the save writes back to the tabella1 row with this id.
+            pos = tabella1.FindIndex(Function(x) x.id = .id)
 
             txtfrequenza.Text = .frequency
 
