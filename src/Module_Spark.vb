@@ -528,6 +528,8 @@ Module Module_Spark
                         n1_service.satPos = w_tabella1(w_found).position
                         n1_service.Polarization = w_tabella1(w_found).polarization
                         n1_service.Inversion = w_tabella1(w_found).inversion
+                        n1_service.System = w_tabella1(w_found).system
+                        n1_service.Modulation = w_tabella1(w_found).modulation
                         n1_service.NID = w_tabella1(w_found).sp_NID
                         n1_service.TID = w_tabella1(w_found).sp_TID
                         ' calcola namespace per importazione
@@ -720,6 +722,8 @@ Module Module_Spark
                         n1_service.satPos = w_tabella1(w_posErrore).position
                         n1_service.Polarization = w_tabella1(w_posErrore).polarization
                         n1_service.Inversion = w_tabella1(w_posErrore).inversion
+                        n1_service.System = w_tabella1(w_posErrore).system
+                        n1_service.Modulation = w_tabella1(w_posErrore).modulation
                         n1_service.NID = w_tabella1(w_posErrore).sp_NID
                         n1_service.TID = w_tabella1(w_posErrore).sp_TID
                         ' calcola namespace per importazione
