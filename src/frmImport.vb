@@ -556,6 +556,8 @@ Public Class frmImport
             Dim receiveStream As Stream = response.GetResponseStream
             Dim readStream As New StreamReader(receiveStream)
             sResponse = readStream.ReadToEnd
+            readStream.Close()
+            response.Close()
 
             Return sResponse
         Catch
