@@ -158,9 +158,6 @@ Public Class frmCaricaFile
                 btSalva.Enabled = False
             End If
 
-
-            currNode = Replace(Replace(e.Node.FullPath, "/", "\"), "\\", "\")
-            TreeView1.SelectedNode = TreeView1.Nodes(currNode)
             TreeView1.Select()
         Catch
         End Try
