@@ -154,6 +154,10 @@ Partial Public Class DogSettings
 
         SuspendLayout()
 
+        ' Mono sizes a ToolStripTextBox by its text, which leaves an empty one 0 pixels wide, so the
+        ' width the designer gives both boxes is kept as their least.
+        txtCerca.TextBox.MinimumSize = New Size(150, 0)
+        txtFiltro.TextBox.MinimumSize = txtCerca.TextBox.MinimumSize
         Dim host As New ToolStripControlHost(ToolStrip5)
         Dim host2 As New ToolStripControlHost(ToolStrip6)
         StatusStrip1.Items.Add(host)
