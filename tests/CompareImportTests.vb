@@ -117,21 +117,55 @@ Public Class CompareImportTests
         Assert.Equal(2, tabella3(1).id)
     End Sub
 
-    <Fact>
-    Public Sub KingOfSatPageGivesTranspondersAndChannelsExportedAndLoaded()
+    ''' <summary>Starts the server on a free local port; it serves the pages in data/cmpimp/web as
+    ''' often as they are asked for, and gives its address.</summary>
+    Private Shared Function Sito(server As HttpListener) As String
         Dim probe As New Sockets.TcpListener(IPAddress.Loopback, 0)
         probe.Start()
         Dim url = "http://127.0.0.1:" & CType(probe.LocalEndpoint, IPEndPoint).Port & "/"
         probe.Stop()
-        Dim server As New HttpListener
         server.Prefixes.Add(url)
         server.Start()
-        server.BeginGetContext(Sub(ar)
-                                   Dim ctx = server.EndGetContext(ar)
-                                   Dim page = File.ReadAllBytes(Path.Combine(Dati, "web", "pos-13E.php"))
-                                   ctx.Response.OutputStream.Write(page, 0, page.Length)
-                                   ctx.Response.Close()
-                               End Sub, Nothing)
+        Dim pagina As AsyncCallback = Nothing
+        pagina = Sub(ar)
+                     ' The wait that is left when the test closes the server ends in an exception.
+                     Try
+                         Dim ctx = server.EndGetContext(ar)
+                         server.BeginGetContext(pagina, Nothing)
+                         Dim page = File.ReadAllBytes(Path.Combine(Dati, "web", ctx.Request.Url.Segments.Last()))
+                         ctx.Response.ContentLength64 = page.Length
+                         ctx.Response.OutputStream.Write(page, 0, page.Length)
+                         ctx.Response.Close()
+                     Catch
+                     End Try
+                 End Sub
+        server.BeginGetContext(pagina, Nothing)
+        Return url
+    End Function
+
+    ''' <summary>The pages of three satellites come from one server, one after another.</summary>
+    <Fact>
+    Public Sub PagesOfSeveralSatellitesComeFromOneServer()
+        Dim server As New HttpListener
+        Dim url = Sito(server)
+        Dim conti As New List(Of Integer)
+        Importa(Sub(d)
+                    For Each pagina In {"pos-19.2E.php", "pos-19.2E.php", "pos-13E.php"}
+                        Dim tv, radio, dati As Integer
+                        d.EstrazioneDatiKing(url & pagina, tv, radio, dati, 0, "")
+                        conti.Add(tv)
+                    Next
+                    d.btChiudi.PerformClick()
+                End Sub)
+        f.btImport.PerformClick()
+        server.Close()
+        Assert.Equal({1, 1, 3}, conti)
+    End Sub
+
+    <Fact>
+    Public Sub KingOfSatPageGivesTranspondersAndChannelsExportedAndLoaded()
+        Dim server As New HttpListener
+        Dim url = Sito(server)
         Dim csv = Temp("king.csv")
         Dim conti As Integer() = Nothing
         Importa(Sub(d)

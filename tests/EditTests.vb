@@ -111,20 +111,44 @@ Public Class EditTests
         Assert.Contains(":3:13E:820000:", File.ReadAllText(folder & "blacklist"), StringComparison.OrdinalIgnoreCase)
     End Sub
 
+    ''' <summary>After a delete, a channel's row and its id differ: the favourites renamed are
+    ''' those of the edited channel.</summary>
     <Fact>
     Public Sub ChannelEditRenamesTheChannelAndItsFavourites()
-        f.olvCanali.SelectedIndex = 2
+        f.olvCanali.SelectedIndex = 0
+        Confirm()
+        f.CancellaCanale.PerformClick()
+        f.olvCanali.SelectedIndex = 1
         StartTests.Answer(Of frmModificaCanale)(Sub(d)
                                                     d.txtNomeCanale.Text = "Tre HD"
                                                     d.chkHD.Checked = True
+                                                    d.chkNoPMT.Checked = True
                                                     d.btSalva.PerformClick()
                                                 End Sub)
         f.ModificaCanale.PerformClick()
         Assert.True(f.Enabled)
-        Assert.Equal({"Canale Uno", "Radio Due", "Tre HD"}, Names(f.olvCanali))
-        Assert.Equal(25, tabella2(2).type)
+        Assert.Equal({"Radio Due", "Tre HD"}, Names(f.olvCanali))
+        Assert.Equal({25, 4}, {tabella2(1).type, tabella2(1).SFlags})
+        Assert.True(tabella2(1).bNoPMT)
         f.olvBouquet.SelectedIndex = 1
         Assert.Equal({"", "Tre HD"}, Names(f.olvCanaliPreferiti))
+        Assert.Equal("Radio Due", tabella3.Single(Function(p) p.id = tabella2(0).id).NomeCanale)
+    End Sub
+
+    ''' <summary>No PMT and No DVB from the channel list, set and cleared, reach the flags of the
+    ''' saved lamedb.</summary>
+    <Fact>
+    Public Sub NoPMTAndNoDVBReachTheSavedLamedb()
+        f.olvCanali.SelectedIndex = 2
+        f.ONNoPMTCanale.PerformClick()
+        f.ONNoDVBCanale.PerformClick()
+        Dim folder = FilesTests.CartellaVuota()
+        Dim flags = Function() File.ReadAllLines(folder & "lamedb").SkipWhile(Function(r) r <> "Canale Tre").ElementAt(1)
+        FilesTests.Salva(0, folder)
+        Assert.Contains("f:0005", flags())
+        f.OFFNoPMTCanale.PerformClick()
+        FilesTests.Salva(0, folder)
+        Assert.Contains("f:0001", flags())
     End Sub
 
     <Fact>
@@ -150,6 +174,8 @@ Public Class EditTests
     <Fact>
     Public Sub SearchMovesToTheNextMatchAndFilterKeepsMatches()
         f.CercaCanale.PerformClick()
+        ' Both boxes keep their designer width when empty.
+        Assert.Equal({150, 150}, {f.txtCerca.Width, f.txtFiltro.Width})
         f.txtCerca.Text = "canale"
         f.btCercaAvanti.PerformClick()
         Assert.Equal(2, f.olvCanali.SelectedIndex)

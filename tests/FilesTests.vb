@@ -55,7 +55,7 @@ Public Class FilesTests
         StartTests.MainWindow().btApri.PerformClick()
     End Sub
 
-    Private Shared Sub Salva(fmt As Integer, dir As String)
+    Friend Shared Sub Salva(fmt As Integer, dir As String)
         StartTests.Answer(Of frmSalvaFile)(Sub(d) Scegli(d.cbSettings, d.TreeView1, d.btSalva, fmt, dir))
         StartTests.MainWindow().btSalva.PerformClick()
     End Sub
@@ -102,6 +102,18 @@ Public Class FilesTests
         Assert.Equal({"Rai 1", "Das Erste", "Bayern 3"}, tabella3.Where(Function(p) p.id <> -1).Select(Function(p) p.NomeCanale))
     End Sub
 
+    ''' <summary>Spark saved as Aztrino keeps the FEC of sat.xml (3 and 4): the channels take the
+    ''' system and modulation of their transponder with the rest of its tuning.</summary>
+    <Fact>
+    Public Sub SparkSavedAsAztrinoKeepsTheFec()
+        Apri(4, Campione("spark"))
+        Dim dest = CartellaVuota()
+        StartTests.Answer(Of frmAggiornaPID)(Sub(d) d.btChiudi.PerformClick())
+        Salva(2, dest)
+        Dim servizi = File.ReadAllText(dest & "services.xml")
+        Assert.Equal({True, True}, {servizi.Contains("fec=""3"""), servizi.Contains("fec=""4""")})
+    End Sub
+
     ''' <summary>Converted to AzBox (NO PID in frmAggiornaPID), with the program started from another
     ''' folder: the DVB-T network comes from the DVBTa.dat shipped beside the program.</summary>
     <Fact>
@@ -138,6 +150,26 @@ Public Class FilesTests
         Using d As New frmSalvaFile
             d.Show()
             Assert.Equal("enigma2", d.TreeView1.SelectedNode.Parent.Text)
+        End Using
+    End Sub
+
+    ''' <summary>A click on a folder in the tree selects it, with Apri enabled.</summary>
+    <Fact>
+    Public Sub ClickSelectsAFolder()
+        c_settings = 0
+        Dim padre = CartellaVuota()
+        Directory.CreateDirectory(padre & "e2")
+        File.Copy(Campione("enigma2") & "lamedb", padre & "e2" & Path.DirectorySeparatorChar & "lamedb")
+        Registry.CurrentUser.OpenSubKey("DogSettings", True).SetValue("Filepath", padre.TrimEnd("/"c))
+        Using d As New frmCaricaFile
+            d.Show()
+            d.TreeView1.SelectedNode.Expand()
+            Dim punto = d.TreeView1.SelectedNode.Nodes(0).Bounds.Location + New Drawing.Size(3, 3)
+            For Each evento In {"OnMouseDown", "OnMouseUp"}
+                GetType(Control).GetMethod(evento, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(d.TreeView1, {New MouseEventArgs(MouseButtons.Left, 1, punto.X, punto.Y, 0)})
+            Next
+            Assert.Equal("e2", d.TreeView1.SelectedNode?.Text)
+            Assert.True(d.btSalva.Enabled)
         End Using
     End Sub
 

@@ -24,23 +24,32 @@ Public Class SatelliteTests
         Assert.Equal("Astra 1", f.FastObjectListView1.Items(0).Text)
         Assert.All(tabella2.Where(Function(c) c.satPos = 192), Sub(c) Assert.Equal("Astra 1", c.NomeSatellite))
 
-        f.FastObjectListView2.SelectedIndex = 1
-        StartTests.Answer(Of frmSatelliteMod2)(Sub(d)
-                                                   d.txtfrequenza.Text = "10745000"
-                                                   d.btSalva.PerformClick()
-                                                   d.btChiudi.PerformClick()
-                                               End Sub)
-        f.ToolStripMenuItem1.PerformClick()
-        Assert.Equal({"11778000", "10745000"}, Column(f.FastObjectListView2, 0))
+        ' After a delete, a transponder's id is no longer its row: the edits change the rows
+        ' selected, also a new one, and the channels and favourites of the deleted one go.
+        f.FastObjectListView2.SelectedIndex = 0
+        f.ToolStripMenuItem2.PerformClick()
+        Assert.DoesNotContain(tabella3, Function(p) p.NomeCanale = "Canale Uno")
+        f.ToolStripMenuItem3.PerformClick()
+        For Each riga In {0, 1}
+            f.FastObjectListView2.SelectedIndex = riga
+            StartTests.Answer(Of frmSatelliteMod2)(Sub(d)
+                                                       d.txtfrequenza.Text = "1074" & riga & "000"
+                                                       d.btSalva.PerformClick()
+                                                       d.btChiudi.PerformClick()
+                                                   End Sub)
+            f.ToolStripMenuItem1.PerformClick()
+        Next
+        Assert.Equal({"10740000", "10741000"}, Column(f.FastObjectListView2, 0))
+        Assert.Equal(11034000, tabella1.Single(Function(t) t.position = 130).frequency)
 
         f.InserisciToolStripMenuItem.PerformClick()
         Assert.Contains("New", Column(f.FastObjectListView1, 0))
 
-        f.FastObjectListView2.SelectedIndex = 0
-        f.ToolStripMenuItem2.PerformClick()
+        f.FastObjectListView1.SelectedIndex = 1
+        f.CancellaToolStripMenuItem.PerformClick()
         f.btChiudi.PerformClick()
-        Assert.Equal({"Radio Due", "Canale Tre"}, (From i As ListViewItem In main.olvCanali.Items Select i.Text).ToArray())
-        Assert.Equal({"Film", "News"}, (From i As ListViewItem In main.olvBouquet.Items Select i.Text).ToArray())
+        Assert.Equal({"Radio Due"}, (From i As ListViewItem In main.olvCanali.Items Select i.Text).ToArray())
+        Assert.Equal({"Radio Due"}, tabella3.Where(Function(p) p.id <> -1).Select(Function(p) p.NomeCanale).Distinct())
     End Sub
 
 End Class

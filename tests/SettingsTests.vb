@@ -11,6 +11,8 @@ Public Class SettingsTests
         Dim oldDefault = root.GetValue("Default")
         Dim f As New frmSettaggi()
         f.Show()
+        ' The profile strip's three buttons fit in the panel that holds it.
+        Assert.InRange(f.btDefault.Owner.Top + f.btDefault.Bounds.Bottom, 0, f.btDefault.Owner.Parent.ClientSize.Height)
         Dim before = f.lstProfili.Items.Count
         f.btAddProfilo.PerformClick()
         Assert.Equal(before + 1, f.lstProfili.Items.Count)
