@@ -49,6 +49,7 @@ Public Class SatelliteTests
         f.CancellaToolStripMenuItem.PerformClick()
         f.btChiudi.PerformClick()
         Assert.Equal({"Radio Due"}, (From i As ListViewItem In main.olvCanali.Items Select i.Text).ToArray())
+        Assert.Equal({"Film", "News"}, (From i As ListViewItem In main.olvBouquet.Items Select i.Text).ToArray())
         Assert.Equal({"Radio Due"}, tabella3.Where(Function(p) p.id <> -1).Select(Function(p) p.NomeCanale).Distinct())
     End Sub
 
