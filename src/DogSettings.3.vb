@@ -115,6 +115,7 @@ Partial Public Class DogSettings
             offset = 0
             idrowToPos = e.DropTargetIndex
             For Each Bouquet In b_riga
+                If Bouquet.idBouquet = e.TargetModel.idbouquet Then Continue For
                 w_idBouquet = Bouquet.idBouquet
                 ' Bouquet order comes from row order in tabella3, so moving a bouquet means
                 ' cutting all its rows and inserting them next to the target's rows.
@@ -127,7 +128,7 @@ Partial Public Class DogSettings
                 Else
                     w_idBouquet = e.TargetModel.idbouquet
                     n = tabella3.FindLastIndex(AddressOf Select_tabella3_idBouquet) + 1 + offset
-                    offset = offset + 1
+                    offset = offset + q_Preferiti.Count
                     tabella3.InsertRange(n, q_Preferiti)
                 End If
             Next
@@ -149,7 +150,7 @@ Partial Public Class DogSettings
             Exit Sub
         End If
 
-        If s_Setting_Corrente = 3 Then
+        If s_Setting_Corrente = 3 And e.SourceListView.Name <> olvCanaliPreferiti.Name Then
             Dim Selezionati As Integer = olvCanali.SelectedObjects.Count
             Dim EsistentiGuide As Integer = olvCanaliPreferiti.Items.Count
 
@@ -163,7 +164,7 @@ Partial Public Class DogSettings
             End If
         End If
 
-        If s_Setting_Corrente = 4 Then
+        If s_Setting_Corrente = 4 And e.SourceListView.Name <> olvCanaliPreferiti.Name Then
             Dim Selezionati As Integer = olvCanali.SelectedObjects.Count
             Dim EsistentiGuide As Integer = olvCanaliPreferiti.Items.Count
 
@@ -175,7 +176,7 @@ Partial Public Class DogSettings
             End If
         End If
 
-        If s_Setting_Corrente = 5 Then
+        If s_Setting_Corrente = 5 And e.SourceListView.Name <> olvCanaliPreferiti.Name Then
             Dim Selezionati As Integer = olvCanali.SelectedObjects.Count
             Dim EsistentiGuide As Integer = olvCanaliPreferiti.Items.Count
 
@@ -228,8 +229,8 @@ Partial Public Class DogSettings
             b_riga = olvCanaliPreferiti.SelectedObjects
             count = b_riga.count
             For i As Integer = 0 To count - 1
-                ' If the target is one of the moved rows, the drop is ignored.
-                If b_riga(i).idpreferiti = e.TargetModel.idpreferiti Then
+                ' If there is no target row, or the target is one of the moved rows, the drop is ignored.
+                If e.TargetModel Is Nothing OrElse b_riga(i).idpreferiti = e.TargetModel.idpreferiti Then
                     olvBouquet.Refresh()
                     e.Handled = True
                     Exit Sub
@@ -276,7 +277,7 @@ Partial Public Class DogSettings
                 If e.DropTargetLocation <> BrightIdeasSoftware.DropTargetLocation.BelowItem Then
                     If e.DropTargetLocation = BrightIdeasSoftware.DropTargetLocation.Background Then
                         w_idBouquet = x_riga.idBouquet
-                        npos = tabella3.FindIndex(AddressOf Select_tabella3_idBouquet) + sender.items.count + 1
+                        npos = tabella3.FindIndex(AddressOf Select_tabella3_idBouquet) + sender.items.count
                     Else
                         w_idPreferiti = e.TargetModel.idpreferiti
                         npos = tabella3.FindIndex(AddressOf Select_Tabella3_idPreferiti)
