@@ -131,9 +131,9 @@ Partial Public Class DogSettings
     Private Sub IncollaCanalePreferiti_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles IncollaCanalePreferiti.Click
         Dim riga As Object, pref_riga As Preferiti, indice As Integer, indicex2 As Integer, npos As Integer, t As Integer
         If s_Setting_Corrente = 3 Then
-            ' With setting 3 the paste is refused when the list's rows plus its selected rows
+            ' With setting 3 the paste is refused when the list's rows plus the buffered rows
             ' exceed 200. The message is msg037 with XXX replaced by 200.
-            If (olvCanaliPreferiti.Items.Count + olvCanaliPreferiti.SelectedObjects.Count) > 200 Then
+            If (olvCanaliPreferiti.Items.Count + buffer_riga.Count) > 200 Then
                 frmMessaggio.Testo = Replace(msg037, "XXX", (200).ToString) & Chr(10)
                 frmMessaggio.Tipo = "Display"
                 frmMessaggio.Icona = 5
