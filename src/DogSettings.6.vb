@@ -305,7 +305,7 @@ Partial Public Class DogSettings
 
         ' The step moves one row past the last hit so a repeated search finds the next match; it
         ' stops at the last row, e.g. with 10 rows SerachRow never passes 9.
-        If SerachRow < (griglia.Items.Count - 1) Then
+        If SerachRow < (griglia.Items.Count - 1) AndAlso griglia.SelectedIndex = SerachRow Then
             SerachRow = SerachRow + 1
         End If
         If SerachRow > griglia.Items.Count Then Return

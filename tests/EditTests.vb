@@ -178,6 +178,8 @@ Public Class EditTests
         Assert.Equal({150, 150}, {f.txtCerca.Width, f.txtFiltro.Width})
         f.txtCerca.Text = "canale"
         f.btCercaAvanti.PerformClick()
+        Assert.Equal(0, f.olvCanali.SelectedIndex)
+        f.btCercaAvanti.PerformClick()
         Assert.Equal(2, f.olvCanali.SelectedIndex)
         f.btCercaDietro.PerformClick()
         Assert.Equal(0, f.olvCanali.SelectedIndex)
