@@ -162,10 +162,8 @@ Partial Public Class DogSettings
             End If
             .UpdateProgress("Inizializza", 66)
             Try
-                ' This local regKey hides the form field. CreateSubKey opens the key or creates it
-                ' if it is missing.
-                Dim regKey As Microsoft.Win32.RegistryKey
-                regKey = Registry.CurrentUser.CreateSubKey("DogSettings")
+                ' The form's writable regKey is used: under Mono, closing a second key on the same
+                ' path would close the form's key too.
                 Dim nuova As New frmAggiorna
                 ' The update dialog is shown only when frmAggiorna marks itself with Tag "ON".
                 If nuova.Tag = "ON" Then
