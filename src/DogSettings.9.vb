@@ -83,6 +83,7 @@ Partial Public Class DogSettings
                 frmMessaggio.Tipo = "Display"
                 frmMessaggio.Icona = 5
                 frmMessaggio.ShowDialog()
+                fw.Close()
                 Exit Sub
             End If
 
@@ -94,6 +95,7 @@ Partial Public Class DogSettings
                 frmMessaggio.Tipo = "Display"
                 frmMessaggio.Icona = 5
                 frmMessaggio.ShowDialog()
+                fw.Close()
                 Exit Sub
             End If
             If s_Setting_Corrente = 4 And str_intestazione(0) > 300 Then
@@ -101,6 +103,7 @@ Partial Public Class DogSettings
                 frmMessaggio.Tipo = "Display"
                 frmMessaggio.Icona = 5
                 frmMessaggio.ShowDialog()
+                fw.Close()
                 Exit Sub
             End If
 
@@ -109,6 +112,7 @@ Partial Public Class DogSettings
                 frmMessaggio.Tipo = "Display"
                 frmMessaggio.Icona = 5
                 frmMessaggio.ShowDialog()
+                fw.Close()
                 Exit Sub
             End If
 
@@ -118,6 +122,7 @@ Partial Public Class DogSettings
             frmMessaggio.Tipo = "Display"
             frmMessaggio.Icona = 5
             frmMessaggio.ShowDialog()
+            fw.Close()
             Exit Sub
         End Try
 
@@ -328,8 +333,8 @@ Partial Public Class DogSettings
                     tb3.TypeBouquet = CInt(str_riga(3))
 
                 Else
-                    tb3.az_Flag = CInt(str_riga(43))
-                    tb3.az_Type = CInt(str_riga(44))
+                    tb3.az_Flag = CInt(str_riga(44))
+                    tb3.az_Type = CInt(str_riga(43))
                     tb3.BouquetName = str_riga(2)
                     tb3.bskip = CBool(str_riga(38))
                     tb3.FavoriteType = CInt(str_riga(6))
