@@ -4,6 +4,8 @@ Imports Microsoft.Win32
 Partial Public Class DogSettings
     Inherits Form
 
+    Private ReadOnly fontToolTip As New System.Drawing.Font("Tahoma", 8)
+
 
     ''' <summary>
     ''' Balloon tooltip for the first column only; every other column keeps the list's default
@@ -17,12 +19,12 @@ Partial Public Class DogSettings
 
             Dim wCanale As Trasponder_Service = CType(olvCanali.GetItem(wCellEvent.RowIndex).RowObject, Trasponder_Service)
 
-            e.Font = New System.Drawing.Font("Tahoma", 14)
+            e.Font = fontToolTip
 
             e.Title = wCanale.NomeCanale.ToString
             e.IsBalloon = True
             e.StandardIcon = BrightIdeasSoftware.ToolTipControl.StandardIcons.Info
-            e.Font = New System.Drawing.Font("Tahoma", 8)
+            e.Font = fontToolTip
 
             ' Polarization must be a valid key of v_Polarization_E2, or building this text fails.
             e.Text = _
@@ -122,8 +124,10 @@ Partial Public Class DogSettings
                 If valChiave.GetValue("Settings") = "GIFly" Then
                     regComunE2.SetValue("CodSettings", "6")
                 End If
+                regComunE2.Close()
             End If
 
+            valChiave.Close()
         Next
 
 
