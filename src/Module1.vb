@@ -521,7 +521,7 @@ Module Module1
         v_Tab_LNB_SW1_AZ.Add(CType(3, Object), "Switch D")
 
         ' Keys start at 4, after the four entries (0–3) of v_Tab_LNB_SW1_AZ. The two tables
-        ' together cover 0–18 without overlapping.
+        ' together cover 0–19 without overlapping.
         v_Tab_LNB_SW2_AZ.Add(CType(4, Object), "Switch 1")
         v_Tab_LNB_SW2_AZ.Add(CType(5, Object), "Switch 2")
         v_Tab_LNB_SW2_AZ.Add(CType(6, Object), "Switch 3")
@@ -532,11 +532,12 @@ Module Module1
         v_Tab_LNB_SW2_AZ.Add(CType(11, Object), "Switch 8")
         v_Tab_LNB_SW2_AZ.Add(CType(12, Object), "Switch 9")
         v_Tab_LNB_SW2_AZ.Add(CType(13, Object), "Switch 10")
-        v_Tab_LNB_SW2_AZ.Add(CType(14, Object), "Switch 12")
-        v_Tab_LNB_SW2_AZ.Add(CType(15, Object), "Switch 13")
-        v_Tab_LNB_SW2_AZ.Add(CType(16, Object), "Switch 14")
-        v_Tab_LNB_SW2_AZ.Add(CType(17, Object), "Switch 15")
-        v_Tab_LNB_SW2_AZ.Add(CType(18, Object), "Switch 16")
+        v_Tab_LNB_SW2_AZ.Add(CType(14, Object), "Switch 11")
+        v_Tab_LNB_SW2_AZ.Add(CType(15, Object), "Switch 12")
+        v_Tab_LNB_SW2_AZ.Add(CType(16, Object), "Switch 13")
+        v_Tab_LNB_SW2_AZ.Add(CType(17, Object), "Switch 14")
+        v_Tab_LNB_SW2_AZ.Add(CType(18, Object), "Switch 15")
+        v_Tab_LNB_SW2_AZ.Add(CType(19, Object), "Switch 16")
 
 
         v_Tab_LNB_MOTOR_AZ.Add(CType(0, Object), "OFF")
@@ -1535,11 +1536,12 @@ Module Module1
     Public Function deserializeXML(ByVal RemotePath As String)
         Dim objReturn As New List(Of importDati)
         Try
-            Dim reader As System.Xml.XmlReader = Xml.XmlReader.Create(RemotePath)
-            Dim ser As New Xml.Serialization.XmlSerializer(GetType(List(Of importDati)))
-            ' objReturn is replaced only when Deserialize completes, so a read that fails partway
-            ' still returns the empty list.
-            objReturn = CType(ser.Deserialize(reader), List(Of importDati))
+            Using reader As System.Xml.XmlReader = Xml.XmlReader.Create(RemotePath)
+                Dim ser As New Xml.Serialization.XmlSerializer(GetType(List(Of importDati)))
+                ' objReturn is replaced only when Deserialize completes, so a read that fails partway
+                ' still returns the empty list.
+                objReturn = CType(ser.Deserialize(reader), List(Of importDati))
+            End Using
 
         Catch
         End Try
