@@ -79,6 +79,7 @@ Module Module_Enigma2
         Dim count As Integer
         Dim fec_inner As String
         Dim xtr As New Xml.XmlTextReader(wpath & "satellites.xml")
+        Try
         xtr.WhitespaceHandling = Xml.WhitespaceHandling.None
         s_pos = 0
         sat_flags = 0
@@ -137,7 +138,9 @@ Module Module_Enigma2
                 End If
             End If
         End While
-        xtr.Close()
+        Finally
+            xtr.Close()
+        End Try
         xtr = Nothing
     End Sub
 
@@ -506,10 +509,9 @@ Module Module_Enigma2
                 If pid.StartsWith("f:") Then
                     Dim sflags As String = pid.Remove(0, 2)
                     Dim ch_flags As Integer = 0
-                    ' Flags are parsed as decimal but written by AddServiceEntry as 4 hex digits.
-                    ' The two agree only because just bits 1, 2 and 4 are written, so at most
-                    ' "0007".
-                    Integer.TryParse(sflags, ch_flags)
+                    ' Flags are parsed as hex, matching the 4 hex digits written by
+                    ' AddServiceEntry.
+                    Integer.TryParse(sflags, Globalization.NumberStyles.HexNumber, Globalization.CultureInfo.InvariantCulture, ch_flags)
                     If (ch_flags And 1) = 1 Then
                         Dim bNoSDT As Boolean = True
                         tb2.bNoSDT = bNoSDT
@@ -1181,7 +1183,7 @@ Module Module_Enigma2
 
         ' Writes the bouquet still open when the loop ends.
         nomefile = "userbouquet." & "dbe" & nbouquet.ToString("D2") & ".tv"
-        WriteFile(IO.Path.Combine(strFolder, nomefile), sb.ToString)
+        If nbouquet > 0 Then WriteFile(IO.Path.Combine(strFolder, nomefile), sb.ToString)
 
         '*****************
         ' Scrive Radio
@@ -1246,7 +1248,7 @@ Module Module_Enigma2
         Next
 
         nomefile = "userbouquet." & "dbe" & nbouquet.ToString("D2") & ".radio"
-        WriteFile(IO.Path.Combine(strFolder, nomefile), sb.ToString)
+        If nbouquet > 0 Then WriteFile(IO.Path.Combine(strFolder, nomefile), sb.ToString)
 
 
     End Sub
