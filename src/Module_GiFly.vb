@@ -39,6 +39,7 @@ Module Module_GiFly
                 reader.Read()
             Catch
                 reader.Close()
+                leggixml.Close()
                 Exit Sub
 
             End Try
@@ -299,6 +300,7 @@ Module Module_GiFly
 
         'Lettura Intestazione program.db
         reader_intestazione = New BinaryReader(File.Open(wpath, FileMode.Open))
+        Try
 
         w_tb_ProgramDataBaseHeader.Clear()
         w_tb_DCIDBProgramNode_V_S.Clear()
@@ -470,7 +472,7 @@ Module Module_GiFly
             tmp_DCIDBProgramNode_V_S.m_uReserved_a = todecimal(tmpString, 12, 20)
             tmp_array_byte = reader_intestazione.ReadBytes(4)
             tmpString = ArrayByte2String(tmp_array_byte)
-            tmp_DCIDBProgramNode_V_S.m_uOffsetFrequency_23 = todecimal(tmpString, 0, 23)
+            tmp_DCIDBProgramNode_V_S.m_uOffsetFrequency_23 = todecimal(Left(tmpString, 23), 0, 23)
             tmp_DCIDBProgramNode_V_S.m_uOffsetSymbolRate_8 = todecimal(tmpString, 23, 8)
             tmp_DCIDBProgramNode_V_S.m_uIQ_1 = todecimal(tmpString, 31, 1)
             For i = 0 To 6
@@ -671,7 +673,9 @@ Module Module_GiFly
             ' Both lists grow in step, with one entry per record.
             w_tb_DCIDBProgramNode_V_S.Add(tmp_DCIDBProgramNode_V_S)
         Next
-        reader_intestazione.Close()
+        Finally
+            reader_intestazione.Close()
+        End Try
 
 
     End Sub
@@ -1415,7 +1419,7 @@ Module Module_GiFly
 
         End If
 
-        If messaggio = String.Empty Then Return True
+        If bouquet_max <= 63 Then Return True
 
         messaggio = messaggio & vbLf & msg054
 
@@ -1582,6 +1586,7 @@ Module Module_GiFly
                         ' old slot moves it rather than duplicating it. The removal also shifts it
                         ' down by one.
                         w_tb_DCIDBProgramNode_V_S.RemoveAt(indice)
+                        w_pos = w_pos - 1
                     Else
                         w_tb_DCIDBProgramNode_V_S(indice).UserDefGroupID = w_group_index
                         ' A member already after the anchor stays where it is and becomes the new
