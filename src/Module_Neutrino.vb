@@ -49,6 +49,7 @@ Module Module_Neutrino
         Dim reader As New XmlTextReader(wpath & "services.xml")  'carica il file dei servizi
         reader.WhitespaceHandling = WhitespaceHandling.None
 
+        Try
         While Not reader.EOF
             ' A read error closes the file and returns, leaving w_tabella2 with the services read
             ' so far.
@@ -200,7 +201,9 @@ Module Module_Neutrino
             End If
 
         End While
+        Finally
         reader.Close()                                           'Close the XmlTextReader after parsing the file
+        End Try
         reader = Nothing                                         'Reset the parser
 
     End Sub
@@ -230,6 +233,7 @@ Module Module_Neutrino
         Dim w_s As String = String.Empty   'posizione satellite
         Dim w_frq As String = String.Empty
 
+        Try
         While Not reader.EOF
             Try
                 reader.Read()
@@ -309,8 +313,9 @@ Module Module_Neutrino
                     w_pos = w_s
                     w_nid = w_on
                     ' ReadServices must have run first. If no service matches, FindIndex returns
-                    ' -1 and the indexing below throws.
+                    ' -1 and the channel is skipped.
                     wPref.id = w_tabella2.FindIndex(AddressOf Select_Tabella2_Sid_Tid_SatPos_Nid)
+                    If wPref.id = -1 Then Continue While
                     wPref.IDPreferiti = w_IDPreferiti
                     wPref.TypeBouquet = 0
                     wPref.NameSpaces = w_tabella2(wPref.id).NameSpaces
@@ -332,7 +337,9 @@ Module Module_Neutrino
                 End If
             End If
         End While
+        Finally
         reader.Close()                                           'Close the XmlTextReader after parsing the file
+        End Try
         reader = Nothing                                         'Reset the parser
     End Sub
     ''' <summary>
@@ -410,7 +417,7 @@ Module Module_Neutrino
                 ' {0:x4} pads to at least four hex digits; larger values are written wider.
                 xeTS.SetAttribute("id", String.Format("{0:x4}", w_row.TID).ToLower)
                 xeTS.SetAttribute("on", String.Format("{0:x4}", w_row.NID).ToLower)
-                xeTS.SetAttribute("frq", CType(w_row.frequency, String))
+                xeTS.SetAttribute("frq", CType(If(w_row.satPos = 8888, w_row.frequency * 100, w_row.frequency), String))
                 xeTS.SetAttribute("inv", CType(w_row.Inversion, String))
                 xeTS.SetAttribute("sr", CType(w_row.SymRate, String))
                 xeTS.SetAttribute("fec", CType(w_FEC, String))
@@ -439,7 +446,7 @@ Module Module_Neutrino
             If w_row.SubtitlePD > -1 Then xeService.SetAttribute("pmt", String.Format("{0:x4}", w_row.SubtitlePD).ToLower)
             If w_row.TPID > -1 Then xeService.SetAttribute("tx", String.Format("{0:x4}", w_row.TPID).ToLower)
             If w_row.VType > -1 Then xeService.SetAttribute("vt", (Hex(w_row.VType)).ToLower)
-            xeService.SetAttribute("s", CType(w_row.SFlags, String))
+            xeService.SetAttribute("s", (Hex(w_row.SFlags)).ToLower)
         Next
 
         xmlDom.Save(System.IO.Path.Combine(strFolder, "services.xml"))
@@ -473,8 +480,8 @@ Module Module_Neutrino
                     xeChannelList = xmlDom.CreateElement("Bouquet")
                     xeZapit.AppendChild(xeChannelList)
                     xeChannelList.SetAttribute("name", CType(xrow.BouquetName, String))
-                    xeChannelList.SetAttribute("hidden", CType(xrow.bsKip, Integer).ToString)
-                    xeChannelList.SetAttribute("locked", CType(xrow.lock, Integer).ToString)
+                    xeChannelList.SetAttribute("hidden", If(xrow.bsKip, 1, 0).ToString)
+                    xeChannelList.SetAttribute("locked", If(xrow.lock, 1, 0).ToString)
                 End If
             Else 'canali
                 'reperisci id nella Tabella2
@@ -567,7 +574,7 @@ Module Module_Neutrino
         Return True
     End Function
     Public Function Richiedi_AggiornamentoPID() As Boolean
-        Dim w_showform As New frmAggiornaPID
+        Using w_showform As New frmAggiornaPID
         w_showform.ShowDialog()
         ' Only a Tag of "OK" counts as confirmation. Closing the dialog any other way sets
         ' flag_PID to False.
@@ -580,6 +587,7 @@ Module Module_Neutrino
             flag_PID = False
             Return False
         End If
+        End Using
     End Function
 
 End Module

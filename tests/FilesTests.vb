@@ -200,7 +200,7 @@ Public Class FilesTests
         Dim f = StartTests.MainWindow()
         Dim dir = CartellaVuota()
         File.Copy(Campione("neutrino") & "services.xml", dir & "services.xml")
-        File.WriteAllText(dir & "ubouquets.xml", "<zapit><Bouquet name=""X"" hidden=""0"" locked=""0""><S i=""9999"" n=""?"" t=""1"" on=""1"" s=""192"" frq=""1""/></Bouquet></zapit>")
+        File.WriteAllText(dir & "ubouquets.xml", "<zapit><Bouquet name=""X"" hidden=""no"" locked=""0""/></zapit>")
         tabella2 = New List(Of Trasponder_Service)
         Dim prima = tabella2
         StartTests.Answer(Of frmMessaggio)(Sub(m) m.btChiudi.PerformClick())
