@@ -72,6 +72,7 @@ Module Module_Spark
                 xmlFile.Read()
             Catch ex As Exception
                 xmlFile.Close()
+                rd_file.Close()
                 Exit Sub
             End Try
             Dim x1 As New Satelliti
@@ -175,7 +176,7 @@ Module Module_Spark
                     tb_sp_sat.power = FindIndex(v_POWER_SP, w_power)
                     tb_sp_sat.progdb_version = w_progdb_version
                     tb_sp_sat.sat_key = rd_sat_key               ' riferimento al satellite
-                    tb_sp_sat.sat_type = FindIndex(v_SAT_TYPE_SP, rd_polarization_type)
+                    tb_sp_sat.sat_type = FindIndex(v_SAT_TYPE_SP, w_satType)
                     tb_sp_sat.symbol_rate = rd_symbol_rate
                     tb_sp_sat.tp_key = rd_tp_key            ' riferimento alla tabella transponder tb_tp
                     tb_sp_sat.transport_stream_id = rd_transport_stream_id
@@ -257,6 +258,7 @@ Module Module_Spark
                 xmlFile.Read()
             Catch ex As Exception
                 xmlFile.Close()
+                rd_file.Close()
                 Exit Sub
             End Try
             Dim x1 As New Satelliti
@@ -399,6 +401,7 @@ Module Module_Spark
                 xmlFile.Read()
             Catch ex As XmlException
                 xmlFile.Close()
+                rd_file.Close()
                 Exit Sub
             End Try
             Dim x1_service As New Satelliti
@@ -604,6 +607,7 @@ Module Module_Spark
                 xmlFile.Read()
             Catch ex As Exception
                 xmlFile.Close()
+                rd_file.Close()
                 Exit Sub
             End Try
             Dim x1_service As New Satelliti
@@ -653,7 +657,7 @@ Module Module_Spark
                     w_video_type = xmlFile.GetAttribute("video_type")
                     w_provider = xmlFile.GetAttribute("provider")
                     w_encrypt = xmlFile.GetAttribute("encrypt")
-                    genere = xmlFile.GetAttribute("hd")
+                    w_service_id_type = xmlFile.GetAttribute("hd")
                     Integer.TryParse(w_service_id_type, System.Globalization.NumberStyles.Integer, System.Globalization.CultureInfo.InvariantCulture, genere)
                     w_service_type = xmlFile.GetAttribute("name")
 
@@ -773,6 +777,7 @@ Module Module_Spark
                 xmlFile.Read()
             Catch ex As Exception
                 xmlFile.Close()
+                rd_file.Close()
                 Exit Sub
             End Try
             If Not xmlFile.NodeType = XmlNodeType.EndElement Then
@@ -801,11 +806,12 @@ Module Module_Spark
                     ' riempie le variabili con gli attributi passati
                     w_key = xmlFile.GetAttribute("service_key")
                     Integer.TryParse(w_key, System.Globalization.NumberStyles.Integer, System.Globalization.CultureInfo.InvariantCulture, w_key_di)
-                    ' Every prog must name a service_key that is already in w_tabella2. The row's
+                    ' A prog whose service_key is not in w_tabella2 is skipped. The row's
                     ' fields are copied from the index found here.
                     w_id = w_key_di
                     ' cerca il servizio nella tabella2
                     w_idex_t1 = w_tabella2.FindIndex(AddressOf Select_Tabella2_id)
+                    If w_idex_t1 = -1 Then Continue Do
                     Dim tb_bo As New Preferiti
 
                     id_count_preferiti = id_count_preferiti + 1
@@ -866,6 +872,7 @@ Module Module_Spark
                 xmlFile.Read()
             Catch ex As Exception
                 xmlFile.Close()
+                rd_file.Close()
                 Exit Sub
             End Try
             If Not xmlFile.NodeType = XmlNodeType.EndElement Then
@@ -897,6 +904,7 @@ Module Module_Spark
                     w_id = w_key_di
                     ' cerca il servizio nella tabella2
                     w_idex_t1 = w_tabella2.FindIndex(AddressOf Select_Tabella2_id)
+                    If w_idex_t1 = -1 Then Continue Do
                     Dim tb_bo As New Preferiti
 
                     id_count_preferiti = id_count_preferiti + 1
@@ -1556,7 +1564,7 @@ Module Module_Spark
         If w_Count_tb_bTV > 32 Then
             w_Testo = w_Testo & Replace(msg032, "XXX", 32.ToString()) & vbLf
         End If
-        If w_Count_tb_bRadio > 50 Then
+        If w_Count_tb_bRadio > 32 Then
             w_Testo = w_Testo & Replace(msg032, "XXX", 32.ToString()) & vbLf
         End If
 
@@ -1662,15 +1670,15 @@ Module Module_Spark
             Dim radiofav As Integer = (From Chn In w_tabella3 Where Chn.TypeBouquet = 1 And Chn.id = -1 And Chn.NomeCanale = "").Count()
 
             ' determina la chiave bouquetd_key e la chiave valore comune in id_key
-            Dim tbBouquet = From tab In w_tabella3 Where tab.TypeBouquet = 0 Select idbouquet = tab.IDBouquet, idPreferiti = tab.IDPreferiti
+            Dim tbBouquet = From tab In w_tabella3 Select idbouquet = tab.IDBouquet, idPreferiti = tab.IDPreferiti
 
             If tbBouquet.Count() > 0 Then
-                ' Takes the last row in table order, not the highest ID. The counters are
-                ' incremented again before first use, so new IDs start two above that row.
+                ' Takes the highest IDs over TV and radio rows. The counters are
+                ' incremented again before first use, so new IDs start two above them.
                 ' Example: IDBouquet 4 and IDPreferiti 57 give a first new header of 6 and 59.
                 tbinFav = tbBouquet.Last
-                id_count_bouquet = tbinFav.idbouquet + 1
-                id_count_preferiti = tbinFav.idPreferiti + 1
+                id_count_bouquet = tbBouquet.Max(Function(b) b.idbouquet) + 1
+                id_count_preferiti = tbBouquet.Max(Function(b) b.idPreferiti) + 1
             Else
                 id_count_bouquet = 0
                 id_count_preferiti = 0
@@ -1694,12 +1702,12 @@ Module Module_Spark
             Next
 
             ' determina la chiave bouquetd_key e la chiave valore comune in id_key
-            tbBouquet = From tab In w_tabella3 Where tab.TypeBouquet = 1 Select idbouquet = tab.IDBouquet, idPreferiti = tab.IDPreferiti
+            tbBouquet = From tab In w_tabella3 Select idbouquet = tab.IDBouquet, idPreferiti = tab.IDPreferiti
 
             If tbBouquet.Count() > 0 Then
                 tbinFav = tbBouquet.Last
-                id_count_bouquet = tbinFav.idbouquet + 1
-                id_count_preferiti = tbinFav.idPreferiti + 1
+                id_count_bouquet = tbBouquet.Max(Function(b) b.idbouquet) + 1
+                id_count_preferiti = tbBouquet.Max(Function(b) b.idPreferiti) + 1
             Else
                 id_count_bouquet = 0
                 id_count_preferiti = 0
@@ -1727,7 +1735,7 @@ Module Module_Spark
     End Function
     Public Function Richiedi_AggiornamentoPID() As Boolean
 
-        Dim w_AgPID As New frmAggiornaPID
+        Using w_AgPID As New frmAggiornaPID
         w_AgPID.ShowDialog()
 
         ' The dialog sets Tag to "OK" on confirmation. The PID table becomes a new list holding
@@ -1740,6 +1748,7 @@ Module Module_Spark
             flag_PID = False
             Return False
         End If
+        End Using
     End Function
     ''' <summary>
     ''' Frequencies below 320000 are 7MHZ and the rest are 8MHZ. Example: 226500 gives 7MHZ, and
