@@ -62,6 +62,8 @@ Public Class PingTest
             Status.ErrorMsg = ""
             Status.Ex = ex
             Return Status
+        Finally
+            pingClient.Dispose()
         End Try
 
     End Function
