@@ -30,7 +30,7 @@ Public Class frmAggiorna
             If Data = "" Then
             Else
                 x = Split(Data, "|")
-                If x(0) > Application.ProductVersion Then
+                If New Version(x(0).Trim()).CompareTo(New Version(Application.ProductVersion)) > 0 Then
                     Me.Tag = "ON"
                 Else
                     Me.Tag = "OFF"
