@@ -101,7 +101,7 @@ Public Class frmAggiornaPID
             Dim NumCanTrovati As Integer
             Dim NumCanOggi As Integer
             Me.Cursor = Cursors.WaitCursor
-            Dim xr As XmlReader = XmlReader.Create(Application.StartupPath & "\kingofsat.xml")
+            Using xr As XmlReader = XmlReader.Create(Application.StartupPath & "\kingofsat.xml")
             Do While Not xr.EOF
                 Dim tbapp As New FileImport
                 ' Once no further sat element is found, the name reads empty and the loop ends.
@@ -122,6 +122,7 @@ Public Class frmAggiornaPID
                     frmImportobj.EstrazioneDatiKing(tbapp.url, NumSatTrovati, NumCanTrovati, NumCanOggi, tbapp.position, tbapp.NomeSat)
                 End If
             Loop
+            End Using
             ' The lists are copied so they remain after the import form is gone.
             tbB_PID = New List(Of Trasponder_Service)(frmImportobj.tbB)
             tbC_PID = New List(Of Satelliti)(frmImportobj.tbC)
