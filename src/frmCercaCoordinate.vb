@@ -26,7 +26,7 @@ Public Class frmCercaCoordinate
         Dim punto As String
         Try
 
-            geoCodeRequest = "http://maps.google.com/maps/geo?output=xml&key=<your_API_key>&q=" + city
+            geoCodeRequest = "http://maps.google.com/maps/geo?output=xml&key=<your_API_key>&q=" + Uri.EscapeDataString(city)
             request = WebRequest.Create(geoCodeRequest)
             response = request.GetResponse()
             reader = New StreamReader(response.GetResponseStream())
@@ -62,9 +62,9 @@ Public Class frmCercaCoordinate
             ' </kml>
 
 
-            longitudine = Math.Round(CDbl(Replace(coords(0), ".", ",")), 1)
-            ' Each dot becomes a comma before CDbl, which parses with the current culture.
-            latitudine = Math.Round(CDbl(Replace(coords(1), ".", ",")), 1)
+            longitudine = Math.Round(Double.Parse(coords(0), System.Globalization.CultureInfo.InvariantCulture), 1)
+            ' The values are parsed with the invariant culture, where the dot is the decimal separator.
+            latitudine = Math.Round(Double.Parse(coords(1), System.Globalization.CultureInfo.InvariantCulture), 1)
 
             ' Zero counts as east, and zero latitude counts as north.
             If longitudine < 0 Then
@@ -80,6 +80,7 @@ Public Class frmCercaCoordinate
             ' With -77.037692,38.895112 this shows "77W 38.9N", since the sign becomes the compass
             ' letter and a whole number prints without decimals.
             lblPos.Text = Math.Abs(longitudine).ToString() & punto & " " & Math.Abs(latitudine).ToString() & NS & vbCr & vbCr
+            btSalva.Enabled = True
 
             GeoCode = readerString
 
@@ -92,13 +93,17 @@ Public Class frmCercaCoordinate
             My.Forms.frmMessaggio.Icona = 2
             My.Forms.frmMessaggio.ShowDialog()
             GeoCode = ""
+        Finally
+            If lettoreXml IsNot Nothing Then lettoreXml.Close()
+            If reader IsNot Nothing Then reader.Close()
+            If response IsNot Nothing Then response.Close()
         End Try
     End Function
 
     Private Sub ToolStripButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton2.Click
         If txtCitta.Text <> "" Then
+            btSalva.Enabled = False
             GeoCode(txtCitta.Text)
-            btSalva.Enabled = True
         Else
             btSalva.Enabled = False
         End If
