@@ -342,6 +342,7 @@ Public Class frmCompare
                 ' Favourites that point to this service id take its new name, flags and
                 ' identifiers.
                 Dim prefiti_temp As List(Of Preferiti) = tabella3.FindAll(AddressOf cercaElementi_tbBB)
+                If index_result_tbA >= 0 Then
                 For Each item1 In prefiti_temp
                     item1.Flag = tbA(index_result_tbA).Flag
                     item1.bskip = tbA(index_result_tbA).bskip
@@ -353,6 +354,7 @@ Public Class frmCompare
                     item1.SID = tbA(index_result_tbA).SID
                     item1.TID = tbA(index_result_tbA).TID
                 Next
+                End If
 
 
                 n_appo_mod = n_appo_mod + 1
