@@ -39,7 +39,7 @@ Public Class frmMessaggio
             m_Risposta = value
         End Set
     End Property
-    Private m_Risposta As String
+    Private m_Risposta As Boolean
 #End Region
 
 
