@@ -218,6 +218,15 @@ Public Class frmModificaCanaleAZ
             Return False
         End If
 
+        If Not txtPCR.Text = "" And Not IsNumeric(txtPCR.Text) Then
+            frmMessaggio.Testo = msg004
+            frmMessaggio.Tipo = "Display"
+            frmMessaggio.Icona = 0
+            frmMessaggio.ShowDialog()
+            txtPCR.Focus()
+            Return False
+        End If
+
         Return True
     End Function
 
@@ -281,6 +290,7 @@ a:
         w_id = posID
 
         id_channel_st = tb_channel_st.FindIndex(New Predicate(Of channel_st)(AddressOf TrovaIndice_channel_st))
+        id_private_data_st = tb_private_data_st.FindIndex(New Predicate(Of private_data_st)(AddressOf TrovaIndice_private_data_st))
         id_tabella2 = tabella2.FindIndex(New Predicate(Of Trasponder_Service)(AddressOf TrovaIndice_tabella2))
         Dim channel_stk3 As channel_st
         Dim p_satellite As Trasponder_Service
@@ -288,7 +298,7 @@ a:
 
         p_satellite = tabella2.Item(id_tabella2)
         channel_stk3 = tb_channel_st.Item(id_channel_st)
-        private_data_stk3 = tb_private_data_st.Item(id_channel_st)
+        private_data_stk3 = tb_private_data_st.Item(id_private_data_st)
 
         p_satellite.NomeCanale = txtNomeCanale.Text
         ' len is the character count of the name.
