@@ -26,6 +26,7 @@ Public Class frmSalvaFTP
 
         ' This opens the selected profile read-only after SelectedItem has been set, so prof
         ' matches the profile shown.
+        If prof IsNot Nothing Then prof.Close()
         prof = regKey.OpenSubKey(cbProfilo.SelectedItem)
 
     End Sub
@@ -34,6 +35,7 @@ Public Class frmSalvaFTP
     ''' This also fires while Load assigns DataSource and SelectedItem.
     ''' </summary>
     Private Sub cbProfilo_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbProfilo.SelectedIndexChanged
+        If prof IsNot Nothing Then prof.Close()
         prof = regKey.OpenSubKey(cbProfilo.SelectedItem)
     End Sub
 
