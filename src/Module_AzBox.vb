@@ -2745,7 +2745,7 @@ Module Module_AzBox
     ''' </summary>
     Public Function Richiedi_AggiornamentoPID() As Boolean
 
-        Dim w_div_AGPID_AZ As New frmAggiornaPID
+        Using w_div_AGPID_AZ As New frmAggiornaPID
         w_div_AGPID_AZ.ShowDialog()
         If w_div_AGPID_AZ.Tag = "OK" Then
             flag_PID = True
@@ -2756,6 +2756,7 @@ Module Module_AzBox
             flag_PID = False
             Return False
         End If
+        End Using
 
     End Function
     ''' <summary>

@@ -1454,7 +1454,7 @@ Module Module_GiFly
     End Function
     Function Richiedi_AggiornamentoPID() As Boolean
 
-        Dim form As New frmAggiornaPID
+        Using form As New frmAggiornaPID
 
         ' Tag carries SettingType.GIFly into the dialog and comes back as "OK" on confirm.
         form.Tag = SettingType.GIFly
@@ -1469,6 +1469,7 @@ Module Module_GiFly
             flag_PID = False
             Return False
         End If
+        End Using
 
     End Function
     ''' <summary>
