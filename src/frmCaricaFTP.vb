@@ -14,11 +14,13 @@ Public Class frmCaricaFTP
         If Profili.Length = 0 Then
             btSalva.Enabled = False
         Else
+            If prof IsNot Nothing Then prof.Close()
             prof = regKey.OpenSubKey(Me.cbProfilo.SelectedItem)
         End If
     End Sub
 
     Private Sub cbProfilo_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbProfilo.SelectedIndexChanged
+        If prof IsNot Nothing Then prof.Close()
         prof = regKey.OpenSubKey(Me.cbProfilo.SelectedItem)
     End Sub
 
