@@ -215,6 +215,7 @@ Module Module_AzBox
     ''' </summary>
     Public Sub ReadANTENNA_LIST(ByVal stDir As String)
         Dim fStream As IO.BinaryReader = New IO.BinaryReader(IO.File.Open(stDir & "\antenna_list.dat", IO.FileMode.Open))
+        Try
         Call w_tb_antenna_list_st.Clear()
         Call w_tb_antenna_st.Clear()
 
@@ -272,7 +273,9 @@ Module Module_AzBox
             End If
             Call w_tb_antenna_st.Add(w_antenna_st)
         Next
-        fStream.Close()
+        Finally
+            fStream.Close()
+        End Try
 
     End Sub
 
@@ -285,6 +288,7 @@ Module Module_AzBox
     ''' </summary>
     Public Sub ReadALL_CHANNEL(ByVal stDir As String)
         Dim fStream As IO.BinaryReader = New IO.BinaryReader(IO.File.Open(stDir & "\all_channel.dat", IO.FileMode.Open))
+        Try
         Call w_tb_provider_info.Clear()
         Call w_tb_genre_info.Clear()
         Call w_tb_country_info.Clear()
@@ -741,7 +745,9 @@ Module Module_AzBox
             End Try
         Next
         Call w_tb_channel_list_st.Add(w_channel_list_st)
-        fStream.Close()
+        Finally
+            fStream.Close()
+        End Try
 
         w_tabella1.Clear()
 
