@@ -83,6 +83,19 @@ Public Class EditTests
         Assert.Equal({"", "Canale Uno", "Canale Tre"}, Names(f.olvCanaliPreferiti))
         Drop(f.olvBouquet, f.olvBouquet, 0, BrightIdeasSoftware.DropTargetLocation.AboveItem)
         Assert.Equal({"News", "Film"}, Names(f.olvBouquet))
+        ' Both bouquets dropped on the second: the first moves above it.
+        f.olvBouquet.SelectedIndices.Add(1)
+        Drop(f.olvBouquet, f.olvBouquet, 1, BrightIdeasSoftware.DropTargetLocation.AboveItem)
+        Assert.Equal({"News", "Film"}, Names(f.olvBouquet))
+        ' On the background a favourite stays, and a channel joins the end of its bouquet, whose
+        ' rows stay together in tabella3.
+        f.olvBouquet.SelectedIndex = 0
+        f.olvCanaliPreferiti.SelectedIndex = 1
+        Drop(f.olvCanaliPreferiti, f.olvCanaliPreferiti, -1, BrightIdeasSoftware.DropTargetLocation.Background)
+        f.olvCanaliPreferiti.SelectedIndex = 1
+        Drop(f.olvCanali, f.olvCanaliPreferiti, -1, BrightIdeasSoftware.DropTargetLocation.Background)
+        Assert.Equal({"", "Canale Uno", "Canale Tre", "Canale Uno"}, Names(f.olvCanaliPreferiti))
+        Assert.Equal(3, tabella3.Where(Function(p, i) i = 0 OrElse p.IDBouquet <> tabella3(i - 1).IDBouquet).Count())
     End Sub
 
     <Fact>

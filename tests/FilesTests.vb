@@ -114,6 +114,62 @@ Public Class FilesTests
         Assert.Equal({True, True}, {servizi.Contains("fec=""3"""), servizi.Contains("fec=""4""")})
     End Sub
 
+    ''' <summary>A list of few groups converts to GI Fly with no warning of too many groups.</summary>
+    <Fact>
+    Public Sub ConversionToGiFlyWarnsOnlyOfTooManyGroups()
+        Apri(0, Campione("enigma2"))
+        Dim avvisato = False
+        Dim avviso = StartTests.Answer(Of frmEccezioni)(Sub(d)
+                                                            avvisato = True
+                                                            d.btSalva.PerformClick()
+                                                        End Sub)
+        StartTests.Answer(Of frmAggiornaPID)(Sub(d) d.btChiudi.PerformClick())
+        StartTests.Answer(Of frmMessaggio)(Sub(d) d.btChiudi.PerformClick())
+        Salva(6, CartellaVuota())
+        avviso.Dispose()
+        Assert.False(avvisato)
+    End Sub
+
+    ''' <summary>Enigma2: lamedb flags are hex (f:a is hidden), and a list with no radio bouquet
+    ''' is saved with no radio bouquet file.</summary>
+    <Fact>
+    Public Sub Enigma2ReadsHexFlagsAndWritesOnlyItsBouquets()
+        Dim e2 = Path.Combine(Campioni, "..", "e2") & Path.DirectorySeparatorChar
+        Dim dir = CartellaVuota()
+        For Each nome In {"satellites.xml", "bouquets.tv", "userbouquet.film.tv", "userbouquet.news.tv"}
+            File.Copy(e2 & nome, dir & nome)
+        Next
+        File.WriteAllText(dir & "lamedb", File.ReadAllText(e2 & "lamedb").Replace("p:Provider A" & vbLf & "0002", "p:Provider A,f:a" & vbLf & "0002"))
+        Apri(0, dir)
+        Assert.True(tabella2.Single(Function(c) c.NomeCanale = "Canale Uno").bskip)
+        Dim dest = CartellaVuota()
+        Salva(0, dest)
+        Assert.Empty(Directory.GetFiles(dest, "userbouquet.dbe00.*"))
+    End Sub
+
+    ''' <summary>Neutrino and Spark leave out a favourite whose channel is not in the list. Neutrino
+    ''' writes back the hex flags, the cable frequency and the hidden bouquet that it read.</summary>
+    <Fact>
+    Public Sub FavouritesOfUnknownChannelsAreLeftOutAndNeutrinoWritesBackWhatItRead()
+        Dim dir = CartellaVuota()
+        File.WriteAllText(dir & "services.xml", "<zapit><sat name=""Astra"" position=""192""><TS id=""0437"" on=""0001"" frq=""11836000"" inv=""2"" sr=""27500000"" fec=""3"" pol=""0""><S i=""6d66"" n=""Das Erste"" t=""1"" s=""10""/></TS></sat>" &
+                          "<cable name=""Cavo""><TS id=""0001"" on=""0001"" frq=""346000"" inv=""2"" sr=""6900000"" fec=""0"" pol=""0""><S i=""0001"" n=""Cavo 1"" t=""1"" s=""0""/></TS></cable></zapit>")
+        File.WriteAllText(dir & "ubouquets.xml", "<zapit><Bouquet name=""TV"" hidden=""1"" locked=""0""><S i=""0999"" n=""?"" t=""0437"" on=""0001"" s=""192""/><S i=""6d66"" n=""Das Erste"" t=""0437"" on=""0001"" s=""192""/></Bouquet></zapit>")
+        ReadServices(dir)
+        ReadUBouquets(dir)
+        Assert.Equal({"", "Das Erste"}, w_tabella3.Select(Function(p) p.NomeCanale))
+        WriteServicesXML(dir, -1)
+        WriteUBouquetsXML(dir)
+        Dim scritto = File.ReadAllText(dir & "services.xml") & File.ReadAllText(dir & "ubouquets.xml")
+        Assert.Equal({True, True, True}, {scritto.Contains("s=""10"""), scritto.Contains("frq=""346000"""), scritto.Contains("hidden=""1""")})
+        For Each nome In Directory.GetFiles(Campione("spark"))
+            File.Copy(nome, dir & Path.GetFileName(nome))
+        Next
+        File.WriteAllText(dir & "tv_fav.xml", File.ReadAllText(dir & "tv_fav.xml").Replace("<prog service_key=""2"" />", "<prog service_key=""2"" /><prog service_key=""99"" />"))
+        ReadSatXML(dir) : ReadTVProgXML(dir) : ReadRadioProgXML(dir) : ReadTvFavXML(dir)
+        Assert.Equal({"Rai 1", "Das Erste"}, w_tabella3.Where(Function(p) p.id <> -1).Select(Function(p) p.NomeCanale))
+    End Sub
+
     ''' <summary>Converted to AzBox (NO PID in frmAggiornaPID), with the program started from another
     ''' folder: the DVB-T network comes from the DVBTa.dat shipped beside the program.</summary>
     <Fact>

@@ -32,8 +32,8 @@ Public Class StartTests
     End Function
 
     ''' <summary>Answers the next dialog of type T that opens, as the user would, from a timer
-    ''' that ticks inside the dialog's own message loop.</summary>
-    Friend Shared Sub Answer(Of T As Form)(reply As Action(Of T))
+    ''' that ticks inside the dialog's own message loop. Disposing the timer stops the wait.</summary>
+    Friend Shared Function Answer(Of T As Form)(reply As Action(Of T)) As Timer
         Dim tick As New Timer With {.Interval = 50}
         AddHandler tick.Tick, Sub()
                                   Dim dialog = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(d) d.Visible)
@@ -42,7 +42,8 @@ Public Class StartTests
                                   reply(dialog)
                               End Sub
         tick.Start()
-    End Sub
+        Return tick
+    End Function
 
     <Fact>
     Public Sub MainWindowIsCreatedWithItsLists()
