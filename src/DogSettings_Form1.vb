@@ -19,8 +19,6 @@ Partial Public Class DogSettings
 
             Dim wCanale As Trasponder_Service = CType(olvCanali.GetItem(wCellEvent.RowIndex).RowObject, Trasponder_Service)
 
-            e.Font = fontToolTip
-
             e.Title = wCanale.NomeCanale.ToString
             e.IsBalloon = True
             e.StandardIcon = BrightIdeasSoftware.ToolTipControl.StandardIcons.Info
