@@ -1664,7 +1664,6 @@ Module Module_Spark
             Next
             ' tabella tbBouquet
             ' cerca se c'è una riga di Bouquet. Se c'è quella è la riga da usare per inizializzare la numerazione
-            Dim tbinFav As Object = Nothing
 
             Dim tvfav As Integer = (From Chn In w_tabella3 Where Chn.TypeBouquet = 0 And Chn.id = -1 And Chn.NomeCanale = "").Count()
             Dim radiofav As Integer = (From Chn In w_tabella3 Where Chn.TypeBouquet = 1 And Chn.id = -1 And Chn.NomeCanale = "").Count()
@@ -1676,7 +1675,6 @@ Module Module_Spark
                 ' Takes the highest IDs over TV and radio rows. The counters are
                 ' incremented again before first use, so new IDs start two above them.
                 ' Example: IDBouquet 4 and IDPreferiti 57 give a first new header of 6 and 59.
-                tbinFav = tbBouquet.Last
                 id_count_bouquet = tbBouquet.Max(Function(b) b.idbouquet) + 1
                 id_count_preferiti = tbBouquet.Max(Function(b) b.idPreferiti) + 1
             Else
@@ -1705,7 +1703,6 @@ Module Module_Spark
             tbBouquet = From tab In w_tabella3 Select idbouquet = tab.IDBouquet, idPreferiti = tab.IDPreferiti
 
             If tbBouquet.Count() > 0 Then
-                tbinFav = tbBouquet.Last
                 id_count_bouquet = tbBouquet.Max(Function(b) b.idbouquet) + 1
                 id_count_preferiti = tbBouquet.Max(Function(b) b.idPreferiti) + 1
             Else
