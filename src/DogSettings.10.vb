@@ -1,6 +1,0 @@
-Option Explicit On
-
-Partial Public Class DogSettings
-    Inherits System.Windows.Forms.Form
-
-End Class

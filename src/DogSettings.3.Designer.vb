@@ -1,5 +1,0 @@
-Imports BrightIdeasSoftware
-Partial Class DogSettings
-    Inherits System.Windows.Forms.Form
-
-End Class
