@@ -1699,8 +1699,7 @@ Module Module_Spark
                 w_tabella3.Add(tbAppBo)
             Next
 
-            ' determina la chiave bouquetd_key e la chiave valore comune in id_key
-            tbBouquet = From tab In w_tabella3 Select idbouquet = tab.IDBouquet, idPreferiti = tab.IDPreferiti
+            ' tbBouquet is a query over w_tabella3, so it now also counts the TV headers just added.
 
             If tbBouquet.Count() > 0 Then
                 id_count_bouquet = tbBouquet.Max(Function(b) b.idbouquet) + 1
