@@ -84,8 +84,6 @@ Public Class frmCercaCoordinate
 
             GeoCode = readerString
 
-            reader.Close()
-
 
         Catch
             My.Forms.frmMessaggio.Testo = msg023
