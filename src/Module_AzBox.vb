@@ -528,7 +528,7 @@ Module Module_AzBox
             w_user_vch.major_ch_num = fStream.ReadInt16
             w_user_vch.minor_ch_num = fStream.ReadInt16
             w_user_vch.net_index = fStream.ReadByte
-            appByte = fStream.ReadBytes(1)
+            w_user_vch.sconosciuto = fStream.ReadBytes(1)
             w_user_vch.frequency = fStream.ReadUInt32
             w_user_vch.polar = fStream.ReadByte
             w_user_vch.sconosciuto2 = fStream.ReadBytes(1)
@@ -1632,12 +1632,12 @@ Module Module_AzBox
         Dim w_user_vch As User_vch
 
         For Each w_user_vch In w_tb_user_vch
-            w_memorystream.Write(w_user_vch.sconosciuto, 0, 1)
             w_memorystream.WriteByte(w_user_vch.tuner_id)
             w_memorystream.WriteByte(w_user_vch.reserved)
             w_memorystream.Write(BitConverter.GetBytes(w_user_vch.major_ch_num), 0, 2)
             w_memorystream.Write(BitConverter.GetBytes(w_user_vch.minor_ch_num), 0, 2)
             w_memorystream.WriteByte(w_user_vch.net_index)
+            w_memorystream.Write(w_user_vch.sconosciuto, 0, 1)
             w_memorystream.Write(BitConverter.GetBytes(w_user_vch.frequency), 0, 4)
             w_memorystream.WriteByte(w_user_vch.polar)
             w_memorystream.Write(w_user_vch.sconosciuto2, 0, 1)
@@ -2045,11 +2045,12 @@ Module Module_AzBox
 
                 w_orbital_pos1 = w_trasponders.satPos
                 w_orbital_pos = w_trasponders.NID
+                w_canaliprecedenti = 0
 
             End If
 
             ' A new transponder row starts whenever the frequency differs from that of the
-            ' previous service in sort order.
+            ' previous service in sort order, and with each new network.
             If w_trasponders.frequency <> w_canaliprecedenti Then
                 Dim w_tp_ch_st As New Tp_ch_st
                 idK2 += 1

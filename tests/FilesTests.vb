@@ -189,6 +189,38 @@ Public Class FilesTests
         Assert.Equal(Canali & "Favourites (TV):Rai 1,Favourites (TV):Das Erste,Favourites (Radio):Bayern 3", Liste())
     End Sub
 
+    ''' <summary>Converted to AzBox, a satellite whose transponder has the frequency of the previous
+    ''' satellite's last one still gets a transponder of its own.</summary>
+    <Fact>
+    Public Sub ConversionToAzBoxGivesEachSatelliteItsTransponder()
+        Dim dir = CartellaVuota()
+        For Each nome In Directory.GetFiles(Campione("enigma2"))
+            File.WriteAllText(dir & Path.GetFileName(nome), File.ReadAllText(nome).Replace("11836000", "11766000"))
+        Next
+        Apri(0, dir)
+        StartTests.Answer(Of frmAggiornaPID)(Sub(d) d.btChiudi.PerformClick())
+        Salva(3, CartellaVuota())
+        Assert.Equal({1, 1}, w_tb_network_ch_st.Select(Function(n) CInt(n.tp_num)))
+    End Sub
+
+    ''' <summary>AzBox: a user channel of all_channel.dat is written back as it was read. Its table
+    ''' starts at byte 1,235,746, after the header, the provider, genre, country and group tables and
+    ''' the original, TV, radio and favourite channels; its count follows its 15,000 slots.</summary>
+    <Fact>
+    Public Sub AzBoxUserChannelIsWrittenBackAsRead()
+        Const Utente As Integer = 1235746
+        Dim dir = Campione("azbox")
+        Dim dati = File.ReadAllBytes(dir & "all_channel.dat")
+        Dim canale As Byte() = {1, 0, 5, 0, 0, 0, 3, 7, 240, 137, 179, 0, 0, 0, 9, 245, 1, 62, 1, 112, 48, 1, 2, 3}
+        Array.Copy(canale, 0, dati, Utente, 24)
+        dati(Utente + 24 * 15000) = 1
+        File.WriteAllBytes(dir & "all_channel.dat", dati)
+        Apri(3, dir)
+        Dim dest = CartellaVuota()
+        Salva(3, dest)
+        Assert.Equal(canale, File.ReadAllBytes(dest & "all_channel.dat").Skip(Utente).Take(24))
+    End Sub
+
     ''' <summary>A folder remembered as a Linux path is found in both trees and selected, also when it
     ''' is named as its parent, and Apri is enabled because it holds lamedb.</summary>
     <Fact>
