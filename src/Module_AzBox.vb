@@ -1295,6 +1295,8 @@ Module Module_AzBox
 
 
                 Catch
+                    ' An error stops the save, as in WriteDVBS, rather than leave a part record.
+                    Throw
                 End Try
             End If
         Next
