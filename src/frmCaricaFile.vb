@@ -544,6 +544,7 @@ Public Class frmCaricaFile
                 Exit Sub
             End Try
 
+            Try
             ProgressBar1.Maximum = 4
             ProgressBar1.Increment(1)
             lblinfo.Text = "Group_XML"
@@ -580,6 +581,18 @@ Public Class frmCaricaFile
             If File.Exists(vExtractTo + "hdtv\program.db") Then
                 Read_PROGRAM(vExtractTo + "\hdtv\program.db")
             End If
+
+            Catch
+                frmMessaggio.Testo = msg021 + " " + Err.Description
+                frmMessaggio.Tipo = "Display"
+                frmMessaggio.Icona = 5
+                frmMessaggio.ShowDialog()
+                Me.Cursor = Cursors.Default
+                Me.Tag = "OFF"
+                Me.Close()
+                Me.Dispose()
+                Exit Sub
+            End Try
 
         End If
 

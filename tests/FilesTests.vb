@@ -295,6 +295,16 @@ Public Class FilesTests
         Apri(1, dir)
         Assert.Same(prima, tabella2)
         Assert.True(f.Enabled)
+        ' The same for a GI Fly archive whose SATEINFO.ini line lacks its fields.
+        Dim gi = CartellaVuota()
+        Using z As New Ionic.Zip.ZipFile()
+            z.AddEntry("hdtv/TransUsing/SATEINFO.ini", "1=Astra")
+            z.Save(gi & "rotto.sd")
+        End Using
+        StartTests.Answer(Of frmMessaggio)(Sub(m) m.btChiudi.PerformClick())
+        Apri(6, gi)
+        Assert.Same(prima, tabella2)
+        Assert.True(f.Enabled)
     End Sub
 
 End Class
