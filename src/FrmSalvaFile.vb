@@ -30,7 +30,8 @@ Public Class frmSalvaFile
         End If
 
         If wfoldername Is Nothing Then
-            ' With no stored path, the first drive is shown and Save stays visible but disabled.
+            ' With no stored path, the first drive is shown and Save is disabled until a folder is
+            ' selected.
             cbDriver.SelectedIndex = 0
             btSalva.Visible = True
             btSalva.Enabled = False
@@ -137,6 +138,7 @@ Public Class frmSalvaFile
     End Sub
 
     Private Sub treeView1_BeforeSelect(ByVal sender As Object, ByVal e As TreeViewCancelEventArgs) Handles TreeView1.BeforeSelect
+        btSalva.Enabled = True
     End Sub
 
 #End Region

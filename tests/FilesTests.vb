@@ -239,6 +239,13 @@ Public Class FilesTests
             d.Show()
             Assert.Equal("enigma2", d.TreeView1.SelectedNode.Parent.Text)
         End Using
+        ' With no folder remembered, Salva is enabled once a folder is selected.
+        Registry.CurrentUser.OpenSubKey("DogSettings", True).DeleteValue("Filepath")
+        Using d As New frmSalvaFile
+            d.Show()
+            d.TreeView1.SelectedNode = d.TreeView1.Nodes(0)
+            Assert.True(d.btSalva.Enabled)
+        End Using
     End Sub
 
     ''' <summary>A click on a folder in the tree selects it, with Apri enabled.</summary>
