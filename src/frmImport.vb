@@ -150,6 +150,8 @@ Public Class frmImport
         z = 0
 
         ind = 0
+        tbB.Clear()
+        tbC.Clear()
 
         ' Items(v) and tabImport(v) refer to the same satellite only while the list shows
         ' tabImport unsorted and unfiltered.
@@ -333,9 +335,10 @@ Public Class frmImport
                 Dim vType As String = Nothing
                 ' Service rows are read only for transponders whose cell 9 carried a FEC.
                 If v_ValoreLng <> "0" Then
-                    ' Services sit in the first CLASS="FL" block after the marker, one per "<TR ".
+                    ' Services sit in the first CLASS="FL" block after the marker, one per "<TR ". A
+                    ' transponder without that block has none.
                     Dim tbd() As String = Split(tbFreq(i).ToUpper, "CLASS=""FL""")
-                    Dim tbdRow() As String = Split(tbd(1).ToUpper, "<TR ")
+                    Dim tbdRow() As String = Split(If(tbd.Length > 1, tbd(1), "").ToUpper, "<TR ")
 
                     For v = 1 To tbdRow.Length - 1
                         Dim tbd1() As String = Split(tbdRow(v).ToUpper, "<TD ")

@@ -162,6 +162,36 @@ Public Class CompareImportTests
         Assert.Equal({1, 1, 3}, conti)
     End Sub
 
+    ''' <summary>Scarica on the ticked satellites of the list, twice: the second click gives the same
+    ''' channels, not twice as many; a transponder without a channel table (0.8W) gives none.</summary>
+    <Fact>
+    Public Sub DownloadedAgainTheChannelsAreNotRepeated()
+        Dim server As New HttpListener
+        Dim url = Sito(server)
+        Dim lista = Path.Combine(Application.StartupPath, "kingofsat.xml")
+        File.Move(lista, lista & ".via")
+        File.WriteAllText(lista, "<kingofsat><sat name=""Hot Bird"" id=""1"" PO=""13.0E"" position=""130"" url=""" & url & "pos-13E.php"" url2=""-"" />" &
+                                 "<sat name=""Thor"" id=""2"" PO=""0.8W"" position=""-8"" url=""" & url & "pos-0.8W.php"" url2=""-"" /></kingofsat>")
+        Dim canali As Integer
+        Try
+            Importa(Sub(d)
+                        d.btSelezionaTutto.PerformClick()
+                        For volta = 1 To 2
+                            Chiudi()
+                            d.btImportaDati.PerformClick()
+                        Next
+                        canali = d.tbB.Count
+                        d.btChiudi.PerformClick()
+                    End Sub)
+            f.btImport.PerformClick()
+        Finally
+            server.Close()
+            File.Delete(lista)
+            File.Move(lista & ".via", lista)
+        End Try
+        Assert.Equal(5, canali)
+    End Sub
+
     <Fact>
     Public Sub KingOfSatPageGivesTranspondersAndChannelsExportedAndLoaded()
         Dim server As New HttpListener
