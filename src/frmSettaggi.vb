@@ -273,7 +273,11 @@ Public Class frmSettaggi
             chkPassive.Checked = SubKey.GetValue("FTPPassivo")
             txtDir1.Text = SubKey.GetValue("Dir1").ToString
             txtDir2.Text = SubKey.GetValue("Dir2").ToString
+            ' The handler is detached so that the profile's folders are not replaced by the
+            ' system's defaults.
+            RemoveHandler cbSettings.SelectedIndexChanged, AddressOf cbSettings_SelectedIndexChanged
             cbSettings.SelectedIndex = SubKey.GetValue("CodSettings")
+            AddHandler cbSettings.SelectedIndexChanged, AddressOf cbSettings_SelectedIndexChanged
         Next
     End Sub
 

@@ -21,6 +21,7 @@ Public Class SettingsTests
         f.txtProfilo.Text = "ricevitore"
         f.txtIndirizzo.Text = "127.0.0.1"
         f.cbSettings.SelectedIndex = 1
+        f.txtDir1.Text = "/mia/"
         f.btSalva.PerformClick()
         Dim saved = root.OpenSubKey("ricevitore")
         Assert.Equal("127.0.0.1", saved.GetValue("Indirizzo"))
@@ -28,7 +29,11 @@ Public Class SettingsTests
         Assert.Equal("/usr/local/share/config/zapit/", saved.GetValue("Dir2"))
         Assert.Null(root.OpenSubKey(msg016))
 
+        ' Selecting the profile after one of another system shows its own folder, not the default
+        ' of its system.
+        f.lstProfili.SelectedIndex = (From i As ListViewItem In f.lstProfili.Items Where i.Text <> "ricevitore" Select i.Index).First()
         f.lstProfili.SelectedIndex = (From i As ListViewItem In f.lstProfili.Items Where i.Text = "ricevitore" Select i.Index).Single()
+        Assert.Equal("/mia/", f.txtDir1.Text)
         f.btDefault.PerformClick()
         Assert.Equal("ricevitore", root.GetValue("Default"))
         ' The registry gives key names back in another case than they were written.
