@@ -270,7 +270,7 @@ Public Class ftp
                vbNullString, vbNullString, Nothing)
         INetConn = InternetConnect(INet, IP, port, user, password, _
          INTERNET_SERVICE_FTP, 0, 0)
-        ChangeDiretoryFTP(dir)
+        If Not ChangeDiretoryFTP(dir) Then Return Nothing
         ' ora che sono nella cartella
 
         wfd.cFileName = New String(vbNullChar, MAX_PATH)
@@ -303,11 +303,13 @@ Public Class ftp
                         New Win32Exception( _
                         Marshal.GetLastWin32Error()).Message
                     Errore = Message
+                    Call InternetCloseHandle(dwinetHANDLE)
                     Return Nothing
                 End If
             End If
             fileNames.Add(wfd.cFileName)
         End While
+        Call InternetCloseHandle(dwinetHANDLE)
         Return fileNames
     End Function
 

@@ -220,8 +220,8 @@ Public Class frmSettaggi
         Else
             Dim ftpcheck As New ftp
             Dim risult As Boolean
-            ' CInt throws when the FTP port is empty or not numeric.
-            If ftpcheck.OpenFTP(txtIndirizzo.Text, txtUser.Text, txtPassword.Text, CInt(txtPortaFTP.Text)) Then
+            ' An FTP port that is empty or not numeric fails like a connection that fails.
+            If IsNumeric(txtPortaFTP.Text) AndAlso ftpcheck.OpenFTP(txtIndirizzo.Text, txtUser.Text, txtPassword.Text, CInt(txtPortaFTP.Text)) Then
                 ' Indices 0 to 2 are checked through Dir2, and index 3 through Dir1 because its
                 ' Dir2 is empty. For any other index, risult stays False.
                 If cbSettings.SelectedIndex = 0 Then

@@ -141,7 +141,19 @@ Public Class NetTests
             Assert.Equal(msg049, ProvaConnessione(f))
             f.txtPortaFTP.Text = rx.PortaChiusa.ToString()
             Assert.Equal(msg051, ProvaConnessione(f))
+            f.txtPortaFTP.Text = ""
+            Assert.Equal(msg051, ProvaConnessione(f))
         End Using
+    End Sub
+
+    ''' <summary>The listing of a folder that the receiver lacks is Nothing, not the listing of the
+    ''' folder the session is in.</summary>
+    <Fact>
+    Public Sub ListingOfAMissingFolderIsNothing()
+        Dim c As New ftp
+        Assert.True(c.OpenFTP("127.0.0.1", "root", "dreambox", rx.PortaFTP))
+        Assert.Null(c.GetDirectoryFtp("/etc/nessuna/", "*.*"))
+        c.CloseFTP()
     End Sub
 
     ''' <summary>Clicks the test button and returns the message it shows, closing it.</summary>
