@@ -3,7 +3,7 @@ Imports System.IO
 Public Class frmAggiorna
     Private x() As String
     Private Key As String = "&**#@!"
-    Dim RemotePath As String = "http://updates.example/DogSettings_update/"
+    Dim RemotePath As String = "https://updates.example/DogSettings_update/"
     Private RemoteUri As String
     Sub New()
 
